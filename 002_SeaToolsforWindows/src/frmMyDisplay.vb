@@ -1,0 +1,53 @@
+Public Class frmMyDisplay
+
+    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+          Handles btnClose.Click
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.Close()
+    End Sub
+
+    Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.Close()
+    End Sub
+
+    Private Sub btnSavetoFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+              Handles btnSavetoFile.Click
+        Dim i, n As Integer
+        Dim myname As String
+        Dim sCurrentFolder As String
+
+        n = inquiryTabControl.TabPages.Count
+        sCurrentFolder = My.Computer.FileSystem.CurrentDirectory
+
+        For i = 0 To n - 1
+
+            ' The tab caption is both the serial to match and the log file name, so tab "ABC123"
+            ' writes "ABC123.log".
+            myname = inquiryTabControl.TabPages(i).Text.ToString
+            For k As Integer = 1 To deviceCount
+                If myDevices(k).CALDEVIAInterface Is "usb" Then
+                    ' Matching is by substring, so every device whose serial contains the caption
+                    ' writes to that same file.
+                    If (myDevices(k).SCSIdeviceInfo.unitSerial.Contains(myname)) _
+                        Or (myDevices(k).Serial.Contains(myname)) Then
+                        WriteIdentifyToLog(myname + ".log", myDevices(k))
+                    End If
+                ElseIf myDevices(k).CALDEVIAInterface Is "apti" And myDevices(k).Serial.Contains(myname) Then
+                    WriteIdentifyToLog(myname + ".log", myDevices(k))
+                ElseIf myDevices(k).CALDEVIAInterface Is "spti" And myDevices(k).Serial.Contains(myname) Then
+                    ' SPTI devices log inquiry data; USB and APTI devices log identify data.
+                    WriteInquiryToLog(myname + ".log", myDevices(k))
+                End If
+            Next
+        Next
+        ' Hidden after one pass so saving cannot be repeated while the dialog stays open.
+        btnSavetoFile.Visible = False
+
+    End Sub
+
+    Private Sub frmMyDisplay_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        RichTextBox1.Text = My.Resources.RunTimeStrings.DRV_INFO_USER_MSG
+    End Sub
+End Class

@@ -1,0 +1,27 @@
+Imports System.Threading
+Imports SeaToolsforWindows.PubDeclarations
+Partial Public Class frmRescan
+
+    Private Sub frmRescan_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+        ' Set before InitializeComponent runs again, so ApplyResources loads text for ci.
+        Thread.CurrentThread.CurrentUICulture = ci
+        Thread.CurrentThread.CurrentCulture = ci
+        Me.Cursor = Cursors.WaitCursor
+
+        ' Controls are rebuilt so resources reload under ci.
+        If components IsNot Nothing Then
+            components.Dispose()
+        End If
+        Me.Controls.Clear()
+
+        InitializeComponent()
+
+        Dim points As Integer = 50
+
+        ' Opacity climbs 0/50 to 50/50; DoEvents repaints each step.
+        For i As Long = 0 To points
+            My.Application.DoEvents()
+            Me.Opacity = i / points
+        Next
+    End Sub
+End Class
