@@ -1,8 +1,32 @@
+Namespace ColorProgressBar
+
 ''' <summary>
-''' Component with no drawing or state of its own. It only owns the components container.
+''' Progress bar that draws its filled part in BarColor.
 ''' </summary>
-Friend Class ColoredProgressBar
-    Inherits System.ComponentModel.Component
+Public Class ColorProgressBar
+    Inherits System.Windows.Forms.ProgressBar
+
+    Private _barColor As Color = Color.Green
+
+    Public Property BarColor() As Color
+        Get
+            Return _barColor
+        End Get
+        Set(ByVal value As Color)
+            _barColor = value
+            Invalidate()
+        End Set
+    End Property
+
+    Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+        Dim fill As Rectangle = ClientRectangle
+        e.Graphics.Clear(BackColor)
+        If Maximum > Minimum Then fill.Width = CInt(fill.Width * (Value - Minimum) / (Maximum - Minimum))
+        Using brush As New SolidBrush(_barColor)
+            e.Graphics.FillRectangle(brush, fill)
+        End Using
+        ControlPaint.DrawBorder(e.Graphics, ClientRectangle, Color.Gray, ButtonBorderStyle.Solid)
+    End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Public Sub New(ByVal container As System.ComponentModel.IContainer)
@@ -43,6 +67,9 @@ Friend Class ColoredProgressBar
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         components = New System.ComponentModel.Container()
+        SetStyle(ControlStyles.UserPaint Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer, True)
     End Sub
 
 End Class
+
+End Namespace

@@ -10,6 +10,11 @@ Imports SpawnCLR
 Imports System.Net
 
 Module UtilityFunctions
+    Public Enum CryptoAction
+        ActionEncrypt = 1
+        ActionDecrypt = 2
+    End Enum
+
     Private previousPipeCloseMsg As Boolean
     Public Sub InitUtilityVars()
         previousPipeCloseMsg = False

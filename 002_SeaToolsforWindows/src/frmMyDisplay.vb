@@ -26,10 +26,10 @@ Public Class frmMyDisplay
             ' writes "ABC123.log".
             myname = inquiryTabControl.TabPages(i).Text.ToString
             For k As Integer = 1 To deviceCount
-                If myDevices(k).CALDEVIAInterface Is "usb" Then
+                If myDevices(k).CALDEVIAInterface Is "upti" Then
                     ' Matching is by substring, so every device whose serial contains the caption
                     ' writes to that same file.
-                    If (myDevices(k).SCSIdeviceInfo.unitSerial.Contains(myname)) _
+                    If (myDevices(k).USBdeviceInfo.UnitSerial.Contains(myname)) _
                         Or (myDevices(k).Serial.Contains(myname)) Then
                         WriteIdentifyToLog(myname + ".log", myDevices(k))
                     End If

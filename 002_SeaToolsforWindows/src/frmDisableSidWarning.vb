@@ -1,0 +1,3 @@
+Public Class frmDisableSidWarning
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class frmNoUpdateAvailable
+    Inherits System.Windows.Forms.Form
+End Class
