@@ -1,6 +1,6 @@
 Option Compare Text
 
-' Routines of the main form that its other parts call: discovery, row state and clean-up.
+' Routines of the main form for the start: discovery, drive selection and localization.
 Partial Public Class frmCALDEVIAMain
     Inherits System.Windows.Forms.Form
 
@@ -8,18 +8,6 @@ Partial Public Class frmCALDEVIAMain
     End Sub
 
     Private Sub SelectInterfaceAndLoadScript(ByRef device As deviceStruct)
-    End Sub
-
-    Private Sub InitializeRow(ByRef device As deviceStruct)
-    End Sub
-
-    Private Sub UpdateSubTestByDevice(ByVal text As String, ByRef device As deviceStruct)
-    End Sub
-
-    Private Sub Clean_Up_After_Declined_Test()
-    End Sub
-
-    Private Sub Reenable_Device(ByRef device As deviceStruct)
     End Sub
 
     Private Sub OverrideLocalization(ByVal arg As String)
