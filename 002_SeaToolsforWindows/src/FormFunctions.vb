@@ -11,7 +11,7 @@ Module FormFunctions
     ''' Keys the structure does not have are passed over.
     ''' </summary>
     Sub ApplyEngineFields(ByVal line As String, ByRef device As deviceStruct)
-        Dim boxed As Object = device
+        Dim boxed As ValueType = device
         For Each item As String In line.Split("|"c).Skip(1)
             Dim equalsAt As Integer = item.IndexOf("="c)
             If equalsAt < 1 Then Continue For
@@ -20,11 +20,11 @@ Module FormFunctions
         device = CType(boxed, deviceStruct)
     End Sub
 
-    Private Sub SetField(ByVal boxed As Object, ByVal path() As String, ByVal depth As Integer, ByVal value As String)
+    Private Sub SetField(ByVal boxed As ValueType, ByVal path() As String, ByVal depth As Integer, ByVal value As String)
         Dim field As FieldInfo = boxed.GetType().GetField(path(depth), BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
         If field Is Nothing Then Exit Sub
         If depth < path.Length - 1 Then
-            Dim inner As Object = field.GetValue(boxed)
+            Dim inner As ValueType = field.GetValue(boxed)
             Call SetField(inner, path, depth + 1, value)
             field.SetValue(boxed, inner)
         ElseIf field.FieldType Is GetType(String) Then
