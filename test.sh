@@ -7,8 +7,10 @@ dotnet build tests/SeaToolsforWindows.Tests -nologo -v q -clp:ErrorsOnly
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 out=tests/SeaToolsforWindows.Tests/bin/Debug
 status=0
-(cd "$out" && xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" SeaToolsforWindows.Tests.dll -noshadow -parallel none) | tee /tmp/xunit-summary.txt || status=$?
-line=$(grep -E "Total: [0-9]+" /tmp/xunit-summary.txt | tail -1)
+summary=$(mktemp)
+(cd "$out" && xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" SeaToolsforWindows.Tests.dll -noshadow -parallel none) | tee "$summary" || status=$?
+line=$(grep -aE "Total: [0-9]+" "$summary" | tail -1)
+rm -f "$summary"
 total=$(sed -E 's/.*Total: ([0-9]+).*/\1/' <<<"$line")
 failed=$(sed -E 's/.*Failed: ([0-9]+).*/\1/' <<<"$line")
 errors=$(sed -E 's/.*Errors: ([0-9]+).*/\1/' <<<"$line")
