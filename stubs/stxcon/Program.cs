@@ -1,0 +1,339 @@
+// Stand-in for the test engine stxcon.exe and the drives it reaches (a device host this machine
+// lacks): not a rebuild, only what the program's own code needs to run. It reads its drives from
+// drives.txt beside it (or the file the environment variable STXCON_DRIVES names), gathers script
+// statements until a line <EOF>, then runs them in order and prints its answers one item a line, as
+// the engine protocol of the project's design notes says. STXCON_STEP_MS is the time between two
+// progress lines (default 200 ms). It ends on quit(0); or when its standard input closes.
+using System;
+using System.Collections.Concurrent;
+using System.Collections.Generic;
+using System.IO;
+using System.Linq;
+using System.Text;
+using System.Text.RegularExpressions;
+using System.Threading;
+
+static class Stxcon {
+    // One drive of the drive file: its fields in file order.
+    class Drive {
+        public readonly List<KeyValuePair<string, string>> Fields = new List<KeyValuePair<string, string>>();
+        public string this[string key] {
+            get {
+                foreach (var field in Fields)
+                    if (string.Equals(field.Key, key, StringComparison.OrdinalIgnoreCase)) return field.Value;
+                return "";
+            }
+        }
+        public bool Flag(string key) { return string.Equals(this[key], "True", StringComparison.OrdinalIgnoreCase); }
+    }
+
+    // Test functions: progress steps, what the drive must have ("key" True, "!key" not True,
+    // "key=value") and the sub-tests reported as STATUS lines.
+    static Tuple<int, string, string> T(int steps, string needs, string phases = "") {
+        return Tuple.Create(steps, needs, phases);
+    }
+    static readonly Dictionary<string, Tuple<int, string, string>> tests = new Dictionary<string, Tuple<int, string, string>> {
+        { "ATASmartTrip", T(5, "") },
+        { "DST", T(10, "") },
+        { "ShortGeneric", T(12, "", "Outer Scan,Inner Scan,Random Read") },
+        { "LongGeneric", T(50, "", "Full Scan") },
+        { "ScanEntireDevice", T(50, "", "Full Scan") },
+        { "DSTandClean", T(20, "", "Short DST,Clean") },
+        { "IntelligentScan", T(20, "") },
+        { "USBVerify", T(30, "") },
+        { "ZeroDrive", T(40, "!BootDrive") },
+        { "EraseBootSectors", T(5, "!BootDrive") },
+        { "PsidDriveErase", T(10, "sedSupported") },
+        { "Sanitize_Erase", T(20, "blockEraseSupported !sanitizeFrozen") },
+        { "ISE", T(10, "cryptoScrambleSupported !sanitizeFrozen") },
+        { "SanitizeOverwrite", T(10, "overwriteSupported !sanitizeFrozen") },
+        { "Clear_Nand", T(5, "isHybrid") },
+        { "DisableSid", T(5, "sedSupported TCGOpal") },
+        { "SetActivationIEEE1667Port", T(5, "IEEE1667Supported") },
+        { "SCTWriteSame", T(30, "ATAdeviceInfo.SCTWriteSameSupported") },
+        { "WriteSame", T(30, "interface=spti") },
+        { "ATASecurityErase", T(20, "ATAdeviceInfo.SecuritySupported !ATAdeviceInfo.SecurityFrozen !BootDrive") },
+        { "SCSIFormat", T(30, "interface=spti !BootDrive") },
+        { "SegmentedDownload", T(10, "interface=spti") },
+        { "ATASegmentedDownload", T(10, "ATAdeviceInfo.downloadMicrocode") },
+        { "PatchFirmware", T(10, "") },
+    };
+
+    static readonly List<Drive> drives = new List<Drive>();
+    static readonly BlockingCollection<string> input = new BlockingCollection<string>();
+    static volatile bool inputClosed;
+    static int stepMs = 200;
+    static string iface;                // chosen by "use apti|spti|upti;"
+    static int selected = -1;           // chosen by "d=<n>;"
+    static byte[] upw = new byte[32];   // password as scan codes, "upw[i] = 0x..;"
+
+    static int Main() {
+        if (!int.TryParse(Environment.GetEnvironmentVariable("STXCON_STEP_MS"), out stepMs) || stepMs < 0) stepMs = 200;
+        string file = Environment.GetEnvironmentVariable("STXCON_DRIVES");
+        if (string.IsNullOrEmpty(file)) file = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "drives.txt");
+        if (File.Exists(file)) LoadDrives(file); else Console.Error.WriteLine("stxcon: no drive file " + file);
+
+        var reader = new Thread(() => {
+            string line;
+            while ((line = Console.In.ReadLine()) != null) input.Add(line);
+            inputClosed = true;
+            input.CompleteAdding();
+        });
+        reader.IsBackground = true;
+        reader.Start();
+
+        var script = new StringBuilder();
+        foreach (string line in input.GetConsumingEnumerable()) {
+            if (line.Trim() != "<EOF>") { script.AppendLine(line); continue; }
+            foreach (string statement in Statements(script.ToString())) Execute(statement);
+            script.Clear();
+        }
+        return 0;
+    }
+
+    static void LoadDrives(string file) {
+        foreach (string line in File.ReadAllLines(file)) {
+            if (line.Trim().Length == 0 || line.TrimStart().StartsWith("#")) continue;
+            var drive = new Drive();
+            foreach (string item in line.Split('|')) {
+                int eq = item.IndexOf('=');
+                if (eq > 0) drive.Fields.Add(new KeyValuePair<string, string>(item.Substring(0, eq).Trim(), item.Substring(eq + 1).Trim()));
+            }
+            drives.Add(drive);
+        }
+    }
+
+    static void Print(string line) {
+        Console.Out.WriteLine(line);
+        Console.Out.Flush();
+    }
+
+    // Statements end with ';' outside double quotes; "\\" and "\"" are escapes inside quotes.
+    static IEnumerable<string> Statements(string script) {
+        var text = new StringBuilder();
+        bool quoted = false;
+        for (int i = 0; i < script.Length; i++) {
+            char c = script[i];
+            if (quoted && c == '\\' && i + 1 < script.Length) { text.Append(c).Append(script[++i]); continue; }
+            if (c == '"') quoted = !quoted;
+            if (c == ';' && !quoted) {
+                if (text.ToString().Trim().Length > 0) yield return text.ToString().Trim();
+                text.Clear();
+            } else text.Append(c);
+        }
+        if (text.ToString().Trim().Length > 0) yield return text.ToString().Trim();
+    }
+
+    // Arguments split at commas outside quotes; quoted ones lose their quotes and escapes.
+    static string[] Args(string text) {
+        var args = new List<string>();
+        var arg = new StringBuilder();
+        bool quoted = false;
+        for (int i = 0; i < text.Length; i++) {
+            char c = text[i];
+            if (quoted && c == '\\' && i + 1 < text.Length) arg.Append(text[++i]);
+            else if (c == '"') quoted = !quoted;
+            else if (c == ',' && !quoted) { args.Add(arg.ToString().Trim()); arg.Clear(); }
+            else arg.Append(c);
+        }
+        if (args.Count > 0 || arg.ToString().Trim().Length > 0) args.Add(arg.ToString().Trim());
+        return args.ToArray();
+    }
+
+    static string Arg(string[] args, int index) { return index < args.Length ? args[index] : ""; }
+
+    static bool OnInterface(Drive d) {
+        return iface == null || string.Equals(d["interface"], iface, StringComparison.OrdinalIgnoreCase);
+    }
+
+    static Drive Selected() {
+        return drives.FirstOrDefault(d => OnInterface(d) && d["Device"] == selected.ToString());
+    }
+
+    static string NoDrive() { return "no drive " + selected + " on " + (iface ?? "any interface"); }
+
+    static string Fields(Drive d) {
+        return string.Join("|", d.Fields.Where(f => f.Key != "fail" && f.Key != "password").Select(f => f.Key + "=" + f.Value));
+    }
+
+    static void Execute(string statement) {
+        Match m;
+        if (statement.StartsWith("#clearall")) {
+            selected = -1;
+            Array.Clear(upw, 0, upw.Length);
+        } else if ((m = Regex.Match(statement, @"^use\s+(\w+)$")).Success) {
+            iface = m.Groups[1].Value.ToLowerInvariant();
+        } else if ((m = Regex.Match(statement, @"^d\s*=\s*(\d+)$")).Success) {
+            selected = int.Parse(m.Groups[1].Value);
+        } else if ((m = Regex.Match(statement, @"^upw\[(\d+)\]\s*=\s*0x([0-9A-Fa-f]{1,2})$")).Success) {
+            int index = int.Parse(m.Groups[1].Value);
+            if (index < upw.Length) upw[index] = Convert.ToByte(m.Groups[2].Value, 16);
+        } else if ((m = Regex.Match(statement, @"^(\w+)\s*\((.*)\)$", RegexOptions.Singleline)).Success) {
+            Call(m.Groups[1].Value, Args(m.Groups[2].Value));
+        }
+        // Anything else (declarations, assignments, loader text) is accepted silently.
+    }
+
+    static void Call(string name, string[] args) {
+        Drive drive = Selected();
+        switch (name) {
+            case "ListDevices":
+                foreach (Drive d in drives.Where(OnInterface)) Print("DEVICE|" + Fields(d));
+                Print("END");
+                break;
+            case "ident":
+                Print(drive == null ? "ERROR|" + NoDrive() : "IDENT|" + Fields(drive));
+                Print("END");
+                break;
+            case "quit":
+                int code;
+                int.TryParse(Arg(args, 0), out code);
+                Console.Out.Flush();
+                Environment.Exit(code);
+                break;
+            case "memset":
+                if (Arg(args, 0) == "upw") Array.Clear(upw, 0, upw.Length);
+                break;
+            case "TestPassword":
+            case "TestPasswordText":
+                TestPassword(drive, name == "TestPassword", Arg(args, 1));
+                break;
+            default:
+                if (tests.ContainsKey(name)) RunTest(drive, name, args);
+                break;
+        }
+    }
+
+    // Scan codes of the keys, as UtilityFunctions.IntializeScanCodes and TranslateKey give them:
+    // each row starts at a code and holds the unshifted and shifted character of each key.
+    static readonly Dictionary<char, byte> scanCodes = new Dictionary<char, byte>();
+    static Stxcon() {
+        var rows = new Dictionary<byte, string> {
+            { 0x02, "1!2@3#4$5%6^7&8*9(0)-_=+" }, { 0x10, "qQwWeErRtTyYuUiIoOpP[{]}" },
+            { 0x1E, "aAsSdDfFgGhHjJkKlL;:" }, { 0x28, "\"'" }, { 0x2B, "|\\" },
+            { 0x2C, "zZxXcCvVbBnNmM,<.>/?" }, { 0x39, "  " } };
+        foreach (var row in rows)
+            for (int i = 0; i < row.Value.Length; i++)
+                if (!scanCodes.ContainsKey(row.Value[i])) scanCodes[row.Value[i]] = (byte)(row.Key + i / 2);
+    }
+
+    // TestPassword(u,upw) / TestPasswordText(u,"pw") against the selected drive's password; with
+    // no drive selected, against the FDE drives with security enabled on the interface in use.
+    static void TestPassword(Drive drive, bool asScanCodes, string text) {
+        var candidates = drive != null ? new List<Drive> { drive }
+            : drives.Where(d => OnInterface(d) && d.Flag("fdeSupported") && d.Flag("ATAdeviceInfo.SecurityEnabled")).ToList();
+        bool verified = false;
+        foreach (Drive d in candidates) {
+            string password = d["password"];
+            if (d.Flag("ATAdeviceInfo.SecurityCountExpired")) Print("ERROR|Security Count Expired");
+            else if (password.Length == 0) continue;
+            else if (asScanCodes)
+                verified |= password.Select(c => scanCodes.ContainsKey(c) ? scanCodes[c] : (byte)0).SequenceEqual(upw.TakeWhile(b => b != 0));
+            else verified |= password == text;
+        }
+        Print(verified ? "PASSWORD|100" : "PASSWORD|Fail");
+    }
+
+    static bool Has(Drive d, string need) {
+        if (need.StartsWith("!")) return !d.Flag(need.Substring(1));
+        int eq = need.IndexOf('=');
+        if (eq > 0) return string.Equals(d[need.Substring(0, eq)], need.Substring(eq + 1), StringComparison.OrdinalIgnoreCase);
+        return d.Flag(need);
+    }
+
+    static bool IsTrue(string value) { return string.Equals(value, "true", StringComparison.OrdinalIgnoreCase); }
+
+    static string FirmwareFile(string path) {
+        if (!File.Exists(path) && Path.DirectorySeparatorChar == '/') path = path.Replace('\\', '/');
+        if (!File.Exists(path)) return "firmware file not found: " + path;
+        if (new FileInfo(path).Length == 0) return "firmware file is empty: " + path;
+        return null;
+    }
+
+    static void RunTest(Drive d, string name, string[] args) {
+        if (d == null) { Print("RESULT|Fail|" + NoDrive()); return; }
+        int steps = tests[name].Item1;
+        var phases = tests[name].Item3.Split(new[] { ',' }, StringSplitOptions.RemoveEmptyEntries).ToList();
+        string why = null;
+        foreach (string need in tests[name].Item2.Split(new[] { ' ' }, StringSplitOptions.RemoveEmptyEntries))
+            if (why == null && !Has(d, need)) why = "not possible on this drive (" + need + " is not met)";
+
+        bool overwrite = false;
+        switch (name) {
+            case "DST":
+                string kind = Arg(args, 0).ToLowerInvariant();
+                if (kind == "long") steps = 40;
+                else if (kind != "short") why = "unknown self-test \"" + kind + "\"";
+                phases.Add(kind + " self-test");
+                break;
+            case "PsidDriveErase":
+                if (Arg(args, 0) != d["Device"]) why = "device " + Arg(args, 0) + " is not the selected drive";
+                else if (d["PSID"].Length == 0 || Arg(args, 1).Trim() != d["PSID"]) why = "PSID does not match the drive";
+                overwrite = IsTrue(Arg(args, 2));
+                break;
+            case "Sanitize_Erase":
+            case "ISE":
+                overwrite = IsTrue(Arg(args, 0));
+                break;
+            case "ATASecurityErase":
+                if (IsTrue(Arg(args, 0)) && !d.Flag("ATAdeviceInfo.EnhancedSecurityErase")) why = "enhanced security erase is not supported";
+                else if (d.Flag("ATAdeviceInfo.SecurityLocked") && Arg(args, 2) != d["password"]) why = "security password refused";
+                overwrite = IsTrue(Arg(args, 3));
+                break;
+            case "SanitizeOverwrite":
+                int passes;
+                if (!int.TryParse(Arg(args, 1), out passes) || passes < 1 || passes > 16) { why = "invalid number of passes: " + Arg(args, 1); break; }
+                steps *= passes;
+                for (int pass = 1; pass <= passes; pass++)
+                    phases.Add("Overwrite pass " + pass + " of " + passes + (IsTrue(Arg(args, 0)) && pass % 2 == 0 ? " (inverted)" : ""));
+                break;
+            case "SetActivationIEEE1667Port":
+                if (!IsTrue(Arg(args, 0)) && Arg(args, 0).ToLowerInvariant() != "false") why = "argument must be true or false";
+                break;
+            case "SegmentedDownload":
+                why = why ?? FirmwareFile(Arg(args, 1));
+                break;
+            case "ATASegmentedDownload":
+                why = why ?? FirmwareFile(Arg(args, 0));
+                break;
+            case "PatchFirmware":
+                if (Arg(args, 0) != d["Serial"]) why = "serial " + Arg(args, 0) + " is not this drive's";
+                break;
+            case "USBVerify":
+                ulong from, to, maxLba;
+                ulong.TryParse(d["MaxLba"], out maxLba);
+                if (Arg(args, 0) != d["Device"]) why = "device " + Arg(args, 0) + " is not the selected drive";
+                else if (!ulong.TryParse(Arg(args, 2), out from) || !ulong.TryParse(Arg(args, 3), out to) || from > to || to > maxLba)
+                    why = "LBA range " + Arg(args, 2) + "-" + Arg(args, 3) + " is outside the drive (MaxLba " + maxLba + ")";
+                break;
+        }
+        if (why != null) { Print("RESULT|Fail|" + why); return; }
+        if (overwrite) {
+            if (phases.Count == 0) phases.Add(name);
+            phases.Add("Full overwrite");
+            steps *= 2;
+        }
+
+        bool marked = d["fail"].Split(',').Any(f => f.Trim() == name);
+        int failAt = marked ? steps * 3 / 5 : -1;
+        int phase = -1;
+        for (int step = 0; step <= steps; step++) {
+            if (inputClosed) { Print("RESULT|Aborted"); Environment.Exit(0); }
+            if (phases.Count > 0 && step < steps && step * phases.Count / steps != phase) {
+                phase = step * phases.Count / steps;
+                Print("STATUS|" + phases[phase]);
+            }
+            Print("PROGRESS|" + step * 100 / steps);
+            if (step == failAt) {
+                ulong maxLba;
+                ulong.TryParse(d["MaxLba"], out maxLba);
+                string error = "error at LBA " + (maxLba / 5 * 3);
+                Print("ERROR|" + name + ": " + error);
+                Print("RESULT|Fail|" + error);
+                return;
+            }
+            if (step < steps) Thread.Sleep(stepMs);
+        }
+        Print("RESULT|Pass");
+    }
+}
