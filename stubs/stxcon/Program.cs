@@ -177,7 +177,7 @@ static class Stxcon {
     static void Call(string name, string[] args) {
         Drive drive = Selected();
         switch (name) {
-            case "ListDevices":
+            case "ListDevices": // before any "use", the drives of every interface
                 foreach (Drive d in drives.Where(OnInterface)) Print("DEVICE|" + Fields(d));
                 Print("END");
                 break;
@@ -255,8 +255,13 @@ static class Stxcon {
         int steps = tests[name].Item1;
         var phases = tests[name].Item3.Split(new[] { ',' }, StringSplitOptions.RemoveEmptyEntries).ToList();
         string why = null;
-        foreach (string need in tests[name].Item2.Split(new[] { ' ' }, StringSplitOptions.RemoveEmptyEntries))
-            if (why == null && !Has(d, need)) why = "not possible on this drive (" + need + " is not met)";
+        foreach (string need in tests[name].Item2.Split(new[] { ' ' }, StringSplitOptions.RemoveEmptyEntries)) {
+            if (Has(d, need)) continue;
+            int eq = need.IndexOf('=');
+            Print("RESULT|Fail|not possible on this drive: " + (need.StartsWith("!") ? need.Substring(1) + " is set"
+                : eq > 0 ? need.Substring(0, eq) + " is not " + need.Substring(eq + 1) : need + " is not set"));
+            return;
+        }
 
         bool overwrite = false;
         switch (name) {
@@ -264,7 +269,7 @@ static class Stxcon {
                 string kind = Arg(args, 0).ToLowerInvariant();
                 if (kind == "long") steps = 40;
                 else if (kind != "short") why = "unknown self-test \"" + kind + "\"";
-                phases.Add(kind + " self-test");
+                phases.Add(kind == "long" ? "Long self-test" : "Short self-test");
                 break;
             case "PsidDriveErase":
                 if (Arg(args, 0) != d["Device"]) why = "device " + Arg(args, 0) + " is not the selected drive";
@@ -291,10 +296,10 @@ static class Stxcon {
                 if (!IsTrue(Arg(args, 0)) && Arg(args, 0).ToLowerInvariant() != "false") why = "argument must be true or false";
                 break;
             case "SegmentedDownload":
-                why = why ?? FirmwareFile(Arg(args, 1));
+                why = FirmwareFile(Arg(args, 1));
                 break;
             case "ATASegmentedDownload":
-                why = why ?? FirmwareFile(Arg(args, 0));
+                why = FirmwareFile(Arg(args, 0));
                 break;
             case "PatchFirmware":
                 if (Arg(args, 0) != d["Serial"]) why = "serial " + Arg(args, 0) + " is not this drive's";
