@@ -77,6 +77,10 @@ Partial Public Class frmCALDEVIAMain
 
     End Sub
 
+    Private Sub DriveInformationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DriveInformationToolStripMenuItem.Click
+        Process_Generic_Test_No_Warning("Inquiry")
+    End Sub
+
     Private Sub TestInquiry(ByRef mydevice As deviceStruct)
 
         ' Option Compare Text makes these comparisons case-insensitive. ATA, PATA, SATA and USB
