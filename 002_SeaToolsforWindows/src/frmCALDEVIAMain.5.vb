@@ -463,6 +463,80 @@ Partial Public Class frmCALDEVIAMain
         LocalizeTool("th-TH", False)
     End Sub
 
+    Private Sub EnglishToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnglishToolStripMenuItem.Click
+        LocalizeTool("en-US", False)
+    End Sub
+
+    Private Sub SpanishToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SpanishToolStripMenuItem.Click
+        LocalizeTool("es-ES", False)
+    End Sub
+
+    Private Sub FrenchToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FrenchToolStripMenuItem.Click
+        LocalizeTool("fr-FR", False)
+    End Sub
+
+    Private Sub GermanToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GermanToolStripMenuItem.Click
+        LocalizeTool("de-DE", False)
+    End Sub
+
+    Private Sub ItalianToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ItalianToolStripMenuItem.Click
+        LocalizeTool("it-IT", False)
+    End Sub
+
+    Private Sub PortugeueseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PortugeueseToolStripMenuItem.Click
+        LocalizeTool("pt-BR", False)
+    End Sub
+
+    Private Sub JapaneseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JapaneseToolStripMenuItem.Click
+        LocalizeTool("ja-JP", False)
+    End Sub
+
+    Private Sub ChineseTraditionalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChineseTraditionalToolStripMenuItem.Click
+        LocalizeTool("zh-TW", False)
+    End Sub
+
+    Private Sub ChineseSimplifiedToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChineseSimplifiedToolStripMenuItem.Click
+        LocalizeTool("zh-CN", False)
+    End Sub
+
+    Private Sub KoreanToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KoreanToolStripMenuItem.Click
+        LocalizeTool("ko-KR", False)
+    End Sub
+
+    Private Sub SeaToolsHelpToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SeaToolsHelpToolStripMenuItem.Click
+        frmHelp.Show()
+    End Sub
+
+    Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
+        frmAbout.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' The same check as the About box's button.
+    ''' </summary>
+    Private Sub CheckForUpdatesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckForUpdatesToolStripMenuItem.Click
+        If IsUpdateOfST4WAvailableFromWeb() Then
+            frmUpdateAvailable.ShowDialog()
+        Else
+            frmNoUpdateAvailable.ShowDialog()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Opens the log that LogToFile writes for the first ticked drive.
+    ''' </summary>
+    Private Sub ViewLogFileMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewLogFileMenuItem.Click
+        Dim ticked As ArrayList = GetSelectedDevicesNoModify()
+        If ticked.Count = 0 Then
+            DisplayDriveNotSelectedWarning()
+            Exit Sub
+        End If
+        Dim device As deviceStruct = myDevices(CInt(ticked(0)))
+        Dim logName As String = If(device.CALDEVIAInterface = "upti", device.USBdeviceInfo.UnitSerial, device.Serial) & ".log"
+        Dim logPath As String = System.IO.Path.Combine(mainDirectory, logName)
+        Process.Start("notepad.exe", """" & logPath & """")
+    End Sub
+
     ''' <summary>
     ''' Fully format and full disc erase all drives seen
     ''' Data destructive, warning will still show

@@ -82,6 +82,10 @@ Partial Public Class frmCALDEVIAMain
         Process_Generic_Test_With_Warning("Format")
     End Sub
 
+    Private Sub DownloadFirmwareToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles DownloadFirmwareToolStripMenuItem.Click
+        Process_Generic_Test_With_Warning("FirmwareDownload")
+    End Sub
+
     ''' <summary>
     ''' Items with a drop-down are also reset to black when the drop-down closes. This way the text
     ''' returns to black however the drop-down is closed, not only when the pointer leaves the item.
