@@ -662,7 +662,7 @@ Module UtilityFunctions
 
         For keys = 0 To 44
             If key = KeyScanCodes(keys).KeysByte1 Or key = KeyScanCodes(keys).KeysByte0 Then
-                Return Hex(KeyScanCodes(keys).ScanCode)
+                Return Hex(KeyScanCodes(keys).ScanCode).PadLeft(2, "0"c)
             End If
         Next keys
         Return 0

@@ -186,9 +186,9 @@ Public Class frmPasswordBackup
                     If saveDialogPassword.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
                         ' Write the text to a file. 
                         Dim filePath As String = saveDialogPassword.FileName
-                        Dim directoryName As String = filePath.Substring(0, filePath.LastIndexOf("\"))   'location where file will be stored
+                        Dim directoryName As String = filePath.Substring(0, filePath.LastIndexOf(IO.Path.DirectorySeparatorChar))   'location where file will be stored
                         selectedDrive = selectedDrive & ".tmp"
-                        filePath = filePath.Substring(filePath.LastIndexOf("\") + 1)    'file name
+                        filePath = filePath.Substring(filePath.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)    'file name
                         My.Computer.FileSystem.WriteAllText(directoryName & "\" & selectedDrive, (tbPassword.Text.ToString & vbCrLf), False)
 
                         UtilityFunctions.EncryptData(tbPassword.Text, filePath, bKey, bIV)
@@ -263,8 +263,8 @@ Public Class frmPasswordBackup
                 If openDialogPassword.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
                     lblPasswordMatch.Visible = False
                     filePath = openDialogPassword.FileName
-                    Dim directoryName As String = filePath.Substring(0, filePath.LastIndexOf("\") + 1)   'location where file is stored
-                    filePath = filePath.Substring(filePath.LastIndexOf("\") + 1)    'file name
+                    Dim directoryName As String = filePath.Substring(0, filePath.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)   'location where file is stored
+                    filePath = filePath.Substring(filePath.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)    'file name
 
                     If directoryName <> vbNullString And filePath <> vbNullString Then
                         tbPassword.Text = vbNullString
@@ -338,8 +338,8 @@ Public Class frmPasswordBackup
         If saveDialogPassword.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
             ' Write the text to a file. 
             Dim filePath As String = saveDialogPassword.FileName
-            Dim directoryName As String = filePath.Substring(0, filePath.LastIndexOf("\"))   'location where file will be stored
-            filePath = filePath.Substring(filePath.LastIndexOf("\") + 1)    'file name
+            Dim directoryName As String = filePath.Substring(0, filePath.LastIndexOf(IO.Path.DirectorySeparatorChar))   'location where file will be stored
+            filePath = filePath.Substring(filePath.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)    'file name
             UtilityFunctions.EncryptData(tbPassword.Text, filePath, bKey, bIV)
 
             tbPassword.Text = vbNullString
