@@ -191,7 +191,8 @@ Public Class frmPasswordBackup
                         filePath = filePath.Substring(filePath.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)    'file name
                         My.Computer.FileSystem.WriteAllText(directoryName & "\" & selectedDrive, (tbPassword.Text.ToString & vbCrLf), False)
 
-                        UtilityFunctions.EncryptData(tbPassword.Text, filePath, bKey, bIV)
+                        ' The file goes into the chosen folder by its full path: only Windows' dialog makes that folder current.
+                        UtilityFunctions.EncryptData(tbPassword.Text, directoryName & "\" & filePath, bKey, bIV)
 
                         ' Delete the temporary file.
                         tbPassword.Text = vbNullString
@@ -269,7 +270,7 @@ Public Class frmPasswordBackup
                     If directoryName <> vbNullString And filePath <> vbNullString Then
                         tbPassword.Text = vbNullString
                         'set filestream process to open and read the file
-                        Dim oFileStream As New FileStream(filePath, FileMode.Open, FileAccess.Read)
+                        Dim oFileStream As New FileStream(directoryName & filePath, FileMode.Open, FileAccess.Read)
                         Dim oDES As New DESCryptoServiceProvider
 
                         ' Set up stream decode
@@ -340,7 +341,7 @@ Public Class frmPasswordBackup
             Dim filePath As String = saveDialogPassword.FileName
             Dim directoryName As String = filePath.Substring(0, filePath.LastIndexOf(IO.Path.DirectorySeparatorChar))   'location where file will be stored
             filePath = filePath.Substring(filePath.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)    'file name
-            UtilityFunctions.EncryptData(tbPassword.Text, filePath, bKey, bIV)
+            UtilityFunctions.EncryptData(tbPassword.Text, directoryName & "\" & filePath, bKey, bIV)
 
             tbPassword.Text = vbNullString
             tbrtpassword.Text = vbNullString

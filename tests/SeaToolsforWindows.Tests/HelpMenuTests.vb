@@ -1,0 +1,251 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Windows.Forms
+
+' The Help button's items and the start-up warning, driven like a user: the program starts behind
+' its licence (accepted) with drives from the engine stand-in, dialogs are answered from a timer.
+Public Class HelpMenuTests
+
+    Private Const FdeDrive As String = "interface=apti|Device=0|Model=ST500LM100|Serial=W0Q4FD3E|FWRev=0001|fdeSupported=True|ATAdeviceInfo.SecurityEnabled=True|password=secret"
+    Private Const UnsafeDrive As String = "interface=apti|Device=1|Model=ST1000DM100|Serial=Z1D6M5KX|FWRev=MS04|ATAdeviceInfo.fullFWVersion=MS04"
+
+    <Fact>
+    Public Sub CheckForUpdatesShowsANewerVersionNamedOnTheVendorsPage()
+        Dim ver As Version = GetType(frmAbout).Assembly.GetName().Version
+        Dim shown As String = CheckWithPage((ver.Major + 1) & ".0.0.0", Sub(main) main.CheckForUpdatesToolStripMenuItem.PerformClick())
+        Assert.Equal("frmUpdateAvailable", shown)
+    End Sub
+
+    <Fact>
+    Public Sub AboutsButtonFindsNoUpdateWhenThePageNamesThisVersion()
+        Dim shown As String = CheckWithPage(GetType(frmAbout).Assembly.GetName().Version.ToString(), Sub(main)
+                Using about As Timer = Answer(Of frmAbout)(Sub(f) f.CheckForUpdateButton.PerformClick())
+                    main.AboutToolStripMenuItem.PerformClick()
+                End Using
+            End Sub)
+        Assert.Equal("frmNoUpdateAvailable", shown)
+    End Sub
+
+    <Fact>
+    Public Sub AboutsLicenceButtonShowsTheLicenceWithOkOnly()
+        Dim main As New frmCALDEVIAMain
+        Dim eula As frmEULA = Nothing
+        Using about As Timer = Answer(Of frmAbout)(Sub(f)
+                                                         f.LicenseButton.PerformClick()
+                                                         eula = Application.OpenForms.OfType(Of frmEULA).FirstOrDefault()
+                                                         f.OkButton.PerformClick()
+                                                     End Sub)
+            main.AboutToolStripMenuItem.PerformClick()
+        End Using
+        Assert.True(eula.OK_Button.Visible)
+        Assert.False(eula.Accept_Button.Visible Or eula.Decline_Button.Visible)
+        eula.Close()
+        main.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub ViewLogFileWarnsWithoutATickedDriveAndOpensTheTickedDrivesLog()
+        Dim log As String = Path.GetTempFileName()
+        Environment.SetEnvironmentVariable("WINDOWS_TOOLS_LOG", log)
+        Environment.SetEnvironmentVariable("PATH", Path.GetFullPath("../../../../stubs/tools") & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Dim main As frmCALDEVIAMain = StartMain(FdeDrive)
+        Dim warned As Boolean = False
+        Using box As Timer = Answer(Of Form)(Sub(f)
+                                                 warned = f.GetType().Name = "MessageBoxForm"
+                                                 f.Close()
+                                             End Sub)
+            main.ViewLogFileMenuItem.PerformClick()
+        End Using
+        Assert.True(warned)
+        Assert.Equal("", File.ReadAllText(log))
+
+        main.tlpDevices.Controls.OfType(Of CheckBox).Single().Checked = True
+        main.ViewLogFileMenuItem.PerformClick()
+        For i As Integer = 1 To 50
+            If File.ReadAllText(log) <> "" Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.EndsWith("notepad.exe " & Path.Combine(mainDirectory, "W0Q4FD3E.log") & vbLf, File.ReadAllText(log))
+        main.Close()
+        File.Delete(log)
+    End Sub
+
+    <Fact>
+    Public Sub LanguageItemReloadsTheWindowInItsCultureAndListsTheDrivesAgain()
+        Dim main As frmCALDEVIAMain = StartMain(FdeDrive)
+        Dim oldMenu As ToolStripMenuItem = main.GermanToolStripMenuItem
+        Using accept As Timer = Answer(Of frmEULA)(Sub(eula) eula.Accept_Button.PerformClick())
+            main.GermanToolStripMenuItem.PerformClick()
+        End Using
+        Assert.Equal("de-DE", Threading.Thread.CurrentThread.CurrentUICulture.Name)
+        Assert.Equal("de-DE", ci.Name)
+        Assert.NotSame(oldMenu, main.GermanToolStripMenuItem)
+        Assert.Equal({"W0Q4FD3E"}, main.tlpDevices.Controls.OfType(Of CheckBox).Select(Function(cb) cb.Text))
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub BackupWithTheRightPasswordWritesAFileThatRestoreReadsBack()
+        Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+        Dim main As frmCALDEVIAMain = StartMain(FdeDrive)
+        pwAttemptCounter = 0
+        main.tsmiPWBackup.PerformClick()
+        Dim form As frmPasswordBackup = Global.SeaToolsforWindows.My.MyProject.Forms.frmPasswordBackup
+        FillIn(form, "secret")
+        form.saveDialogPassword.InitialDirectory = folder
+        Using save As Timer = Answer(Of Form)(AddressOf AcceptFileDialog)
+            form.btnButton.PerformClick()
+        End Using
+        Assert.Equal({Path.Combine(folder, "W0Q4FD3E.pwb")}, Directory.GetFiles(folder))
+
+        main.tsmiPWRestore.PerformClick()
+        form = Global.SeaToolsforWindows.My.MyProject.Forms.frmPasswordBackup
+        FillIn(form, "")
+        form.openDialogPassword.FileName = Path.Combine(folder, "W0Q4FD3E.pwb")
+        Using open As Timer = Answer(Of Form)(AddressOf AcceptFileDialog)
+            form.btnButton.PerformClick()
+        End Using
+        Assert.Equal("secret", form.tbPassword.Text)
+        form.Close()
+        myLinks.FreeLink(myDevices(1).LinkNumber)
+        main.Close()
+        Directory.Delete(folder, True)
+    End Sub
+
+    <Fact>
+    Public Sub BackupRefusesAWrongPasswordAndCountsTheAttempts()
+        Dim main As frmCALDEVIAMain = StartMain(FdeDrive)
+        pwAttemptCounter = 0
+        main.tsmiPWBackup.PerformClick()
+        Dim form As frmPasswordBackup = Global.SeaToolsforWindows.My.MyProject.Forms.frmPasswordBackup
+        FillIn(form, "wrong")
+        form.btnButton.PerformClick()
+        ' the scan codes and then the typed text were both tried and refused
+        Assert.EndsWith("Attempt 2/4", form.lblPasswordMatch.Text)
+        Assert.True(form.btnSave.Visible)
+        form.btnButton.PerformClick()
+        Assert.StartsWith("Attempt counter has been exceeded", form.lblPasswordMatch.Text)
+        Assert.False(main.tsmfdeutilities.Visible)
+        form.Close()
+        myLinks.FreeLink(myDevices(1).LinkNumber)
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub StartUpWarningListsTheUnsafeDrivesSerial()
+        Dim main As frmCALDEVIAMain = StartMain(FdeDrive, UnsafeDrive)
+        For i As Integer = 1 To 100
+            If Application.OpenForms.OfType(Of frmDriveWarning).Any() Then Exit For
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Next
+        Dim warning As frmDriveWarning = Application.OpenForms.OfType(Of frmDriveWarning).Single()
+        Assert.Equal("Z1D6M5KX ", warning.tbSerialNumbers.Text)
+        warning.Close()
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub FirmwareUpdateOpensTheVendorsPageWithTheRot18Code()
+        Dim main As frmCALDEVIAMain = StartMain(FdeDrive)
+        ' Process.Start runs an executable of the link's exact name, relative to the current folder.
+        Dim digits As String = Year(Now).ToString().Select(Function(c) "5678901234"(Val(c))).Aggregate("", Function(s, c) s & c)
+        Dim page As String = Path.GetFullPath("https:/apps1.vendor.example/downloads/request.html?userPreferredLocaleCookie=en_US_&fryqrp=FG9JJ5D9SQ8R" & digits)
+        Directory.CreateDirectory(Path.GetDirectoryName(page))
+        File.WriteAllText(page, "#!/bin/sh" & vbLf & "echo opened > """ & page & ".opened""" & vbLf)
+        Dim chmod As Diagnostics.Process = Diagnostics.Process.Start("chmod", "+x """ & page & """")
+        chmod.WaitForExit()
+        main.tlpDevices.Controls.OfType(Of CheckBox).Single().Checked = True
+        main.FirmwareUpdateToolStripMenuItem.PerformClick()
+        For i As Integer = 1 To 50
+            If File.Exists(page & ".opened") Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Dim opened As Boolean = File.Exists(page & ".opened")
+        Directory.Delete(Path.GetFullPath("https:"), True)
+        main.Close()
+        Assert.True(opened)
+    End Sub
+
+    Private Shared Function StartMain(ParamArray drives() As String) As frmCALDEVIAMain
+        Dim file As String = Path.GetTempFileName()
+        IO.File.WriteAllLines(file, drives)
+        Environment.SetEnvironmentVariable("STXCON_DRIVES", file)
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Dim main As New frmCALDEVIAMain
+        Using accept As Timer = Answer(Of frmEULA)(Sub(eula) eula.Accept_Button.PerformClick())
+            main.Show()
+        End Using
+        IO.File.Delete(file)
+        Return main
+    End Function
+
+    ' Runs the check with the web answered by a proxy on this machine that serves a page naming the
+    ' given version; gives the name of the dialog that the check then showed.
+    Private Shared Function CheckWithPage(ByVal version As String, ByVal check As Action(Of frmCALDEVIAMain)) As String
+        Dim proxy As New TcpListener(IPAddress.Loopback, 0)
+        proxy.Start()
+        Dim serve As New Threading.Thread(Sub()
+                                               Using client As TcpClient = proxy.AcceptTcpClient(), stream As NetworkStream = client.GetStream()
+                                                   Dim reader As New StreamReader(stream)
+                                                   While reader.ReadLine() <> ""
+                                                   End While
+                                                   Dim body As String = "<p><strong>File Version:</strong> " & version & "<br /></p>"
+                                                   Dim reply As Byte() = Text.Encoding.ASCII.GetBytes("HTTP/1.0 200 OK" & vbCrLf & "Content-Length: " & body.Length & vbCrLf & vbCrLf & body)
+                                                   stream.Write(reply, 0, reply.Length)
+                                               End Using
+                                           End Sub)
+        serve.Start()
+        Dim before As IWebProxy = WebRequest.DefaultWebProxy
+        WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & CType(proxy.LocalEndpoint, IPEndPoint).Port)
+        Dim shown As String = Nothing
+        Dim main As New frmCALDEVIAMain
+        Try
+            Using dialogs As Timer = Answer(Of Form)(Sub(f)
+                                                        If TypeOf f Is frmUpdateAvailable Or TypeOf f Is frmNoUpdateAvailable Then
+                                                            shown = f.Name
+                                                            f.Close()
+                                                        End If
+                                                    End Sub)
+                check(main)
+            End Using
+        Finally
+            WebRequest.DefaultWebProxy = before
+            proxy.Stop()
+            main.Dispose()
+        End Try
+        Return shown
+    End Function
+
+    ' A timer that hands each open form of type T to the action: the test's answer to a dialog.
+    Private Shared Function Answer(Of T As Form)(ByVal action As Action(Of T)) As Timer
+        Dim tick As New Timer With {.Interval = 50}
+        AddHandler tick.Tick, Sub() Array.ForEach(Application.OpenForms.OfType(Of T).ToArray(), action)
+        tick.Start()
+        Return tick
+    End Function
+
+    ' Presses Save or Open on the file dialog, keeping the name it shows.
+    Private Shared Sub AcceptFileDialog(ByVal dialog As Form)
+        Dim pending As New Stack(Of Control)(dialog.Controls.Cast(Of Control))
+        While pending.Count > 0
+            Dim ctl As Control = pending.Pop()
+            If TypeOf ctl Is Button AndAlso (ctl.Text = "Save" Or ctl.Text = "Open") Then
+                CType(ctl, Button).PerformClick()
+                Exit Sub
+            End If
+            For Each child As Control In ctl.Controls
+                pending.Push(child)
+            Next
+        End While
+    End Sub
+
+    Private Shared Sub FillIn(ByVal form As frmPasswordBackup, ByVal password As String)
+        form.tbYear.Text = "1980"
+        form.tbFirstName.Text = "Ada"
+        form.tbZip.Text = "12345"
+        form.tbPassword.Text = password
+        form.tbrtpassword.Text = password
+    End Sub
+
+End Class
