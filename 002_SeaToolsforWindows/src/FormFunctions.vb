@@ -34,4 +34,26 @@ Module FormFunctions
         End If
     End Sub
 
+    ''' <summary>
+    ''' Gives every String field of a drive record (nested structures included) that is still Nothing
+    ''' the empty string, since the program calls methods on them.
+    ''' </summary>
+    Sub EmptyNothingStrings(ByRef device As deviceStruct)
+        Dim boxed As Object = device
+        Call EmptyStrings(boxed)
+        device = CType(boxed, deviceStruct)
+    End Sub
+
+    Private Sub EmptyStrings(ByVal boxed As Object)
+        For Each field As FieldInfo In boxed.GetType().GetFields(BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance)
+            If field.FieldType Is GetType(String) AndAlso field.GetValue(boxed) Is Nothing Then
+                field.SetValue(boxed, "")
+            ElseIf field.FieldType.IsValueType AndAlso field.FieldType.Namespace = boxed.GetType().Namespace Then
+                Dim inner As Object = field.GetValue(boxed)
+                Call EmptyStrings(inner)
+                field.SetValue(boxed, inner)
+            End If
+        Next
+    End Sub
+
 End Module

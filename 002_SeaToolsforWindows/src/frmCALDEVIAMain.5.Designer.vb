@@ -172,6 +172,7 @@ Partial Class frmCALDEVIAMain
             Me.tlpDevices.SetColumn(status, 4)
             Me.tlpDevices.SetRow(status, tlpDevices.RowCount)
         End With
+        targetdevice.deviceStatus = status
         'add meter
         With meter
 
@@ -184,6 +185,7 @@ Partial Class frmCALDEVIAMain
             Me.tlpDevices.SetColumn(meter, 5)
             Me.tlpDevices.SetRow(meter, tlpDevices.RowCount)
         End With
+        targetdevice.deviceProgress = meter
 
     End Sub
 
@@ -467,7 +469,7 @@ Partial Class frmCALDEVIAMain
             End If
         End If
     End Sub
-    Private Sub tsBtnRescan_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsBtnRescan_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsBtnRescan.Click
         tsBtnRescan.Enabled = False
         frmRescan.Opacity = 0
         frmRescan.Label1.Text = My.Resources.RunTimeStrings.SCAN_GENERAL
