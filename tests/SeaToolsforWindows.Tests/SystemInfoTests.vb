@@ -1,0 +1,61 @@
+' System Info: boot drive properties, antivirus and the Microsoft tools, through the windows and menu
+' items of the program (WMI and the Windows tools answered by their stand-ins in stubs/).
+Public Class SystemInfoTests
+
+    <Fact>
+    Public Sub BootDriveWindowShowsTheRootVolumeAsDfDoes()
+        Dim df As String() = RunAndRead("df", "-B1 --output=size,used,fstype /").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)(1).Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
+        Dim window As New frmBootDriveProperties
+        window.Show()
+        Assert.Equal("/", window.lblDriveLetterValue.Text)
+        Assert.Equal(CLng(df(0)).ToString("#,###") & " bytes", window.lblCapacityValue.Text)
+        ' used space moves a little while other programs write
+        Assert.InRange(CLng(window.lblUsedSpaceBytes.Text.Replace(",", "").Replace(" bytes", "")), CLng(df(1)) - 100000000, CLng(df(1)) + 100000000)
+        Assert.Equal(df(2), window.lblFileSystemValue.Text)
+        Assert.Equal("Local Fixed Disk", window.lblTypeValue.Text)
+        window.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AntiVirusWindowShowsNoneHereThenTheProductsGiven()
+        Dim main As New frmCALDEVIAMain
+        os_version = Environment.OSVersion.Version.ToString()
+        avdetection = Nothing
+        Environment.SetEnvironmentVariable("WMI_ANTIVIRUS", Nothing)
+        main.AntiVirusToolStripMenuItem.PerformClick()
+        Assert.Equal("No antivirus software vendor detected", Global.SeaToolsforWindows.My.MyProject.Forms.frmAV.lblCompany.Text)
+        Global.SeaToolsforWindows.My.MyProject.Forms.frmAV.Close()
+
+        Environment.SetEnvironmentVariable("WMI_ANTIVIRUS", "companyName=Acme|displayName=Acme Shield|versionNumber=2.1|onAccessScanningEnabled=True|productUptoDate=False")
+        main.AntiVirusToolStripMenuItem.PerformClick()
+        Environment.SetEnvironmentVariable("WMI_ANTIVIRUS", Nothing)
+        Dim av = Global.SeaToolsforWindows.My.MyProject.Forms.frmAV
+        Assert.Equal({"Acme", "Acme Shield", "2.1", "True", "False"}, {av.lblAVCompany.Text, av.lblAVName.Text, av.lblAVVersion.Text, av.lblAVAcessScan.Text, av.lblAVUptoDate.Text})
+        av.Close()
+        main.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub DeviceManagerItemStartsTheTool()
+        Dim log As String = Path.GetTempFileName()
+        Environment.SetEnvironmentVariable("WINDOWS_TOOLS_LOG", log)
+        Environment.SetEnvironmentVariable("PATH", Path.GetFullPath("../../../../stubs/tools") & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Dim main As New frmCALDEVIAMain
+        main.DeviceMaToolStripMenuItem.PerformClick()
+        For i As Integer = 1 To 50
+            If File.ReadAllText(log).Contains("devmgmt.msc") Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.Contains("devmgmt.msc", File.ReadAllText(log))
+        main.Dispose()
+        File.Delete(log)
+    End Sub
+
+    Private Function RunAndRead(ByVal program As String, ByVal arguments As String) As String
+        Dim run As New Diagnostics.ProcessStartInfo(program, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Using p As Diagnostics.Process = Diagnostics.Process.Start(run)
+            Return p.StandardOutput.ReadToEnd()
+        End Using
+    End Function
+
+End Class
