@@ -77,6 +77,7 @@ Namespace WindowsHost
                 For Each field In product.Split("|"c)
                     Dim kv = field.Split(New Char() {"="c}, 2)
                     Dim p = GetType(AntiVirusProduct).GetProperty(kv(0).Trim(), BindingFlags.IgnoreCase Or BindingFlags.Public Or BindingFlags.Instance)
+                    If p Is Nothing OrElse kv.Length < 2 Then Throw New ArgumentException("WMI_ANTIVIRUS: not a key=value of AntiVirusProduct: " & field)
                     p.SetValue(av, Convert.ChangeType(kv(1).Trim(), p.PropertyType))
                 Next
                 products.Add(av)
