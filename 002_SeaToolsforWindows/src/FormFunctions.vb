@@ -39,17 +39,17 @@ Module FormFunctions
     ''' the empty string, since the program calls methods on them.
     ''' </summary>
     Sub EmptyNothingStrings(ByRef device As deviceStruct)
-        Dim boxed As Object = device
+        Dim boxed As ValueType = device
         Call EmptyStrings(boxed)
         device = CType(boxed, deviceStruct)
     End Sub
 
-    Private Sub EmptyStrings(ByVal boxed As Object)
+    Private Sub EmptyStrings(ByVal boxed As ValueType)
         For Each field As FieldInfo In boxed.GetType().GetFields(BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance)
             If field.FieldType Is GetType(String) AndAlso field.GetValue(boxed) Is Nothing Then
                 field.SetValue(boxed, "")
             ElseIf field.FieldType.IsValueType AndAlso field.FieldType.Namespace = boxed.GetType().Namespace Then
-                Dim inner As Object = field.GetValue(boxed)
+                Dim inner As ValueType = field.GetValue(boxed)
                 Call EmptyStrings(inner)
                 field.SetValue(boxed, inner)
             End If
