@@ -54,6 +54,8 @@ Partial Public Class frmCALDEVIAMain
 
         Call DisplayDeviceHeader()
         Call DisplayDevices()
+        ' LocalizeTool turns Rescan off for the scan at the start; the scan is over.
+        tsBtnRescan.Enabled = True
     End Sub
 
     ''' <summary>

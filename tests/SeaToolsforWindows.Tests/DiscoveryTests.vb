@@ -28,6 +28,7 @@ Public Class DiscoveryTests
             Assert.Same(main.tlpDevices, myDevices(2).deviceProgress.Parent)
             Assert.Equal({"Z1D0AAAA", "NA8K1111"}, main.tlpDevices.Controls.OfType(Of CheckBox).Select(Function(cb) cb.Text))
             Assert.True(main.tsmfdeutilities.Available)
+            Assert.True(main.tsBtnRescan.Enabled)
 
             NO_USB = True
             main.tsBtnRescan.PerformClick()
