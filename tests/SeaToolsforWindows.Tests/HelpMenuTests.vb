@@ -5,9 +5,22 @@ Imports System.Windows.Forms
 ' The Help button's items and the start-up warning, driven like a user: the program starts behind
 ' its licence (accepted) with drives from the engine stand-in, dialogs are answered from a timer.
 Public Class HelpMenuTests
+    Implements IDisposable
+
+    Private ReadOnly drives As String = Path.GetTempFileName()
 
     Private Const FdeDrive As String = "interface=apti|Device=0|Model=ST500LM100|Serial=W0Q4FD3E|FWRev=0001|fdeSupported=True|ATAdeviceInfo.SecurityEnabled=True|password=secret"
     Private Const UnsafeDrive As String = "interface=apti|Device=1|Model=ST1000DM100|Serial=Z1D6M5KX|FWRev=MS04|ATAdeviceInfo.fullFWVersion=MS04"
+
+    <Fact>
+    Public Sub HelpItemOpensTheHelpWindow()
+        Using main As New frmCALDEVIAMain
+            main.SeaToolsHelpToolStripMenuItem.PerformClick()
+            Dim help As frmHelp = Application.OpenForms.OfType(Of frmHelp).Single()
+            Assert.Contains("Tick the drives", help.txtHelp.Text)
+            help.Close()
+        End Using
+    End Sub
 
     <Fact>
     Public Sub CheckForUpdatesShowsANewerVersionNamedOnTheVendorsPage()
@@ -28,7 +41,7 @@ Public Class HelpMenuTests
 
     <Fact>
     Public Sub AboutsLicenceButtonShowsTheLicenceWithOkOnly()
-        Dim main As New frmCALDEVIAMain
+        Dim main As frmCALDEVIAMain = StartMain(FdeDrive)
         Dim eula As frmEULA = Nothing
         Using about As Timer = Answer(Of frmAbout)(Sub(f)
                                                          f.LicenseButton.PerformClick()
@@ -40,7 +53,7 @@ Public Class HelpMenuTests
         Assert.True(eula.OK_Button.Visible)
         Assert.False(eula.Accept_Button.Visible Or eula.Decline_Button.Visible)
         eula.Close()
-        main.Dispose()
+        main.Close()
     End Sub
 
     <Fact>
@@ -167,22 +180,24 @@ Public Class HelpMenuTests
         Assert.True(opened)
     End Sub
 
-    Private Shared Function StartMain(ParamArray drives() As String) As frmCALDEVIAMain
-        Dim file As String = Path.GetTempFileName()
-        IO.File.WriteAllLines(file, drives)
-        Environment.SetEnvironmentVariable("STXCON_DRIVES", file)
+    Private Function StartMain(ParamArray lines() As String) As frmCALDEVIAMain
+        File.WriteAllLines(drives, lines)
+        Environment.SetEnvironmentVariable("STXCON_DRIVES", drives)
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
         Dim main As New frmCALDEVIAMain
         Using accept As Timer = Answer(Of frmEULA)(Sub(eula) eula.Accept_Button.PerformClick())
             main.Show()
         End Using
-        IO.File.Delete(file)
         Return main
     End Function
 
+    Public Sub Dispose() Implements IDisposable.Dispose
+        File.Delete(drives)
+    End Sub
+
     ' Runs the check with the web answered by a proxy on this machine that serves a page naming the
     ' given version; gives the name of the dialog that the check then showed.
-    Private Shared Function CheckWithPage(ByVal version As String, ByVal check As Action(Of frmCALDEVIAMain)) As String
+    Private Function CheckWithPage(ByVal version As String, ByVal check As Action(Of frmCALDEVIAMain)) As String
         Dim proxy As New TcpListener(IPAddress.Loopback, 0)
         proxy.Start()
         Dim serve As New Threading.Thread(Sub()
@@ -199,7 +214,7 @@ Public Class HelpMenuTests
         Dim before As IWebProxy = WebRequest.DefaultWebProxy
         WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & CType(proxy.LocalEndpoint, IPEndPoint).Port)
         Dim shown As String = Nothing
-        Dim main As New frmCALDEVIAMain
+        Dim main As frmCALDEVIAMain = StartMain(FdeDrive)
         Try
             Using dialogs As Timer = Answer(Of Form)(Sub(f)
                                                         If TypeOf f Is frmUpdateAvailable Or TypeOf f Is frmNoUpdateAvailable Then
@@ -212,7 +227,7 @@ Public Class HelpMenuTests
         Finally
             WebRequest.DefaultWebProxy = before
             proxy.Stop()
-            main.Dispose()
+            main.Close()
         End Try
         Return shown
     End Function
