@@ -64,8 +64,10 @@ Public Class HelpMenuTests
         Dim main As frmCALDEVIAMain = StartMain(FdeDrive)
         Dim warned As Boolean = False
         Using box As Timer = Answer(Of Form)(Sub(f)
-                                                 warned = f.GetType().Name = "MessageBoxForm"
-                                                 f.Close()
+                                                 If f.GetType().Name = "MessageBoxForm" Then
+                                                     warned = True
+                                                     f.Close()
+                                                 End If
                                              End Sub)
             main.ViewLogFileMenuItem.PerformClick()
         End Using
@@ -169,15 +171,17 @@ Public Class HelpMenuTests
         Dim chmod As Diagnostics.Process = Diagnostics.Process.Start("chmod", "+x """ & page & """")
         chmod.WaitForExit()
         main.tlpDevices.Controls.OfType(Of CheckBox).Single().Checked = True
-        main.FirmwareUpdateToolStripMenuItem.PerformClick()
-        For i As Integer = 1 To 50
-            If File.Exists(page & ".opened") Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
-        Dim opened As Boolean = File.Exists(page & ".opened")
-        Directory.Delete(Path.GetFullPath("https:"), True)
-        main.Close()
-        Assert.True(opened)
+        Try
+            main.FirmwareUpdateToolStripMenuItem.PerformClick()
+            For i As Integer = 1 To 50
+                If File.Exists(page & ".opened") Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+            Assert.True(File.Exists(page & ".opened"))
+        Finally
+            Directory.Delete(Path.GetFullPath("https:"), True)
+            main.Close()
+        End Try
     End Sub
 
     Private Function StartMain(ParamArray lines() As String) As frmCALDEVIAMain
@@ -240,8 +244,9 @@ Public Class HelpMenuTests
         Return tick
     End Function
 
-    ' Presses Save or Open on the file dialog, keeping the name it shows.
+    ' Presses Save or Open on the file dialog (Mono's CommonDialog form), keeping the name it shows.
     Private Shared Sub AcceptFileDialog(ByVal dialog As Form)
+        If dialog.GetType().Name <> "DialogForm" Then Exit Sub
         Dim pending As New Stack(Of Control)(dialog.Controls.Cast(Of Control))
         While pending.Count > 0
             Dim ctl As Control = pending.Pop()
