@@ -450,7 +450,7 @@ Partial Class frmCALDEVIAMain
         tsBtnErase.Visible = False
         AdvancedMenuOpen = False
     End Sub
-    Private Sub GoAdvancedToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub GoAdvancedToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GoAdvancedToolStripMenuItem.Click
 
         'Test to see if the "Enter Advanced Tests Mode" menu item has been clicked on before
         If AdvancedMenuOpen = False Then
@@ -524,6 +524,18 @@ Partial Class frmCALDEVIAMain
 
         Process_Generic_Test_No_Warning("SMART")
 
+    End Sub
+    Private Sub ShortDriveSelfTestToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShortDriveSelfTestToolStripMenuItem.Click
+        Process_Generic_Test_No_Warning("ShortDST")
+    End Sub
+    Private Sub LongDriveSelfTestToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LongDriveSelfTestToolStripMenuItem.Click
+        Process_Generic_Test_No_Warning("LongDST")
+    End Sub
+    Private Sub ShortGeneric_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShortGeneric.Click
+        Process_Generic_Test_No_Warning("ShortGeneric")
+    End Sub
+    Private Sub LongGeneric_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LongGeneric.Click
+        Process_Generic_Test_No_Warning("LongGeneric")
     End Sub
     Private Sub TestUnavailable(ByRef device As deviceStruct)
 

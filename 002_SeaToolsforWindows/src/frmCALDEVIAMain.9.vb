@@ -4,16 +4,188 @@ Option Compare Text
 Partial Public Class frmCALDEVIAMain
     Inherits System.Windows.Forms.Form
 
+    ''' <summary>
+    ''' A job starts on the drive: the bar goes back to 0 in the running colour, the row names the
+    ''' job, and the drive counts as busy (not Idle) until its result comes.
+    ''' </summary>
     Private Sub InitializeRow(ByRef device As deviceStruct)
+        device.Idle = False
+        device.deviceProgress.Value = device.deviceProgress.Minimum
+        device.deviceProgress.BarColor = Color.FromArgb(0, 161, 221)
+        Call UpdateStatus(device, device.CurrentTest, tlpDevices)
     End Sub
 
     Private Sub UpdateSubTestByDevice(ByVal text As String, ByRef device As deviceStruct)
+        device.SubTest = text
+        Call AppendToStatus(device, " - " & text, Color.White, tlpDevices)
     End Sub
 
+    ''' <summary>
+    ''' Undoes GetSelectedDevices for drives that were chosen but got no job: their check boxes are
+    ''' ticked and enabled again and they are no longer selected. Rescan comes back once no drive is
+    ''' busy.
+    ''' </summary>
     Private Sub Clean_Up_After_Declined_Test()
+        Dim cb As CheckBox
+        For x As Integer = 1 To deviceCount
+            If myDevices(x).Selected And myDevices(x).Idle Then
+                cb = tlpDevices.GetControlFromPosition(0, myDevices(x).DisplayRow)
+                cb.Checked = True
+                cb.Enabled = True
+                myDevices(x).Selected = False
+            End If
+        Next
+        Call Reenable_Rescan_When_Idle()
     End Sub
 
     Private Sub Reenable_Device(ByRef device As deviceStruct)
+        If device.LinkNumber >= 0 Then
+            Call Link_Write_With_Execute(device.LinkNumber, "quit(0);")
+            myLinks.FreeLink(device.LinkNumber)
+            device.LinkNumber = -1
+        End If
+        device.Idle = True
+        device.Selected = False
+        Call UpDateCheckMark(device, tlpDevices)
+    End Sub
+
+    Private Sub Reenable_Rescan_When_Idle()
+        For x As Integer = 1 To deviceCount
+            If Not myDevices(x).Idle Then Exit Sub
+        Next
+        tsBtnRescan.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' Reads the lines the engine printed for each busy drive (not Idle, with a link) until none
+    ''' waits: PROGRESS|n, STATUS|text, ERROR|text, IDENT|fields and last RESULT|Pass, RESULT|Fail|why
+    ''' or RESULT|Aborted. A link whose engine has ended without a result counts as aborted.
+    ''' </summary>
+    Private Sub Timer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer.Tick
+        Dim line As String
+        Dim key As String
+        Dim rest As String
+        For x As Integer = 1 To deviceCount
+            Do While Not myDevices(x).Idle And myDevices(x).LinkNumber >= 0
+                line = Get_Next_Line(myDevices(x).LinkNumber, vbCrLf, "RESULT|Aborted")
+                If line = vbCrLf Then Exit Do
+                key = line.Split("|"c)(0)
+                rest = Mid(line, key.Length + 2)
+                Select Case key
+                    Case "PROGRESS"
+                        myDevices(x).deviceProgress.Value = Math.Max(myDevices(x).deviceProgress.Minimum, Math.Min(myDevices(x).deviceProgress.Maximum, CInt(Val(rest))))
+                    Case "STATUS"
+                        ' A sub-test the tool has a text for (Outer Scan is OUTER_SCAN) shows in the tool's language.
+                        Call UpdateSubTestByDevice(If(My.Resources.RunTimeStrings.ResourceManager.GetString(rest.Replace(" ", "_").ToUpper()), rest), myDevices(x))
+                    Case "ERROR"
+                        myDevices(x).errorCnt = myDevices(x).errorCnt + 1
+                        If myDevices(x).LoggedProcess Then LogToFile(myDevices(x).Serial & ".log", rest, myDevices(x))
+                    Case "IDENT"
+                        Call ApplyEngineFields(line, myDevices(x))
+                    Case "RESULT"
+                        Call Finish_Test(x, rest)
+                End Select
+            Loop
+        Next
+        Call PeriodicCheckToSeeWhatDrivesAreSelected()
+    End Sub
+
+    ''' <summary>
+    ''' Ends the job of drive x with the engine's result ("Pass", "Fail|why" or "Aborted"): the row
+    ''' and the drive's log say it, the link is freed, the drive is idle with its check box back, and
+    ''' the pass or error button reports the drive.
+    ''' </summary>
+    Private Sub Finish_Test(ByVal x As Integer, ByVal result As String)
+        Dim text As String = My.Resources.RunTimeStrings.ABORTED
+        Dim resultColor As Color = Color.Orange
+        Dim msg As String
+
+        myDevices(x).LastResult = result.Split("|"c)(0)
+        If myDevices(x).LastResult = "Pass" Then
+            text = My.Resources.RunTimeStrings.PASS
+            resultColor = tsbPassInfo.ForeColor
+            myDevices(x).deviceProgress.Value = myDevices(x).deviceProgress.Maximum
+            tsbPassInfo.Tag = x
+            tsbPassInfo.Visible = True
+        ElseIf myDevices(x).LastResult = "Fail" Then
+            text = My.Resources.RunTimeStrings.FAIL
+            resultColor = tsbErrorInfo.ForeColor
+            tsbErrorInfo.Tag = x
+            tsbErrorInfo.Visible = True
+        Else
+            myDevices(x).LastResult = "Aborted"
+        End If
+        myDevices(x).deviceProgress.BarColor = resultColor
+        myDevices(x).TestElapsedTime = Now - myDevices(x).TestStartTime
+        Call AppendToStatus(myDevices(x), " - " & text, resultColor, tlpDevices)
+
+        ' The same form as the start line ProcessTest writes; a failure adds the engine's reason.
+        msg = myDevices(x).CurrentTest & " - " & text
+        If myDevices(x).LastResult <> "Aborted" Then msg = myDevices(x).CurrentTest & " - " & My.Resources.RunTimeStrings.COMPLETED_TESTING & " - " & text
+        If Mid(result, Len(myDevices(x).LastResult) + 2) <> "" Then msg = msg & " (" & Mid(result, Len(myDevices(x).LastResult) + 2) & ")"
+        LogToFile(myDevices(x).Serial & ".log", msg & " " & DateTime.Now.ToString(), myDevices(x))
+
+        Call CloseCaldeviaConLink(x)
+        myDevices(x).Idle = True
+        myDevices(x).Selected = False
+        Call UpDateCheckMark(myDevices(x), tlpDevices)
+        Call Reenable_Rescan_When_Idle()
+    End Sub
+
+    ''' <summary>
+    ''' The pass and error buttons open the result window for the drive they last reported; a test
+    ''' that IsRMATest names gets its warranty validation code.
+    ''' </summary>
+    Private Sub tsbPassInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbPassInfo.Click, tsbErrorInfo.Click
+        Dim x As Integer = CInt(CType(sender, ToolStripItem).Tag)
+        Dim info As New frmWarrantyInfo
+        Dim serial As String = myDevices(x).Serial
+        Dim model As String = myDevices(x).Model
+        Dim testResult As Byte = RmaValidationCode.FAIL_TEST_RESULT
+        Dim testLength As Byte = RmaValidationCode.SHORT_TEST_LENGTH
+
+        ' USB drives are reported, and logged, by the unit's serial and model.
+        If myDevices(x).CALDEVIAInterface = "upti" Then
+            serial = myDevices(x).USBdeviceInfo.UnitSerial
+            model = myDevices(x).USBdeviceInfo.UnitModel
+        End If
+        info.SetTestInfo(serial, model, myDevices(x).CALDEVIAInterface)
+        info.SetStatus(myDevices(x).LastResult)
+
+        ' The window's fail page prints the code without a Nothing check, so a test without one
+        ' gets an empty code.
+        info.warrantyValidationCode = ""
+        If IsRMATest(myDevices(x)) Then
+            If myDevices(x).LastResult = "Pass" Then testResult = RmaValidationCode.PASS_TEST_RESULT
+            If myDevices(x).CurrentTest = My.Resources.RunTimeStrings.LONG_GENERIC Or myDevices(x).CurrentTest = My.Resources.RunTimeStrings.LONG_DST Or myDevices(x).CurrentTest = My.Resources.RunTimeStrings.FIX_ALL_LONG Then
+                testLength = RmaValidationCode.LONG_TEST_LENGTH
+            End If
+            info.warrantyValidationCode = New RmaValidationCode().GetRMAValidationCode(serial, RmaValidationCode.SOFTWARE_TEST_TYPE, testResult, 0, testLength)
+        End If
+        info.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Aborts every running job: the link of each busy drive is closed and its row and log say
+    ''' ABORTED. frmAbortingDSTs shows while a self-test is stopped, frmAbortTests reports the end.
+    ''' </summary>
+    Private Sub tsBtnAbortTests_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsBtnAbortTests.Click
+        Dim stoppingDST As Boolean = False
+        For x As Integer = 1 To deviceCount
+            If Not myDevices(x).Idle And myDevices(x).LinkNumber >= 0 Then
+                If myDevices(x).CurrentTest = My.Resources.RunTimeStrings.SHORT_DST Or myDevices(x).CurrentTest = My.Resources.RunTimeStrings.LONG_DST Then
+                    stoppingDST = True
+                    frmAbortingDSTs.Show()
+                    frmAbortingDSTs.Refresh()
+                End If
+                Call UpdateSubTestByDevice(My.Resources.RunTimeStrings.ABORTING_TESTS, myDevices(x))
+                myDevices(x).deviceStatus.Refresh()
+                Call Finish_Test(x, "Aborted")
+            End If
+        Next
+        Call KillCaldeviaCon()
+        If stoppingDST Then frmAbortingDSTs.Close()
+        frmAbortTests.Show()
     End Sub
 
 End Class
