@@ -1,0 +1,151 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports SeaToolsforWindows.My.Resources
+
+' Basic tests on two drives through the engine stand-in: a menu item starts the job, the Timer's
+' tick shows progress and result, the result buttons open the result window, Abort stops jobs.
+Public Class BasicTestsTests
+    Implements IDisposable
+
+    ' Drive 1 passes everything; drive 2 fails the basic tests its line names.
+    Private ReadOnly drives As String = Path.GetTempFileName()
+    Private ReadOnly main As frmCALDEVIAMain
+
+    Public Sub New()
+        File.WriteAllLines(drives, {
+            "interface=apti|Device=0|Model=ST1000DM003|Serial=PASS0001|FWRev=CC43|RealInterface=SATA|sedSupported=True",
+            "interface=apti|Device=1|Model=ST2000DM001|Serial=5LY2H3QK|FWRev=CC26|RealInterface=SATA|sedSupported=True|MaxLba=1000|fail=ATASmartTrip,ShortGeneric,LongGeneric,DST"})
+        Environment.SetEnvironmentVariable("STXCON_DRIVES", drives)
+        Environment.SetEnvironmentVariable("STXCON_STEP_MS", "5")
+        Dim accept As New Timer With {.Interval = 100}
+        AddHandler accept.Tick, Sub() Array.ForEach(Application.OpenForms.OfType(Of frmEULA).ToArray(), Sub(eula) eula.Accept_Button.PerformClick())
+        accept.Start()
+        main = New frmCALDEVIAMain
+        main.Show()
+        accept.Dispose()
+        File.Delete("PASS0001.log")
+        File.Delete("5LY2H3QK.log")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        main.tsBtnAbortTests.PerformClick()
+        For Each other As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f IsNot main).ToArray()
+            other.Close()
+        Next
+        main.Close()
+        File.Delete(drives)
+    End Sub
+
+    Private Sub TickDrives(ByVal ticked As Boolean)
+        For x As Integer = 1 To 2
+            CType(main.tlpDevices.GetControlFromPosition(0, myDevices(x).DisplayRow), CheckBox).Checked = ticked
+        Next
+    End Sub
+
+    ' The Timer's handler, as the Timer calls it, until both drives are idle again.
+    Private Sub TickUntilIdle()
+        Dim tick As MethodInfo = GetType(frmCALDEVIAMain).GetMethod("Timer_Tick", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim deadline As DateTime = Now.AddSeconds(20)
+        Do
+            Threading.Thread.Sleep(20)
+            tick.Invoke(main, {main.Timer, EventArgs.Empty})
+        Loop Until (myDevices(1).Idle And myDevices(2).Idle) Or Now > deadline
+    End Sub
+
+    <Fact>
+    Public Sub ShortGenericEndsPassOnOneDriveAndFailOnTheMarkedOne()
+        TickDrives(True)
+        main.ShortGeneric.PerformClick()
+        TickUntilIdle()
+
+        Assert.Equal("Short Generic - Pass", myDevices(1).deviceStatus.Text)
+        Assert.Equal("Short Generic - Fail", myDevices(2).deviceStatus.Text)
+        Assert.Equal(100, myDevices(1).deviceProgress.Value)
+        Assert.InRange(myDevices(2).deviceProgress.Value, 1, 99)
+        Assert.Equal(1, myDevices(2).errorCnt)
+        Assert.Equal(-1, myDevices(2).LinkNumber)
+        Assert.True(main.tlpDevices.GetControlFromPosition(0, myDevices(2).DisplayRow).Enabled)
+        Assert.True(main.tsbPassInfo.Available And main.tsbErrorInfo.Available)
+        Dim passLog As String = File.ReadAllText("PASS0001.log")
+        Assert.Contains("Short Generic - Started", passLog)
+        Assert.Contains("Short Generic - Testing completed - Pass", passLog)
+        Assert.Contains("Short Generic - Testing completed - Fail (error at LBA 600)", File.ReadAllText("5LY2H3QK.log"))
+    End Sub
+
+    <Fact>
+    Public Sub ResultButtonsOpenTheResultWindowWithTheValidationCode()
+        TickDrives(True)
+        main.SMARTCheckToolStripMenuItem.PerformClick()
+        TickUntilIdle()
+
+        main.tsbErrorInfo.PerformClick()
+        Dim failed As frmWarrantyInfo = Application.OpenForms.OfType(Of frmWarrantyInfo).Single()
+        Assert.Contains("5LY2H3QK", failed.Text)
+        ' software test, fail, short: the code of RuleTests with its fourth digit 4
+        Assert.EndsWith(" A0DDAC4C", failed.lblwvc.Text)
+        Assert.Contains(RunTimeStrings.SMART & " - Testing completed - Fail", failed.tbViewLog.Text)
+
+        main.tsbPassInfo.PerformClick()
+        Dim passed As frmWarrantyInfo = Application.OpenForms.OfType(Of frmWarrantyInfo).Single(Function(f) f IsNot failed)
+        Assert.Equal(RunTimeStrings.PASS_INFO, passed.TabPage1.Text)
+        Assert.Contains("PASS0001", passed.Text)
+    End Sub
+
+    <Fact>
+    Public Sub AbortStopsALongGenericTest()
+        Environment.SetEnvironmentVariable("STXCON_STEP_MS", "200")
+        TickDrives(True)
+        main.LongGeneric.PerformClick()
+        main.tsBtnAbortTests.PerformClick()
+
+        For x As Integer = 1 To 2
+            Assert.Equal("Long Generic - Aborted", myDevices(x).deviceStatus.Text)
+            Assert.True(myDevices(x).Idle)
+            Assert.Equal(-1, myDevices(x).LinkNumber)
+        Next
+        Assert.Contains("Long Generic - Aborted", File.ReadAllText("PASS0001.log"))
+        Assert.Single(Application.OpenForms.OfType(Of frmAbortTests))
+        Assert.False(main.tsbPassInfo.Available Or main.tsbErrorInfo.Available)
+    End Sub
+
+    <Fact>
+    Public Sub BasicTestsIsEnabledOnlyWhileADriveIsTicked()
+        Dim tick As MethodInfo = GetType(frmCALDEVIAMain).GetMethod("Timer_Tick", BindingFlags.NonPublic Or BindingFlags.Instance)
+        tick.Invoke(main, {main.Timer, EventArgs.Empty})
+        Assert.False(main.tsBtnBasicTests.Enabled)
+        TickDrives(True)
+        tick.Invoke(main, {main.Timer, EventArgs.Empty})
+        Assert.True(main.tsBtnBasicTests.Enabled)
+    End Sub
+
+    ' Crypto erase runs on one drive only: with two chosen, the test is declined and the drives
+    ' go back as they were.
+    <Fact>
+    Public Sub DeclinedTestGivesTheDrivesBack()
+        TickDrives(True)
+        main.SEDCryptoEraseToolStripMenuItem.PerformClick()
+        For x As Integer = 1 To 2
+            Dim cb As CheckBox = main.tlpDevices.GetControlFromPosition(0, myDevices(x).DisplayRow)
+            Assert.True(cb.Checked And cb.Enabled)
+            Assert.False(myDevices(x).Selected)
+        Next
+        Assert.True(main.tsBtnRescan.Enabled)
+    End Sub
+
+    ' An engine that ends before its result leaves no drive busy for ever: the job counts as aborted.
+    <Fact>
+    Public Sub EngineEndingWithoutResultCountsAsAborted()
+        Environment.SetEnvironmentVariable("STXCON_STEP_MS", "200")
+        TickDrives(True)
+        main.LongDriveSelfTestToolStripMenuItem.PerformClick()
+        Dim link As Object = Nothing
+        myLinks.GetRealSpawnCLRRef(myDevices(1).LinkNumber, link)
+        link.Dispose()
+        Dim tick As MethodInfo = GetType(frmCALDEVIAMain).GetMethod("Timer_Tick", BindingFlags.NonPublic Or BindingFlags.Instance)
+        tick.Invoke(main, {main.Timer, EventArgs.Empty})
+        Assert.Equal(RunTimeStrings.LONG_DST & " - Aborted", myDevices(1).deviceStatus.Text)
+        Assert.True(myDevices(1).Idle)
+        Assert.False(myDevices(2).Idle)
+    End Sub
+
+End Class
