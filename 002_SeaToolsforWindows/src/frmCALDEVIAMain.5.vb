@@ -191,7 +191,9 @@ Partial Public Class frmCALDEVIAMain
                     If myDevices(Device).cryptoScrambleSupported And myDevices(Device).IsDalvetia Then
                         disqualifyInBase = False
                     End If
-                Case "DISABLED_SID"
+                Case "DISABLE_SID"
+                    ' The name the Remove SED item and ProcessTest use (it read DISABLED_SID, which no
+                    ' caller sends, so every drive was let through).
                     disqualifyInBase = True
                     ' A drive reporting both TCGOpal and TCGEnterprise is excluded. Only Opal-only
                     ' drives qualify.

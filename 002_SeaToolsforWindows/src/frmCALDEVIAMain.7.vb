@@ -41,6 +41,11 @@ Partial Public Class frmCALDEVIAMain
 
         If Not canceled Then
             For Each deviceNumber In selectedDevices
+                ' Only this drive's box stays ticked, so each Get_Valid_Devices below (which reads the
+                ' ticked boxes) gives this drive alone, not every selected drive this drive's method.
+                For Each other As Object In selectedDevices
+                    CType(tlpDevices.GetControlFromPosition(0, myDevices(other).DisplayRow), CheckBox).Checked = (other = deviceNumber)
+                Next
                 ' Cleared for each drive first, so only a branch that copies over_write_Erase can
                 ' turn it on. A drive that ends in another branch keeps False.
                 myDevices(deviceNumber).fullOverwriteAfterCrypto = False

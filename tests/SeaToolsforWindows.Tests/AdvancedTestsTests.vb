@@ -1,0 +1,126 @@
+Imports System.Windows.Forms
+Imports RTS = SeaToolsforWindows.My.Resources.RunTimeStrings
+
+' The Advanced Tests menu and the Erase button through the main window's own items, on drives of
+' the engine stand-in. Dialogs are answered as a user would: their DialogResult is set from a timer.
+Public Class AdvancedTestsTests
+    Implements IDisposable
+
+    Private Const Psid As String = "K7M2Q9X4D1F8H3J6L5N0P2R4T6V8W1Y3"
+    Private ReadOnly drives As String = Path.GetTempFileName()
+    Private ReadOnly firmware As String = Path.GetTempFileName()
+    Private ReadOnly answerer As New Timer With {.Interval = 50}
+    Private answer As DialogResult = DialogResult.OK
+    Private typedPsid As String = Psid
+    Private main As frmCALDEVIAMain
+
+    Public Sub New()
+        File.WriteAllLines(drives, {
+            "interface=apti|Device=0|RealInterface=SATA|Model=ST1000NX200|Serial=SED00001|sedSupported=True|TCGOpal=True|IEEE1667Supported=True|SOMState=1|PSID=" & Psid & "|ATAdeviceInfo.SecuritySupported=True|ATAdeviceInfo.SecurityFrozen=True",
+            "interface=apti|Device=1|RealInterface=SATA|Model=ST480FN100|Serial=SAN00002|cryptoScrambleSupported=True|blockEraseSupported=True|overwriteSupported=True|ATAdeviceInfo.SCTWriteSameSupported=True",
+            "interface=apti|Device=2|RealInterface=SATA|Model=ST2000DX100|Serial=HYB00003|isHybrid=True|fdeSupported=True|ATAdeviceInfo.SecuritySupported=True|ATAdeviceInfo.EnhancedSecurityErase=True",
+            "interface=spti|Device=0|RealInterface=SAS|Model=ST600MM0100|Serial=SAS00004"})
+        File.WriteAllText(firmware, "firmware image")
+        Environment.SetEnvironmentVariable("STXCON_DRIVES", drives)
+        Environment.SetEnvironmentVariable("STXCON_STEP_MS", "2")
+        AddHandler answerer.Tick, AddressOf AnswerDialogs
+        answerer.Start()
+        main = New frmCALDEVIAMain
+        main.Show()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CRYPT_VALIDATION = False
+        answerer.Dispose()
+        main.Close()
+        File.Delete(drives)
+        File.Delete(firmware)
+    End Sub
+
+    ' The licence is accepted; every other dialog gets the prepared answer (F8 gives OK, Cancel
+    ' gives Cancel); the file dialog gets the firmware file typed in and Open pressed.
+    Private Sub AnswerDialogs(sender As Object, e As EventArgs)
+        For Each dialog As Form In Application.OpenForms.OfType(Of Form)().Where(Function(f) f.Visible AndAlso f.Modal).ToArray()
+            If TypeOf dialog Is frmEULA Then
+                CType(dialog, frmEULA).Accept_Button.PerformClick()
+            ElseIf dialog.GetType().Assembly Is GetType(Form).Assembly Then
+                Dim name As ComboBox = Controls(dialog).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown AndAlso c.GetType() Is GetType(ComboBox))
+                name.Text = firmware
+                Controls(dialog).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
+            Else
+                If TypeOf dialog Is frmCryptoErase Then CType(dialog, frmCryptoErase).TextBox1.Text = typedPsid
+                dialog.DialogResult = If(TypeOf dialog Is frmAdvancedTestConsent, DialogResult.OK, answer)
+            End If
+        Next
+    End Sub
+
+    Private Shared Function Controls(parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(Controls(c)))
+    End Function
+
+    ' Ticks the drives' boxes, enters advanced mode if it is not open, clicks the item and waits
+    ' until the drives are idle again; gives each drive's status text.
+    Private Function Run(item As ToolStripItem, ParamArray devices() As Integer) As String()
+        For Each x As Integer In devices
+            CType(main.tlpDevices.GetControlFromPosition(0, myDevices(x).DisplayRow), CheckBox).Checked = True
+        Next
+        If Not main.tsBtnAdvancedTests.Visible Then main.GoAdvancedToolStripMenuItem.PerformClick()
+        Assert.True(main.tsBtnAdvancedTests.Visible And main.tsBtnErase.Visible)
+        item.PerformClick()
+        Dim deadline As DateTime = Now.AddSeconds(20)
+        Do
+            Application.DoEvents()
+            Threading.Thread.Sleep(5)
+        Loop Until devices.All(Function(x) myDevices(x).Idle AndAlso myDevices(x).LinkNumber < 0) Or Now > deadline
+        Return devices.Select(Function(x) myDevices(x).deviceStatus.Text).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub EachAdvancedItemRunsToPassOnAFittingDrive()
+        Assert.Equal({RTS.SED_CRYPTO_ERASE & " - " & RTS.PASS}, Run(main.SEDCryptoEraseToolStripMenuItem, 1))
+        Assert.Equal({RTS.DISABLE_SID & " - " & RTS.PASS}, Run(main.RemoveSEDCapabilityToolStripMenuItem, 1))
+        Assert.Equal({RTS.IEEE1667ENABLE & " - " & RTS.PASS}, Run(main.IEEE1667EnableToolStripMenuItem, 1))
+        Assert.Equal({RTS.IEEE1667DISABLE & " - " & RTS.PASS}, Run(main.IEEE1667DisableToolStripMenuItem, 1))
+        Assert.Equal({RTS.SANITIZE_ERASE & " - " & RTS.PASS}, Run(main.SanitizeEraseToolStripMenuItem, 2))
+        Assert.Equal({RTS.ISE & " - " & RTS.PASS}, Run(main.ISEToolStripMenuItem, 2))
+        Assert.Equal({RTS.SANITIZE_OVERWRITE & " - " & RTS.PASS}, Run(main.SanitizeOverwriteToolStripMenuItem, 2))
+        Assert.Equal({RTS.SCTWRITESAME & " - " & RTS.PASS}, Run(main.SCTWriteSameToolStripMenuItem, 2))
+        Assert.Equal({RTS.NVC_CLEAR_NAND & " - " & RTS.PASS}, Run(main.HybridClearNANDToolStripMenuItem, 3))
+        Assert.Equal({RTS.ATA_ENHANCED_SECURITY_ERASE & " - " & RTS.PASS}, Run(main.EnhancedSecurityEraseToolStripMenuItem, 3))
+        Assert.Equal({RTS.OVERWRITE_ERASE & " - " & RTS.PASS}, Run(main.OverwriteEraseToolStripMenuItem, 3))
+        Assert.Equal({RTS.ERASE_BOOT & " - " & RTS.PASS}, Run(main.EraseBootSectorsToolStripMenuItem, 3))
+        Assert.Equal({RTS.Format & " - " & RTS.PASS}, Run(main.SCSISASFCFormatToolStripMenuItem, 4))
+        Assert.Equal({RTS.DOWNLOAD_FIRMWARE & " - " & RTS.PASS}, Run(main.DownloadFirmwareToolStripMenuItem, 4))
+    End Sub
+
+    <Fact>
+    Public Sub EraseButtonPicksEachDrivesOwnMethod()
+        CRYPT_VALIDATION = True
+        Assert.Equal({RTS.SED_CRYPTO_ERASE & " - " & RTS.PASS, RTS.SCTWRITESAME & " - " & RTS.PASS, RTS.ATA_ENHANCED_SECURITY_ERASE & " - " & RTS.PASS, RTS.Format & " - " & RTS.PASS},
+                     Run(main.tsBtnErase, 1, 2, 3, 4))
+        ' The crypto and security erases showed the validation window, naming the last of them.
+        Dim validation As frmCryptValidation = Application.OpenForms.OfType(Of frmCryptValidation)().Single()
+        Assert.Equal(RTS.TESTING_DRIVE & ": " & RTS.ATA_ENHANCED_SECURITY_ERASE, validation.Label3.Text)
+        validation.Close()
+    End Sub
+
+    <Fact>
+    Public Sub DeclinedWarningLeavesDrivesAndMenus()
+        answer = DialogResult.Cancel
+        Dim before As String = myDevices(2).deviceStatus.Text
+        Assert.Equal({before}, Run(main.SCTWriteSameToolStripMenuItem, 2))
+        Assert.True(CType(main.tlpDevices.GetControlFromPosition(0, myDevices(2).DisplayRow), CheckBox).Checked)
+        Assert.True(main.tsBtnAdvancedTests.Visible And main.tsBtnRescan.Enabled)
+        Assert.False(myDevices(2).Selected)
+    End Sub
+
+    ' Remove SED capability and Format on drives they do not fit; a crypto erase with a wrong PSID fails.
+    <Fact>
+    Public Sub UnfitDriveIsUnavailableAndWrongPsidFails()
+        Assert.Equal({RTS.TEST_UNAVAILABLE}, Run(main.RemoveSEDCapabilityToolStripMenuItem, 2))
+        Assert.Equal({RTS.TEST_UNAVAILABLE}, Run(main.SCSISASFCFormatToolStripMenuItem, 3))
+        typedPsid = "K7M2Q9X4D1F8H3J6L5N0P2R4T6V8W1Y4"
+        Assert.Equal({RTS.SED_CRYPTO_ERASE & " - " & RTS.FAIL}, Run(main.SEDCryptoEraseToolStripMenuItem, 1))
+    End Sub
+
+End Class
