@@ -3,6 +3,8 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
+# Mono's file dialogs open in ~/Desktop and stop on a message box where it does not exist.
+mkdir -p "$HOME/Desktop"
 dotnet build tests/SeaToolsforWindows.Tests -nologo -v q -clp:ErrorsOnly
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 out=tests/SeaToolsforWindows.Tests/bin/Debug
