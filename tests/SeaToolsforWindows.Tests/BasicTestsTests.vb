@@ -33,6 +33,7 @@ Public Class BasicTestsTests
             other.Close()
         Next
         main.Close()
+        main.Dispose()
         File.Delete(drives)
     End Sub
 

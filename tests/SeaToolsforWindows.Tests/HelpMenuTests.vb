@@ -232,6 +232,7 @@ Public Class HelpMenuTests
             WebRequest.DefaultWebProxy = before
             proxy.Stop()
             main.Close()
+            main.Dispose()
         End Try
         Return shown
     End Function
