@@ -115,6 +115,8 @@ Partial Public Class frmCALDEVIAMain
                 frmDeviceDisplay.Visible = True
             End If
         End If
+        ' Drives that got no job (drive information, unavailable tests) leave nothing busy.
+        Call Reenable_Rescan_When_Idle()
 
     End Sub
 

@@ -33,6 +33,7 @@ Public Class AdvancedTestsTests
         CRYPT_VALIDATION = False
         answerer.Dispose()
         main.Close()
+        main.Dispose()
         File.Delete(drives)
         File.Delete(firmware)
     End Sub

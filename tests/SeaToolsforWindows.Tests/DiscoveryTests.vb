@@ -38,6 +38,7 @@ Public Class DiscoveryTests
             NO_USB = False
             accept.Dispose()
             main.Close()
+            main.Dispose()
             File.Delete(drives)
         End Try
     End Sub

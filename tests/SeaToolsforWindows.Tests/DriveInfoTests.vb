@@ -42,6 +42,7 @@ Public Class DriveInfoTests
             Array.ForEach(Application.OpenForms.OfType(Of frmDeviceDisplay).ToArray(), Sub(f) f.Close())
             accept.Dispose()
             main.Close()
+            main.Dispose()
             File.Delete(drives)
         End Try
     End Sub

@@ -54,6 +54,7 @@ Public Class HelpMenuTests
         Assert.False(eula.Accept_Button.Visible Or eula.Decline_Button.Visible)
         eula.Close()
         main.Close()
+        main.Dispose()
     End Sub
 
     <Fact>
@@ -82,6 +83,7 @@ Public Class HelpMenuTests
         Next
         Assert.EndsWith("notepad.exe " & Path.Combine(mainDirectory, "W0Q4FD3E.log") & vbLf, File.ReadAllText(log))
         main.Close()
+        main.Dispose()
         File.Delete(log)
     End Sub
 
@@ -97,6 +99,7 @@ Public Class HelpMenuTests
         Assert.NotSame(oldMenu, main.GermanToolStripMenuItem)
         Assert.Equal({"W0Q4FD3E"}, main.tlpDevices.Controls.OfType(Of CheckBox).Select(Function(cb) cb.Text))
         main.Close()
+        main.Dispose()
     End Sub
 
     <Fact>
@@ -124,6 +127,7 @@ Public Class HelpMenuTests
         form.Close()
         myLinks.FreeLink(myDevices(1).LinkNumber)
         main.Close()
+        main.Dispose()
         Directory.Delete(folder, True)
     End Sub
 
@@ -144,6 +148,7 @@ Public Class HelpMenuTests
         form.Close()
         myLinks.FreeLink(myDevices(1).LinkNumber)
         main.Close()
+        main.Dispose()
     End Sub
 
     <Fact>
@@ -158,6 +163,7 @@ Public Class HelpMenuTests
         Assert.Equal("Z1D6M5KX ", warning.tbSerialNumbers.Text)
         warning.Close()
         main.Close()
+        main.Dispose()
     End Sub
 
     <Fact>
@@ -181,6 +187,7 @@ Public Class HelpMenuTests
         Finally
             Directory.Delete(Path.GetFullPath("https:"), True)
             main.Close()
+            main.Dispose()
         End Try
     End Sub
 
