@@ -73,6 +73,21 @@ Public Class BasicTestsTests
         Assert.Contains("Short Generic - Testing completed - Fail (error at LBA 600)", File.ReadAllText("5LY2H3QK.log"))
     End Sub
 
+    ' The other joined items: each self-test and the long generic test run to their own result.
+    <Fact>
+    Public Sub SelfTestsAndLongGenericEndPassAndFail()
+        For Each item As KeyValuePair(Of ToolStripItem, String) In {
+                New KeyValuePair(Of ToolStripItem, String)(main.ShortDriveSelfTestToolStripMenuItem, RunTimeStrings.SHORT_DST),
+                New KeyValuePair(Of ToolStripItem, String)(main.LongDriveSelfTestToolStripMenuItem, RunTimeStrings.LONG_DST),
+                New KeyValuePair(Of ToolStripItem, String)(main.LongGeneric, RunTimeStrings.LONG_GENERIC)}
+            TickDrives(True)
+            item.Key.PerformClick()
+            TickUntilIdle()
+            Assert.Equal(item.Value & " - " & RunTimeStrings.PASS, myDevices(1).deviceStatus.Text)
+            Assert.Equal(item.Value & " - " & RunTimeStrings.FAIL, myDevices(2).deviceStatus.Text)
+        Next
+    End Sub
+
     <Fact>
     Public Sub ResultButtonsOpenTheResultWindowWithTheValidationCode()
         TickDrives(True)
