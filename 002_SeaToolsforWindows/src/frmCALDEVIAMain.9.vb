@@ -87,6 +87,11 @@ Partial Public Class frmCALDEVIAMain
                 End Select
             Loop
         Next
+        ' Drives chosen for a test wait with cleared boxes while its warning is open: the menus stay
+        ' as they were, so that a declined test finds them as before.
+        For x As Integer = 1 To deviceCount
+            If myDevices(x).Selected And myDevices(x).Idle Then Exit Sub
+        Next
         Call PeriodicCheckToSeeWhatDrivesAreSelected()
     End Sub
 
