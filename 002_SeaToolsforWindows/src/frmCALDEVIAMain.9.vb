@@ -127,7 +127,8 @@ Partial Public Class frmCALDEVIAMain
         ' The same form as the start line ProcessTest writes; a failure adds the engine's reason.
         msg = myDevices(x).CurrentTest & " - " & text
         If myDevices(x).LastResult <> "Aborted" Then msg = myDevices(x).CurrentTest & " - " & My.Resources.RunTimeStrings.COMPLETED_TESTING & " - " & text
-        If Mid(result, Len(myDevices(x).LastResult) + 2) <> "" Then msg = msg & " (" & Mid(result, Len(myDevices(x).LastResult) + 2) & ")"
+        Dim reason As String = Mid(result, Len(myDevices(x).LastResult) + 2)
+        If reason <> "" Then msg = msg & " (" & reason & ")"
         LogToFile(myDevices(x).Serial & ".log", msg & " " & DateTime.Now.ToString(), myDevices(x))
 
         Call CloseCaldeviaConLink(x)

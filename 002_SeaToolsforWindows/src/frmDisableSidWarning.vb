@@ -1,16 +1,15 @@
+''' <summary>
+''' The warning before Disable SID: frmSanitizeWarning's dialog (Cancel declines, F8 confirms) with
+''' its own title and text.
+''' </summary>
 Public Class frmDisableSidWarning
-    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
-        DialogResult = Windows.Forms.DialogResult.Cancel
-        Me.Close()
+    Inherits frmSanitizeWarning
+
+    Public Sub New()
+        Text = "Disable SID"
+        RichTextBox1.Text = "Warning: disabling the SID removes the drive's self-encrypting (SED) capability. " & _
+            "The drive can no longer be locked or unlocked with its security features." & vbCrLf & vbCrLf & _
+            "Press F8 to disable the SID on the selected drives, or Cancel to leave them untouched."
     End Sub
 
-    ''' <summary>
-    ''' KeyPreview is set in the designer, so F8 reaches this handler even when btnCancel has focus.
-    ''' </summary>
-    Private Sub frmDisableSidWarning_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If (e.KeyCode = Windows.Forms.Keys.F8) Then
-            DialogResult = Windows.Forms.DialogResult.OK
-            Me.Close()
-        End If
-    End Sub
 End Class
