@@ -12,17 +12,9 @@ Public Class BasicTestsTests
     Private ReadOnly main As frmCALDEVIAMain
 
     Public Sub New()
-        File.WriteAllLines(drives, {
+        main = ShowMainWindow(drives,
             "interface=apti|Device=0|Model=ST1000DM003|Serial=PASS0001|FWRev=CC43|RealInterface=SATA|sedSupported=True",
-            "interface=apti|Device=1|Model=ST2000DM001|Serial=5LY2H3QK|FWRev=CC26|RealInterface=SATA|sedSupported=True|MaxLba=1000|fail=ATASmartTrip,ShortGeneric,LongGeneric,DST"})
-        Environment.SetEnvironmentVariable("STXCON_DRIVES", drives)
-        Environment.SetEnvironmentVariable("STXCON_STEP_MS", "5")
-        Dim accept As New Timer With {.Interval = 100}
-        AddHandler accept.Tick, Sub() Array.ForEach(Application.OpenForms.OfType(Of frmEULA).ToArray(), Sub(eula) eula.Accept_Button.PerformClick())
-        accept.Start()
-        main = New frmCALDEVIAMain
-        main.Show()
-        accept.Dispose()
+            "interface=apti|Device=1|Model=ST2000DM001|Serial=5LY2H3QK|FWRev=CC26|RealInterface=SATA|sedSupported=True|MaxLba=1000|fail=ATASmartTrip,ShortGeneric,LongGeneric,DST")
         File.Delete("PASS0001.log")
         File.Delete("5LY2H3QK.log")
     End Sub

@@ -7,18 +7,12 @@ Public Class DriveInfoTests
     <Fact>
     Public Sub DriveInformationShowsAndSavesEachDrivesData()
         Dim drives As String = Path.GetTempFileName()
-        File.WriteAllLines(drives, {
+        myCulture = "en-US"
+        Dim main As frmCALDEVIAMain = ShowMainWindow(drives,
             "interface=apti|Device=0|Model=ST1000DM003|Serial=ATA00001|FWRev=CC43|RealInterface=SATA|MaxLba=1953525167|ATAdeviceInfo.logicalSectorSize=512|ATAdeviceInfo.rotationRate=7200|ATAdeviceInfo.temperature=31",
             "interface=spti|Device=0|Model=ST600MM0006|Serial=SAS00001|FWRev=0004|RealInterface=SAS|SCSIdeviceInfo.vendorId=VENDORX|SCSIdeviceInfo.blockSize=512|SCSIdeviceInfo.rotationRate=10000",
-            "interface=upti|Device=0|Model=ST2000DL|Serial=USB00001|FWRev=0302|RealInterface=USB|USBdeviceInfo.UnitSerial=NA8K2222|USBdeviceInfo.USBBridgeType=Unknown"})
-        Environment.SetEnvironmentVariable("STXCON_DRIVES", drives)
-        myCulture = "en-US"
-        Dim accept As New Timer With {.Interval = 100}
-        AddHandler accept.Tick, Sub() Array.ForEach(Application.OpenForms.OfType(Of frmEULA).ToArray(), Sub(eula) eula.Accept_Button.PerformClick())
-        accept.Start()
-        Dim main As New frmCALDEVIAMain
+            "interface=upti|Device=0|Model=ST2000DL|Serial=USB00001|FWRev=0302|RealInterface=USB|USBdeviceInfo.UnitSerial=NA8K2222|USBdeviceInfo.USBBridgeType=Unknown")
         Try
-            main.Show()
             For Each box As CheckBox In main.tlpDevices.Controls.OfType(Of CheckBox)()
                 box.Checked = True
             Next
@@ -40,7 +34,6 @@ Public Class DriveInfoTests
             Assert.Contains(SeaToolsforWindows.My.Resources.RunTimeStrings.VENDOR_ID & ": VENDORX", File.ReadAllText("SAS00001.log"))
         Finally
             Array.ForEach(Application.OpenForms.OfType(Of frmDeviceDisplay).ToArray(), Sub(f) f.Close())
-            accept.Dispose()
             main.Close()
             main.Dispose()
             File.Delete(drives)
