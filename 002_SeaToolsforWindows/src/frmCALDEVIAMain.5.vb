@@ -192,8 +192,6 @@ Partial Public Class frmCALDEVIAMain
                         disqualifyInBase = False
                     End If
                 Case "DISABLE_SID"
-                    ' The name the Remove SED item and ProcessTest use (it read DISABLED_SID, which no
-                    ' caller sends, so every drive was let through).
                     disqualifyInBase = True
                     ' A drive reporting both TCGOpal and TCGEnterprise is excluded. Only Opal-only
                     ' drives qualify.
@@ -510,7 +508,8 @@ Partial Public Class frmCALDEVIAMain
     End Sub
 
     Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
-        frmAbout.ShowDialog()
+        ' Shown without ShowDialog: its update check hides it, which under Mono does not end a dialog.
+        frmAbout.Show()
     End Sub
 
     ''' <summary>

@@ -178,6 +178,9 @@ Partial Public Class frmCALDEVIAMain
                         Dim Valid_Device_List As ArrayList = Get_Valid_Devices("OverwriteErase")
                         ProcessTest("OverwriteErase", Valid_Device_List)
                     End If
+                Else
+                    ' A skipped drive is no longer chosen, so nothing waits on it.
+                    myDevices(deviceNumber).Selected = False
                 End If
             Next
         Else

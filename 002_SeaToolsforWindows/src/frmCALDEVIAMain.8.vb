@@ -16,7 +16,6 @@ Partial Public Class frmCALDEVIAMain
         Dim modelCheck As New ModelNumberValidation
         Dim link As Integer
         Dim line As String
-        Dim deadline As DateTime
 
         Call TestForNividaDrivers()
         deviceCount = 0
@@ -29,7 +28,6 @@ Partial Public Class frmCALDEVIAMain
             Call Link_Write(link, "use " & interfaces(i) & ";")
             Call Link_Write_With_Execute(link, "ListDevices();")
             ' "END" also comes back when the engine has ended, so a dead engine ends the wait too.
-            deadline = Now.AddSeconds(10)
             Do
                 line = Get_Next_Line(link, "", "END")
                 If line = "" Then
@@ -46,7 +44,7 @@ Partial Public Class frmCALDEVIAMain
                     myDevices(deviceCount).LinkNumber = -1
                     myDevices(deviceCount).Idle = True
                 End If
-            Loop Until line = "END" Or Now > deadline
+            Loop Until line = "END"
 
             Call Link_Write_With_Execute(link, "quit(0);")
             myLinks.FreeLink(link)

@@ -49,6 +49,9 @@ Partial Public Class frmCALDEVIAMain
         Call UpDateCheckMark(device, tlpDevices)
     End Sub
 
+    ' The drive whose sector 0 the erase validation window shows (0: none).
+    Private validatedDrive As Integer
+
     Private Sub Reenable_Rescan_When_Idle()
         For x As Integer = 1 To deviceCount
             If Not myDevices(x).Idle Then Exit Sub
@@ -58,8 +61,9 @@ Partial Public Class frmCALDEVIAMain
 
     ''' <summary>
     ''' Reads the lines the engine printed for each busy drive (not Idle, with a link) until none
-    ''' waits: PROGRESS|n, STATUS|text, ERROR|text, IDENT|fields and last RESULT|Pass, RESULT|Fail|why
-    ''' or RESULT|Aborted. A link whose engine has ended without a result counts as aborted.
+    ''' waits: PROGRESS|n, STATUS|text, ERROR|text, IDENT|fields, SECTOR0|before|hex and
+    ''' SECTOR0|after|hex around an erase, and last RESULT|Pass, RESULT|Fail|why or RESULT|Aborted. A
+    ''' link whose engine has ended without a result counts as aborted.
     ''' </summary>
     Private Sub Timer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer.Tick
         Dim line As String
@@ -82,6 +86,16 @@ Partial Public Class frmCALDEVIAMain
                         If myDevices(x).LoggedProcess Then LogToFile(myDevices(x).Serial & ".log", rest, myDevices(x))
                     Case "IDENT"
                         Call ApplyEngineFields(line, myDevices(x))
+                    Case "SECTOR0"
+                        ' With /cryptValidation the window shows sector 0 of the drive whose erase
+                        ' started last, before and after it.
+                        If CRYPT_VALIDATION And rest.StartsWith("before|") Then
+                            validatedDrive = x
+                            frmCryptValidation.PreEraseText.Text = Mid(rest, 8)
+                            frmCryptValidation.PostEraseText.Text = ""
+                        ElseIf CRYPT_VALIDATION And validatedDrive = x Then
+                            frmCryptValidation.PostEraseText.Text = Mid(rest, 7)
+                        End If
                     Case "RESULT"
                         Call Finish_Test(x, rest)
                 End Select
@@ -121,6 +135,12 @@ Partial Public Class frmCALDEVIAMain
             myDevices(x).LastResult = "Aborted"
         End If
         myDevices(x).deviceProgress.BarColor = resultColor
+        ' The validation window tells, in the result's colour, whether the erase changed sector 0.
+        If CRYPT_VALIDATION And validatedDrive = x And frmCryptValidation.PostEraseText.Text <> "" Then
+            frmCryptValidation.Label3.Text = myDevices(x).CurrentTest & " - Drive Erase Successful? " & If(frmCryptValidation.PreEraseText.Text <> frmCryptValidation.PostEraseText.Text, My.Resources.RunTimeStrings.TRUE_YES, My.Resources.RunTimeStrings.FALSE_NO)
+            frmCryptValidation.Label3.ForeColor = resultColor
+            validatedDrive = 0
+        End If
         myDevices(x).TestElapsedTime = Now - myDevices(x).TestStartTime
         Call AppendToStatus(myDevices(x), " - " & text, resultColor, tlpDevices)
 

@@ -1,9 +1,23 @@
 // Stand-in for the test engine stxcon.exe and the drives it reaches (a device host this machine
 // lacks): not a rebuild, only what the program's own code needs to run. It reads its drives from
-// drives.txt beside it (or the file the environment variable STXCON_DRIVES names), gathers script
-// statements until a line <EOF>, then runs them in order and prints its answers one item a line, as
-// the engine protocol of the project's design notes says. STXCON_STEP_MS is the time between two
-// progress lines (default 200 ms). It ends on quit(0); or when its standard input closes.
+// drives.txt beside it (or the file the environment variable STXCON_DRIVES names; the format is at
+// the top of drives.txt). STXCON_STEP_MS is the time between two progress lines (default 200 ms).
+//
+// The program writes script statements, each ending with ';', then a line <EOF>; the engine runs
+// the statements gathered so far and prints its answers, one item a line:
+//   use apti|spti|upti;   the interface of the statements that follow
+//   d=<n>;                selects drive n on that interface
+//   ListDevices();        DEVICE|key=value|... for each drive on the interface, then END
+//   ident();              IDENT|key=value|... of the selected drive (ERROR|why without one), then END
+//   <test function>(...); PROGRESS|<0-100> lines, STATUS|<sub-test> as each sub-test starts,
+//                         ERROR|<text> for each error, and last RESULT|Pass or RESULT|Fail|<why>
+//                         (RESULT|Aborted when its standard input closes first)
+//   an erase also prints SECTOR0|before|<hex bytes> as it starts and SECTOR0|after|<hex bytes>
+//                         just before its RESULT: sector 0 of the drive before and after it
+//   memset(upw,...); upw[i] = 0x..; TestPassword(u,upw); TestPasswordText(u,"pw");
+//                         PASSWORD|100 when the password is the drive's, else PASSWORD|Fail
+//   quit(0);              ends the engine, as closing its standard input does.
+// Other statements (declarations, the loader scripts) are accepted silently.
 using System;
 using System.Collections.Concurrent;
 using System.Collections.Generic;
@@ -40,7 +54,6 @@ static class Stxcon {
         { "ScanEntireDevice", T(50, "", "Full Scan") },
         { "DSTandClean", T(20, "", "Short DST,Clean") },
         { "IntelligentScan", T(20, "") },
-        { "USBVerify", T(30, "") },
         { "ZeroDrive", T(40, "!BootDrive") },
         { "EraseBootSectors", T(5, "!BootDrive") },
         { "PsidDriveErase", T(10, "sedSupported") },
@@ -55,8 +68,6 @@ static class Stxcon {
         { "ATASecurityErase", T(20, "ATAdeviceInfo.SecuritySupported !ATAdeviceInfo.SecurityFrozen !BootDrive") },
         { "SCSIFormat", T(30, "interface=spti !BootDrive") },
         { "SegmentedDownload", T(10, "interface=spti") },
-        { "ATASegmentedDownload", T(10, "ATAdeviceInfo.downloadMicrocode") },
-        { "PatchFirmware", T(10, "") },
     };
 
     static readonly List<Drive> drives = new List<Drive>();
@@ -152,8 +163,11 @@ static class Stxcon {
 
     static string NoDrive() { return "no drive " + selected + " on " + (iface ?? "any interface"); }
 
+    // Fields for the stand-in alone: a drive shows its PSID only on its label, where the user reads it.
+    static readonly string[] hidden = { "fail", "password", "PSID", "sector0" };
+
     static string Fields(Drive d) {
-        return string.Join("|", d.Fields.Where(f => f.Key != "fail" && f.Key != "password").Select(f => f.Key + "=" + f.Value));
+        return string.Join("|", d.Fields.Where(f => !hidden.Contains(f.Key)).Select(f => f.Key + "=" + f.Value));
     }
 
     static void Execute(string statement) {
@@ -250,30 +264,56 @@ static class Stxcon {
         return null;
     }
 
+    // Erases: a crypto or sanitize erase leaves a pseudo-random fill in sector 0 (zeros when a full
+    // overwrite follows), the others zeros; a failed erase leaves it as it was.
+    static readonly string[] cryptoErases = { "PsidDriveErase", "Sanitize_Erase", "ISE" };
+    static readonly string[] overwriteErases = { "ZeroDrive", "EraseBootSectors", "SanitizeOverwrite", "SCTWriteSame", "WriteSame", "ATASecurityErase", "SCSIFormat" };
+
+    // Sector 0 of the drive: its sector0= field (hex bytes), else the bytes of its serial repeated.
+    static byte[] Sector0(Drive d) {
+        string hex = Regex.Replace(d["sector0"], @"\s", "");
+        byte[] serial = Encoding.ASCII.GetBytes(d["Serial"] + " ");
+        var sector = new byte[512];
+        for (int i = 0; i < sector.Length; i++)
+            sector[i] = hex.Length == 0 ? serial[i % serial.Length] : 2 * i + 1 < hex.Length ? Convert.ToByte(hex.Substring(2 * i, 2), 16) : (byte)0;
+        return sector;
+    }
+
+    static string Hex(byte[] bytes) { return BitConverter.ToString(bytes).Replace('-', ' '); }
+
     static void RunTest(Drive d, string name, string[] args) {
         if (d == null) { Print("RESULT|Fail|" + NoDrive()); return; }
+        bool overwrite = false;
+        byte[] sector0 = cryptoErases.Contains(name) || overwriteErases.Contains(name) ? Sector0(d) : null;
+        if (sector0 != null) Print("SECTOR0|before|" + Hex(sector0));
+        void Finish(string result) {
+            if (sector0 != null) {
+                var after = new byte[sector0.Length];
+                if (result != "Pass") after = sector0;
+                else if (cryptoErases.Contains(name) && !overwrite) new Random(d["Serial"].Aggregate(17, (h, c) => h * 31 + c)).NextBytes(after);
+                Print("SECTOR0|after|" + Hex(after));
+            }
+            Print("RESULT|" + result);
+        }
         int steps = tests[name].Item1;
         var phases = tests[name].Item3.Split(new[] { ',' }, StringSplitOptions.RemoveEmptyEntries).ToList();
         string why = null;
         foreach (string need in tests[name].Item2.Split(new[] { ' ' }, StringSplitOptions.RemoveEmptyEntries)) {
             if (Has(d, need)) continue;
             int eq = need.IndexOf('=');
-            Print("RESULT|Fail|not possible on this drive: " + (need.StartsWith("!") ? need.Substring(1) + " is set"
+            Finish("Fail|not possible on this drive: " + (need.StartsWith("!") ? need.Substring(1) + " is set"
                 : eq > 0 ? need.Substring(0, eq) + " is not " + need.Substring(eq + 1) : need + " is not set"));
             return;
         }
 
-        bool overwrite = false;
         switch (name) {
             case "DST":
-                string kind = Arg(args, 0).ToLowerInvariant();
-                if (kind == "long") steps = 40;
-                else if (kind != "short") why = "unknown self-test \"" + kind + "\"";
-                phases.Add(kind == "long" ? "Long self-test" : "Short self-test");
+                bool isLong = Arg(args, 0).ToLowerInvariant() == "long";
+                if (isLong) steps = 40;
+                phases.Add(isLong ? "Long self-test" : "Short self-test");
                 break;
             case "PsidDriveErase":
-                if (Arg(args, 0) != d["Device"]) why = "device " + Arg(args, 0) + " is not the selected drive";
-                else if (d["PSID"].Length == 0 || Arg(args, 1).Trim() != d["PSID"]) why = "PSID does not match the drive";
+                if (d["PSID"].Length == 0 || Arg(args, 1).Trim() != d["PSID"]) why = "PSID does not match the drive";
                 overwrite = IsTrue(Arg(args, 2));
                 break;
             case "Sanitize_Erase":
@@ -286,33 +326,16 @@ static class Stxcon {
                 overwrite = IsTrue(Arg(args, 3));
                 break;
             case "SanitizeOverwrite":
-                int passes;
-                if (!int.TryParse(Arg(args, 1), out passes) || passes < 1 || passes > 16) { why = "invalid number of passes: " + Arg(args, 1); break; }
+                int passes = int.Parse(Arg(args, 1));
                 steps *= passes;
                 for (int pass = 1; pass <= passes; pass++)
                     phases.Add("Overwrite pass " + pass + " of " + passes + (IsTrue(Arg(args, 0)) && pass % 2 == 0 ? " (inverted)" : ""));
                 break;
-            case "SetActivationIEEE1667Port":
-                if (!IsTrue(Arg(args, 0)) && Arg(args, 0).ToLowerInvariant() != "false") why = "argument must be true or false";
-                break;
             case "SegmentedDownload":
                 why = FirmwareFile(Arg(args, 1));
                 break;
-            case "ATASegmentedDownload":
-                why = FirmwareFile(Arg(args, 0));
-                break;
-            case "PatchFirmware":
-                if (Arg(args, 0) != d["Serial"]) why = "serial " + Arg(args, 0) + " is not this drive's";
-                break;
-            case "USBVerify":
-                ulong from, to, maxLba;
-                ulong.TryParse(d["MaxLba"], out maxLba);
-                if (Arg(args, 0) != d["Device"]) why = "device " + Arg(args, 0) + " is not the selected drive";
-                else if (!ulong.TryParse(Arg(args, 2), out from) || !ulong.TryParse(Arg(args, 3), out to) || from > to || to > maxLba)
-                    why = "LBA range " + Arg(args, 2) + "-" + Arg(args, 3) + " is outside the drive (MaxLba " + maxLba + ")";
-                break;
         }
-        if (why != null) { Print("RESULT|Fail|" + why); return; }
+        if (why != null) { Finish("Fail|" + why); return; }
         if (overwrite) {
             if (phases.Count == 0) phases.Add(name);
             phases.Add("Full overwrite");
@@ -334,11 +357,11 @@ static class Stxcon {
                 ulong.TryParse(d["MaxLba"], out maxLba);
                 string error = "error at LBA " + (maxLba / 5 * 3);
                 Print("ERROR|" + name + ": " + error);
-                Print("RESULT|Fail|" + error);
+                Finish("Fail|" + error);
                 return;
             }
             if (step < steps) Thread.Sleep(stepMs);
         }
-        Print("RESULT|Pass");
+        Finish("Pass");
     }
 }

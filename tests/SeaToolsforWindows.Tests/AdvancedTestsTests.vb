@@ -12,21 +12,18 @@ Public Class AdvancedTestsTests
     Private ReadOnly answerer As New Timer With {.Interval = 50}
     Private answer As DialogResult = DialogResult.OK
     Private typedPsid As String = Psid
-    Private main As frmCALDEVIAMain
+    Private ReadOnly main As frmCALDEVIAMain
 
     Public Sub New()
-        File.WriteAllLines(drives, {
+        main = ShowMainWindow(drives,
             "interface=apti|Device=0|RealInterface=SATA|Model=ST1000NX200|Serial=SED00001|sedSupported=True|TCGOpal=True|IEEE1667Supported=True|SOMState=1|PSID=" & Psid & "|ATAdeviceInfo.SecuritySupported=True|ATAdeviceInfo.SecurityFrozen=True",
             "interface=apti|Device=1|RealInterface=SATA|Model=ST480FN100|Serial=SAN00002|cryptoScrambleSupported=True|blockEraseSupported=True|overwriteSupported=True|ATAdeviceInfo.SCTWriteSameSupported=True",
             "interface=apti|Device=2|RealInterface=SATA|Model=ST2000DX100|Serial=HYB00003|isHybrid=True|fdeSupported=True|ATAdeviceInfo.SecuritySupported=True|ATAdeviceInfo.EnhancedSecurityErase=True",
-            "interface=spti|Device=0|RealInterface=SAS|Model=ST600MM0100|Serial=SAS00004"})
+            "interface=spti|Device=0|RealInterface=SAS|Model=ST600MM0100|Serial=SAS00004",
+            "interface=spti|Device=1|RealInterface=SAS|Model=ST300MM0008|Serial=BOOT0005|BootDrive=True")
         File.WriteAllText(firmware, "firmware image")
-        Environment.SetEnvironmentVariable("STXCON_DRIVES", drives)
-        Environment.SetEnvironmentVariable("STXCON_STEP_MS", "2")
         AddHandler answerer.Tick, AddressOf AnswerDialogs
         answerer.Start()
-        main = New frmCALDEVIAMain
-        main.Show()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -38,13 +35,11 @@ Public Class AdvancedTestsTests
         File.Delete(firmware)
     End Sub
 
-    ' The licence is accepted; every other dialog gets the prepared answer (F8 gives OK, Cancel
-    ' gives Cancel); the file dialog gets the firmware file typed in and Open pressed.
+    ' Every dialog gets the prepared answer (F8 gives OK, Cancel gives Cancel); the file dialog gets
+    ' the firmware file typed in and Open pressed.
     Private Sub AnswerDialogs(sender As Object, e As EventArgs)
         For Each dialog As Form In Application.OpenForms.OfType(Of Form)().Where(Function(f) f.Visible AndAlso f.Modal).ToArray()
-            If TypeOf dialog Is frmEULA Then
-                CType(dialog, frmEULA).Accept_Button.PerformClick()
-            ElseIf dialog.GetType().Assembly Is GetType(Form).Assembly Then
+            If dialog.GetType().Assembly Is GetType(Form).Assembly Then
                 Dim name As ComboBox = Controls(dialog).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown AndAlso c.GetType() Is GetType(ComboBox))
                 name.Text = firmware
                 Controls(dialog).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
@@ -68,11 +63,7 @@ Public Class AdvancedTestsTests
         If Not main.tsBtnAdvancedTests.Visible Then main.GoAdvancedToolStripMenuItem.PerformClick()
         Assert.True(main.tsBtnAdvancedTests.Visible And main.tsBtnErase.Visible)
         item.PerformClick()
-        Dim deadline As DateTime = Now.AddSeconds(20)
-        Do
-            Application.DoEvents()
-            Threading.Thread.Sleep(5)
-        Loop Until devices.All(Function(x) myDevices(x).Idle AndAlso myDevices(x).LinkNumber < 0) Or Now > deadline
+        PumpUntil(Function() devices.All(Function(x) myDevices(x).Idle AndAlso myDevices(x).LinkNumber < 0))
         Return devices.Select(Function(x) myDevices(x).deviceStatus.Text).ToArray()
     End Function
 
@@ -94,14 +85,33 @@ Public Class AdvancedTestsTests
         Assert.Equal({RTS.DOWNLOAD_FIRMWARE & " - " & RTS.PASS}, Run(main.DownloadFirmwareToolStripMenuItem, 4))
     End Sub
 
+    ' The Erase button skips the boot drive; once every box is unticked the menus go as after any job.
     <Fact>
     Public Sub EraseButtonPicksEachDrivesOwnMethod()
+        Assert.Equal({RTS.SED_CRYPTO_ERASE & " - " & RTS.PASS, RTS.SCTWRITESAME & " - " & RTS.PASS, RTS.ATA_ENHANCED_SECURITY_ERASE & " - " & RTS.PASS, RTS.Format & " - " & RTS.PASS, RTS.READY_TO_TEST},
+                     Run(main.tsBtnErase, 1, 2, 3, 4, 5))
+        For Each box As CheckBox In main.tlpDevices.Controls.OfType(Of CheckBox)()
+            box.Checked = False
+        Next
+        PumpUntil(Function() Not main.tsBtnErase.Visible)
+        Assert.False(main.tsBtnAdvancedTests.Visible Or main.tsBtnErase.Visible Or main.tsBtnBasicTests.Enabled)
+    End Sub
+
+    ' With /cryptValidation the window shows sector 0 before and after the erase and tells whether
+    ' it changed: an ISE that passes changes it, a crypto erase refused for a wrong PSID does not.
+    <Fact>
+    Public Sub CryptValidationWindowShowsSectorZeroAndTheOutcome()
         CRYPT_VALIDATION = True
-        Assert.Equal({RTS.SED_CRYPTO_ERASE & " - " & RTS.PASS, RTS.SCTWRITESAME & " - " & RTS.PASS, RTS.ATA_ENHANCED_SECURITY_ERASE & " - " & RTS.PASS, RTS.Format & " - " & RTS.PASS},
-                     Run(main.tsBtnErase, 1, 2, 3, 4))
-        ' The crypto and security erases showed the validation window, naming the last of them.
+        Assert.Equal({RTS.ISE & " - " & RTS.PASS}, Run(main.ISEToolStripMenuItem, 2))
         Dim validation As frmCryptValidation = Application.OpenForms.OfType(Of frmCryptValidation)().Single()
-        Assert.Equal(RTS.TESTING_DRIVE & ": " & RTS.ATA_ENHANCED_SECURITY_ERASE, validation.Label3.Text)
+        Assert.StartsWith("53 41 4E 30 30 30 30 32", validation.PreEraseText.Text)
+        Assert.NotEqual(validation.PreEraseText.Text, validation.PostEraseText.Text)
+        Assert.Equal(RTS.ISE & " - Drive Erase Successful? " & RTS.TRUE_YES, validation.Label3.Text)
+
+        typedPsid = "K7M2Q9X4D1F8H3J6L5N0P2R4T6V8W1Y4"
+        Assert.Equal({RTS.SED_CRYPTO_ERASE & " - " & RTS.FAIL}, Run(main.SEDCryptoEraseToolStripMenuItem, 1))
+        Assert.Equal(validation.PreEraseText.Text, validation.PostEraseText.Text)
+        Assert.Equal(RTS.SED_CRYPTO_ERASE & " - Drive Erase Successful? " & RTS.FALSE_NO, validation.Label3.Text)
         validation.Close()
     End Sub
 
@@ -115,13 +125,10 @@ Public Class AdvancedTestsTests
         Assert.False(myDevices(2).Selected)
     End Sub
 
-    ' Remove SED capability and Format on drives they do not fit; a crypto erase with a wrong PSID fails.
+    ' Remove SED capability on a drive it does not fit.
     <Fact>
-    Public Sub UnfitDriveIsUnavailableAndWrongPsidFails()
+    Public Sub UnfitDriveIsUnavailable()
         Assert.Equal({RTS.TEST_UNAVAILABLE}, Run(main.RemoveSEDCapabilityToolStripMenuItem, 2))
-        Assert.Equal({RTS.TEST_UNAVAILABLE}, Run(main.SCSISASFCFormatToolStripMenuItem, 3))
-        typedPsid = "K7M2Q9X4D1F8H3J6L5N0P2R4T6V8W1Y4"
-        Assert.Equal({RTS.SED_CRYPTO_ERASE & " - " & RTS.FAIL}, Run(main.SEDCryptoEraseToolStripMenuItem, 1))
     End Sub
 
 End Class

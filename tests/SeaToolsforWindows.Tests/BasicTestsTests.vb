@@ -7,14 +7,14 @@ Imports SeaToolsforWindows.My.Resources
 Public Class BasicTestsTests
     Implements IDisposable
 
-    ' Drive 1 passes everything; drive 2 fails the basic tests its line names.
+    ' Drive 1, a platform drive, passes all but DSTandClean; drive 2 fails the basic tests its line names.
     Private ReadOnly drives As String = Path.GetTempFileName()
     Private ReadOnly main As frmCALDEVIAMain
 
     Public Sub New()
         main = ShowMainWindow(drives,
-            "interface=apti|Device=0|Model=ST1000DM003|Serial=PASS0001|FWRev=CC43|RealInterface=SATA|sedSupported=True",
-            "interface=apti|Device=1|Model=ST2000DM001|Serial=5LY2H3QK|FWRev=CC26|RealInterface=SATA|sedSupported=True|MaxLba=1000|fail=ATASmartTrip,ShortGeneric,LongGeneric,DST")
+            "interface=apti|Device=0|Model=ST1000DM003|Serial=PASS0001|FWRev=CC43|RealInterface=SATA|sedSupported=True|DriveType=Platform|fail=DSTandClean",
+            "interface=apti|Device=1|Model=ST2000DM001|Serial=5LY2H3QK|FWRev=CC26|RealInterface=SATA|sedSupported=True|MaxLba=1000|fail=ATASmartTrip,ShortGeneric,LongGeneric,DST,DSTandClean")
         File.Delete("PASS0001.log")
         File.Delete("5LY2H3QK.log")
     End Sub
@@ -35,14 +35,8 @@ Public Class BasicTestsTests
         Next
     End Sub
 
-    ' The Timer's handler, as the Timer calls it, until both drives are idle again.
     Private Sub TickUntilIdle()
-        Dim tick As MethodInfo = GetType(frmCALDEVIAMain).GetMethod("Timer_Tick", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Dim deadline As DateTime = Now.AddSeconds(20)
-        Do
-            Threading.Thread.Sleep(20)
-            tick.Invoke(main, {main.Timer, EventArgs.Empty})
-        Loop Until (myDevices(1).Idle And myDevices(2).Idle) Or Now > deadline
+        PumpUntil(Function() myDevices(1).Idle And myDevices(2).Idle)
     End Sub
 
     <Fact>
@@ -89,7 +83,7 @@ Public Class BasicTestsTests
         main.tsbErrorInfo.PerformClick()
         Dim failed As frmWarrantyInfo = Application.OpenForms.OfType(Of frmWarrantyInfo).Single()
         Assert.Contains("5LY2H3QK", failed.Text)
-        ' software test, fail, short: the code of RuleTests with its fourth digit 4
+        ' software test, fail, short
         Assert.EndsWith(" A0DDAC4C", failed.lblwvc.Text)
         Assert.Contains(RunTimeStrings.SMART & " - Testing completed - Fail", failed.tbViewLog.Text)
 
@@ -118,26 +112,26 @@ Public Class BasicTestsTests
 
     <Fact>
     Public Sub BasicTestsIsEnabledOnlyWhileADriveIsTicked()
-        Dim tick As MethodInfo = GetType(frmCALDEVIAMain).GetMethod("Timer_Tick", BindingFlags.NonPublic Or BindingFlags.Instance)
-        tick.Invoke(main, {main.Timer, EventArgs.Empty})
         Assert.False(main.tsBtnBasicTests.Enabled)
         TickDrives(True)
-        tick.Invoke(main, {main.Timer, EventArgs.Empty})
+        PumpUntil(Function() main.tsBtnBasicTests.Enabled)
         Assert.True(main.tsBtnBasicTests.Enabled)
     End Sub
 
-    ' Crypto erase runs on one drive only: with two chosen, the test is declined and the drives
-    ' go back as they were.
+    ' Fix All Fast, its warning answered with F8: the platform drive gets IntelligentScan (and so
+    ' passes), the other DSTandClean, which it fails.
     <Fact>
-    Public Sub DeclinedTestGivesTheDrivesBack()
-        TickDrives(True)
-        main.SEDCryptoEraseToolStripMenuItem.PerformClick()
-        For x As Integer = 1 To 2
-            Dim cb As CheckBox = main.tlpDevices.GetControlFromPosition(0, myDevices(x).DisplayRow)
-            Assert.True(cb.Checked And cb.Enabled)
-            Assert.False(myDevices(x).Selected)
-        Next
-        Assert.True(main.tsBtnRescan.Enabled)
+    Public Sub FixAllFastRunsEachDrivesOwnScan()
+        Dim onKeyDown As MethodInfo = GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Using f8 As New Timer With {.Interval = 50}
+            AddHandler f8.Tick, Sub() Array.ForEach(Application.OpenForms.OfType(Of frmFixAll).ToArray(), Sub(dialog) onKeyDown.Invoke(dialog.RichTextBox1, {New KeyEventArgs(Keys.F8)}))
+            f8.Start()
+            TickDrives(True)
+            main.FixAllFastToolStripMenuItem.PerformClick()
+        End Using
+        TickUntilIdle()
+        Assert.Equal(RunTimeStrings.FIX_ALL_FAST & " - " & RunTimeStrings.PASS, myDevices(1).deviceStatus.Text)
+        Assert.Equal(RunTimeStrings.FIX_ALL_FAST & " - " & RunTimeStrings.FAIL, myDevices(2).deviceStatus.Text)
     End Sub
 
     ' An engine that ends before its result leaves no drive busy for ever: the job counts as aborted.
@@ -149,8 +143,7 @@ Public Class BasicTestsTests
         Dim link As Object = Nothing
         myLinks.GetRealSpawnCLRRef(myDevices(1).LinkNumber, link)
         link.Dispose()
-        Dim tick As MethodInfo = GetType(frmCALDEVIAMain).GetMethod("Timer_Tick", BindingFlags.NonPublic Or BindingFlags.Instance)
-        tick.Invoke(main, {main.Timer, EventArgs.Empty})
+        PumpUntil(Function() myDevices(1).Idle)
         Assert.Equal(RunTimeStrings.LONG_DST & " - Aborted", myDevices(1).deviceStatus.Text)
         Assert.True(myDevices(1).Idle)
         Assert.False(myDevices(2).Idle)

@@ -29,27 +29,33 @@ Public Class HelpMenuTests
         Assert.Equal("frmUpdateAvailable", shown)
     End Sub
 
+    ' The About box's check hides the box; after the answer the main window takes clicks again.
     <Fact>
     Public Sub AboutsButtonFindsNoUpdateWhenThePageNamesThisVersion()
+        Dim enabledAfter As Boolean? = Nothing
         Dim shown As String = CheckWithPage(GetType(frmAbout).Assembly.GetName().Version.ToString(), Sub(main)
-                Using about As Timer = Answer(Of frmAbout)(Sub(f) f.CheckForUpdateButton.PerformClick())
+                Using about As Timer = Answer(Of frmAbout)(Sub(f)
+                                                                 If Not f.Visible Then Exit Sub
+                                                                 f.CheckForUpdateButton.PerformClick()
+                                                                 enabledAfter = main.Enabled
+                                                                 f.Close()
+                                                             End Sub)
                     main.AboutToolStripMenuItem.PerformClick()
+                    PumpUntil(Function() enabledAfter.HasValue)
                 End Using
             End Sub)
         Assert.Equal("frmNoUpdateAvailable", shown)
+        Assert.True(enabledAfter)
     End Sub
 
     <Fact>
     Public Sub AboutsLicenceButtonShowsTheLicenceWithOkOnly()
         Dim main As frmCALDEVIAMain = StartMain(FdeDrive)
-        Dim eula As frmEULA = Nothing
-        Using about As Timer = Answer(Of frmAbout)(Sub(f)
-                                                         f.LicenseButton.PerformClick()
-                                                         eula = Application.OpenForms.OfType(Of frmEULA).FirstOrDefault()
-                                                         f.OkButton.PerformClick()
-                                                     End Sub)
-            main.AboutToolStripMenuItem.PerformClick()
-        End Using
+        main.AboutToolStripMenuItem.PerformClick()
+        Dim about As frmAbout = Application.OpenForms.OfType(Of frmAbout).Single()
+        about.LicenseButton.PerformClick()
+        Dim eula As frmEULA = Application.OpenForms.OfType(Of frmEULA).Single()
+        about.OkButton.PerformClick()
         Assert.True(eula.OK_Button.Visible)
         Assert.False(eula.Accept_Button.Visible Or eula.Decline_Button.Visible)
         eula.Close()
@@ -192,14 +198,8 @@ Public Class HelpMenuTests
     End Sub
 
     Private Function StartMain(ParamArray lines() As String) As frmCALDEVIAMain
-        File.WriteAllLines(drives, lines)
-        Environment.SetEnvironmentVariable("STXCON_DRIVES", drives)
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
-        Dim main As New frmCALDEVIAMain
-        Using accept As Timer = Answer(Of frmEULA)(Sub(eula) eula.Accept_Button.PerformClick())
-            main.Show()
-        End Using
-        Return main
+        Return ShowMainWindow(drives, lines)
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -17,4 +17,13 @@ Module StartWithDrives
         End Using
     End Function
 
+    ' Lets the main window's Timer (and any dialog's) fire until the condition holds, 20 s at most.
+    Sub PumpUntil(ByVal done As Func(Of Boolean))
+        Dim deadline As DateTime = Now.AddSeconds(20)
+        Do
+            Application.DoEvents()
+            Threading.Thread.Sleep(5)
+        Loop Until done() Or Now > deadline
+    End Sub
+
 End Module
