@@ -24,9 +24,8 @@ Module wmi_functions
     Function Driver_Provider_Query(ByVal deviceId As String) As String
         Dim objItem As Object
         Driver_Provider_Query = ""
-        ' WQL strings escape the backslashes of a device id.
-        For Each objItem In GetObject("winmgmts:\\.\root\cimv2").ExecQuery("Select DriverProviderName From Win32_PnPSignedDriver Where DeviceID = '" & deviceId.Replace("\", "\\") & "'")
-            Driver_Provider_Query = objItem.DriverProviderName & ""
+        For Each objItem In GetObject("winmgmts:\\.\root\cimv2").ExecQuery("Select DeviceID, DriverProviderName From Win32_PnPSignedDriver")
+            If objItem.DeviceID & "" = deviceId Then Driver_Provider_Query = objItem.DriverProviderName & ""
         Next
     End Function
 
@@ -37,12 +36,14 @@ Module wmi_functions
         For Each objItem In objWMIService.ExecQuery("Select SystemDrive From Win32_OperatingSystem")
             properties.driveLetter = CStr(objItem.SystemDrive)
         Next
-        For Each objItem In objWMIService.ExecQuery("Select * From Win32_LogicalDisk Where DeviceID = '" & properties.driveLetter & "'")
-            properties.capacity = CDbl(objItem.Size)
-            properties.freeSpace = CDbl(objItem.FreeSpace)
-            properties.type = CStr(objItem.Description)
-            properties.fileSystem = CStr(objItem.FileSystem)
-            properties.volumeName = CStr(objItem.VolumeName)
+        For Each objItem In objWMIService.ExecQuery("Select * From Win32_LogicalDisk")
+            If objItem.DeviceID = properties.driveLetter Then
+                properties.capacity = CDbl(objItem.Size)
+                properties.freeSpace = CDbl(objItem.FreeSpace)
+                properties.type = CStr(objItem.Description)
+                properties.fileSystem = CStr(objItem.FileSystem)
+                properties.volumeName = CStr(objItem.VolumeName)
+            End If
         Next
     End Sub
 
@@ -52,10 +53,12 @@ Module wmi_functions
         Dim objPartition As Object
         Dim objDisk As Object
         GetBootDriveSerialNumber = ""
-        For Each objPartition In objWMIService.ExecQuery("Select DiskIndex From Win32_DiskPartition Where BootPartition = True")
-            For Each objDisk In objWMIService.ExecQuery("Select SerialNumber From Win32_DiskDrive Where Index = " & objPartition.DiskIndex)
-                GetBootDriveSerialNumber = Trim(objDisk.SerialNumber & "")
-            Next
+        For Each objPartition In objWMIService.ExecQuery("Select BootPartition, DiskIndex From Win32_DiskPartition")
+            If objPartition.BootPartition Then
+                For Each objDisk In objWMIService.ExecQuery("Select Index, SerialNumber From Win32_DiskDrive")
+                    If objDisk.Index = objPartition.DiskIndex Then GetBootDriveSerialNumber = Trim(objDisk.SerialNumber & "")
+                Next
+            End If
         Next
     End Function
 

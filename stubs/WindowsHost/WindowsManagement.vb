@@ -1,7 +1,7 @@
 ' Stand-in for Windows Management (WMI), which this machine lacks. GetObject in the global namespace is
 ' chosen by the compiler before Microsoft.VisualBasic's, so the program's own GetObject("winmgmts:...")
-' calls get a small WMI service here. Its ExecQuery("Select ... From <Class> [Where <Property> = <value>
-' [And ...]]") answers the program's few queries from this machine's state: volumes (DriveInfo and
+' calls get a small WMI service here. Its ExecQuery("Select ... From <Class>") answers with every instance
+' of the class (the program picks its rows itself) from this machine's state: volumes (DriveInfo and
 ' /proc/self/mountinfo), disks and partitions (/sys/block), PCI controllers and their bound drivers and
 ' video memory (/sys/bus/pci). There is no antivirus product here, so AntiVirusProduct answers none,
 ' unless the environment variable WMI_ANTIVIRUS gives products: products separated by ";", each a list
@@ -37,15 +37,9 @@ Namespace WindowsHost
         End Sub
 
         Public Function ExecQuery(ByVal query As String) As Object
-            Dim m = Regex.Match(query, "^\s*select\s+.+?\s+from\s+(\w+)(\s+where\s+(.+))?\s*$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+            Dim m = Regex.Match(query, "^\s*select\s+.+?\s+from\s+(\w+)\s*$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
             If Not m.Success Then Throw New COMException("Invalid query", &H80041017)
-            Dim items = Instances(m.Groups(1).Value.ToLowerInvariant())
-            For Each c As Match In Regex.Matches(m.Groups(3).Value, "(\w+)\s*=\s*('(?:[^'\\]|\\.)*'|""(?:[^""\\]|\\.)*""|\S+)")
-                Dim name = c.Groups(1).Value
-                Dim value = Regex.Replace(c.Groups(2).Value.Trim("'"c, """"c), "\\(.)", "$1")
-                items = items.Where(Function(o) String.Equals(CStr(o.GetType().GetProperty(name, BindingFlags.IgnoreCase Or BindingFlags.Public Or BindingFlags.Instance).GetValue(o)), value, StringComparison.OrdinalIgnoreCase)).ToList()
-            Next
-            Return items
+            Return Instances(m.Groups(1).Value.ToLowerInvariant())
         End Function
 
         Private Function Instances(ByVal wmiClass As String) As List(Of Object)
@@ -56,7 +50,7 @@ Namespace WindowsHost
             If cimv2 AndAlso wmiClass = "win32_diskdrive" Then Return DiskDrives()
             If cimv2 AndAlso wmiClass = "win32_diskpartition" Then Return DiskPartitions()
             If cimv2 AndAlso wmiClass = "win32_videocontroller" Then
-                Return PciDevices("03").Select(Function(d) CObj(New Win32_VideoController With {.PNPDeviceID = PnpId(d), .AdapterRAM = ReadLong(Path.Combine(d, "mem_info_vram_total"))})).ToList()
+                Return PciDevices("03").Select(Function(d) CObj(New Win32_VideoController With {.AdapterRAM = ReadLong(Path.Combine(d, "mem_info_vram_total"))})).ToList()
             End If
             If cimv2 AndAlso wmiClass = "win32_idecontroller" Then
                 ' IDE and SATA (AHCI) controllers, which Windows lists as IDE ATA/ATAPI controllers.
@@ -97,19 +91,19 @@ Namespace WindowsHost
             Dim disks As New List(Of Object)
             For Each d In DriveInfo.GetDrives().Where(Function(x) x.IsReady)
                 Dim info = MountInfo(d.Name)
-                Dim type As UInteger = 3UI, description = "Local Fixed Disk"
+                Dim description = "Local Fixed Disk"
                 Select Case d.DriveType
-                    Case DriveType.Removable : type = 2UI : description = "Removable Disk"
-                    Case DriveType.Network : type = 4UI : description = "Network Connection"
-                    Case DriveType.CDRom : type = 5UI : description = "CD-ROM Disc"
-                    Case DriveType.Ram : type = 6UI : description = "RAM Disk"
+                    Case DriveType.Removable : description = "Removable Disk"
+                    Case DriveType.Network : description = "Network Connection"
+                    Case DriveType.CDRom : description = "CD-ROM Disc"
+                    Case DriveType.Ram : description = "RAM Disk"
                 End Select
                 ' A volume's name is its file system label, where one links to the volume's device.
                 Dim label = ""
                 If Directory.Exists("/dev/disk/by-label") Then
                     label = Directory.GetFileSystemEntries("/dev/disk/by-label").Where(Function(l) Path.GetFullPath(Path.Combine("/dev/disk/by-label", LinkTarget(l))) = info(2)).Select(Function(l) Regex.Unescape(Path.GetFileName(l).Replace("\x", "\u00"))).FirstOrDefault()
                 End If
-                disks.Add(New Win32_LogicalDisk With {.DeviceID = d.Name, .Size = d.TotalSize, .FreeSpace = d.TotalFreeSpace, .DriveType = type, .Description = description,
+                disks.Add(New Win32_LogicalDisk With {.DeviceID = d.Name, .Size = d.TotalSize, .FreeSpace = d.TotalFreeSpace, .Description = description,
                           .FileSystem = If(info(1) = "", d.DriveFormat, info(1)), .VolumeName = If(label, "")})
             Next
             Return disks
@@ -122,11 +116,11 @@ Namespace WindowsHost
 
         Private Shared Function DiskDrives() As List(Of Object)
             Dim names = DiskNames()
-            Return names.Select(Function(n, i) CObj(New Win32_DiskDrive With {.Index = CUInt(i), .DeviceID = "/dev/" & n,
+            Return names.Select(Function(n, i) CObj(New Win32_DiskDrive With {.Index = CUInt(i),
                 .SerialNumber = If(ReadText("/sys/block/" & n & "/serial"), If(ReadText("/sys/block/" & n & "/device/serial"), ""))})).ToList()
         End Function
 
-        ' A disk's partitions; a disk formatted whole (no partition table) is its own partition 0. The boot
+        ' A disk's partitions; a disk formatted whole (no partition table) is its own partition. The boot
         ' partition is the one that holds the volume mounted at "/".
         Private Shared Function DiskPartitions() As List(Of Object)
             Dim rootDevice = MountInfo("/")(0)
@@ -136,9 +130,8 @@ Namespace WindowsHost
                 Dim disk = "/sys/block/" & names(i)
                 Dim parts = Directory.GetDirectories(disk).Where(Function(p) File.Exists(Path.Combine(p, "partition"))).OrderBy(Function(p) CInt(ReadText(Path.Combine(p, "partition")))).ToList()
                 If parts.Count = 0 Then parts.Add(disk)
-                For j = 0 To parts.Count - 1
-                    partitions.Add(New Win32_DiskPartition With {.DiskIndex = CUInt(i), .Index = CUInt(j), .DeviceID = "Disk #" & i & ", Partition #" & j,
-                                   .BootPartition = ReadText(Path.Combine(parts(j), "dev")) = rootDevice})
+                For Each p In parts
+                    partitions.Add(New Win32_DiskPartition With {.DiskIndex = CUInt(i), .BootPartition = ReadText(Path.Combine(p, "dev")) = rootDevice})
                 Next
             Next
             Return partitions
@@ -193,7 +186,6 @@ Namespace WindowsHost
         Public Property DeviceID As String
         Public Property Size As Long
         Public Property FreeSpace As Long
-        Public Property DriveType As UInteger
         Public Property Description As String
         Public Property FileSystem As String
         Public Property VolumeName As String
@@ -201,19 +193,15 @@ Namespace WindowsHost
 
     Public Class Win32_DiskDrive
         Public Property Index As UInteger
-        Public Property DeviceID As String
         Public Property SerialNumber As String
     End Class
 
     Public Class Win32_DiskPartition
         Public Property DiskIndex As UInteger
-        Public Property Index As UInteger
-        Public Property DeviceID As String
         Public Property BootPartition As Boolean
     End Class
 
     Public Class Win32_VideoController
-        Public Property PNPDeviceID As String
         Public Property AdapterRAM As Object
     End Class
 
