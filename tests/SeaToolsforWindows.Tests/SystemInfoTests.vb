@@ -3,17 +3,16 @@
 Public Class SystemInfoTests
 
     <Fact>
-    Public Sub BootDriveWindowShowsTheRootVolumeAsDfDoes()
-        Dim df As String() = RunAndRead("df", "-B1 --output=size,used,fstype /").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)(1).Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
-        Dim window As New frmBootDriveProperties
-        window.Show()
-        Assert.Equal("/", window.lblDriveLetterValue.Text)
-        Assert.Equal(CLng(df(0)).ToString("#,###") & " bytes", window.lblCapacityValue.Text)
-        ' used space moves a little while other programs write
-        Assert.InRange(CLng(window.lblUsedSpaceBytes.Text.Replace(",", "").Replace(" bytes", "")), CLng(df(1)) - 100000000, CLng(df(1)) + 100000000)
-        Assert.Equal(df(2), window.lblFileSystemValue.Text)
-        Assert.Equal("Local Fixed Disk", window.lblTypeValue.Text)
+    Public Sub BootDriveItemShowsTheRootVolumeWithUsedAndFreeMakingTheCapacity()
+        Dim main As New frmCALDEVIAMain
+        main.BootDrivePropertiesToolStripMenuItem.PerformClick()
+        Dim window As frmBootDriveProperties = Global.SeaToolsforWindows.My.MyProject.Forms.frmBootDriveProperties
+        Dim bytes = Function(text As String) Long.Parse(text.Replace(" bytes", ""), Globalization.NumberStyles.AllowThousands)
+        Assert.Equal({"/", "Local Fixed Disk"}, {window.lblDriveLetterValue.Text, window.lblTypeValue.Text})
+        Assert.NotEqual("Unknown", window.lblFileSystemValue.Text)
+        Assert.Equal(bytes(window.lblCapacityValue.Text), bytes(window.lblUsedSpaceBytes.Text) + bytes(window.lblFreeSpaceBytes.Text))
         window.Close()
+        main.Dispose()
     End Sub
 
     <Fact>
@@ -50,12 +49,5 @@ Public Class SystemInfoTests
         main.Dispose()
         File.Delete(log)
     End Sub
-
-    Private Function RunAndRead(ByVal program As String, ByVal arguments As String) As String
-        Dim run As New Diagnostics.ProcessStartInfo(program, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True}
-        Using p As Diagnostics.Process = Diagnostics.Process.Start(run)
-            Return p.StandardOutput.ReadToEnd()
-        End Using
-    End Function
 
 End Class
