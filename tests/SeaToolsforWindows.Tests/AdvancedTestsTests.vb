@@ -9,7 +9,7 @@ Public Class AdvancedTestsTests
     Private Const Psid As String = "K7M2Q9X4D1F8H3J6L5N0P2R4T6V8W1Y3"
     Private ReadOnly drives As String = Path.GetTempFileName()
     Private ReadOnly firmware As String = Path.GetTempFileName()
-    Private ReadOnly answerer As New Timer With {.Interval = 50}
+    Private ReadOnly answerer As Timer
     Private answer As DialogResult = DialogResult.OK
     Private typedPsid As String = Psid
     Private ReadOnly main As frmCALDEVIAMain
@@ -22,8 +22,7 @@ Public Class AdvancedTestsTests
             "interface=spti|Device=0|RealInterface=SAS|Model=ST600MM0100|Serial=SAS00004",
             "interface=spti|Device=1|RealInterface=SAS|Model=ST300MM0008|Serial=BOOT0005|BootDrive=True")
         File.WriteAllText(firmware, "firmware image")
-        AddHandler answerer.Tick, AddressOf AnswerDialogs
-        answerer.Start()
+        answerer = StartWithDrives.Answer(Of Form)(AddressOf AnswerDialog)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -37,22 +36,17 @@ Public Class AdvancedTestsTests
 
     ' Every dialog gets the prepared answer (F8 gives OK, Cancel gives Cancel); the file dialog gets
     ' the firmware file typed in and Open pressed.
-    Private Sub AnswerDialogs(sender As Object, e As EventArgs)
-        For Each dialog As Form In Application.OpenForms.OfType(Of Form)().Where(Function(f) f.Visible AndAlso f.Modal).ToArray()
-            If dialog.GetType().Assembly Is GetType(Form).Assembly Then
-                Dim name As ComboBox = Controls(dialog).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown AndAlso c.GetType() Is GetType(ComboBox))
-                name.Text = firmware
-                Controls(dialog).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
-            Else
-                If TypeOf dialog Is frmCryptoErase Then CType(dialog, frmCryptoErase).TextBox1.Text = typedPsid
-                dialog.DialogResult = If(TypeOf dialog Is frmAdvancedTestConsent, DialogResult.OK, answer)
-            End If
-        Next
+    Private Sub AnswerDialog(dialog As Form)
+        If Not (dialog.Visible AndAlso dialog.Modal) Then Exit Sub
+        If dialog.GetType().Name = "DialogForm" Then
+            Dim name As ComboBox = AllControls(dialog).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown AndAlso c.GetType() Is GetType(ComboBox))
+            name.Text = firmware
+            AcceptFileDialog(dialog)
+        Else
+            If TypeOf dialog Is frmCryptoErase Then CType(dialog, frmCryptoErase).TextBox1.Text = typedPsid
+            dialog.DialogResult = If(TypeOf dialog Is frmAdvancedTestConsent, DialogResult.OK, answer)
+        End If
     End Sub
-
-    Private Shared Function Controls(parent As Control) As IEnumerable(Of Control)
-        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(Controls(c)))
-    End Function
 
     ' Ticks the drives' boxes, enters advanced mode if it is not open, clicks the item and waits
     ' until the drives are idle again; gives each drive's status text.

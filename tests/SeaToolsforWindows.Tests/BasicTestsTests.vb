@@ -123,9 +123,7 @@ Public Class BasicTestsTests
     <Fact>
     Public Sub FixAllFastRunsEachDrivesOwnScan()
         Dim onKeyDown As MethodInfo = GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Using f8 As New Timer With {.Interval = 50}
-            AddHandler f8.Tick, Sub() Array.ForEach(Application.OpenForms.OfType(Of frmFixAll).ToArray(), Sub(dialog) onKeyDown.Invoke(dialog.RichTextBox1, {New KeyEventArgs(Keys.F8)}))
-            f8.Start()
+        Using f8 As Timer = Answer(Of frmFixAll)(Sub(dialog) onKeyDown.Invoke(dialog.RichTextBox1, {New KeyEventArgs(Keys.F8)}))
             TickDrives(True)
             main.FixAllFastToolStripMenuItem.PerformClick()
         End Using

@@ -244,30 +244,6 @@ Public Class HelpMenuTests
         Return shown
     End Function
 
-    ' A timer that hands each open form of type T to the action: the test's answer to a dialog.
-    Private Shared Function Answer(Of T As Form)(ByVal action As Action(Of T)) As Timer
-        Dim tick As New Timer With {.Interval = 50}
-        AddHandler tick.Tick, Sub() Array.ForEach(Application.OpenForms.OfType(Of T).ToArray(), action)
-        tick.Start()
-        Return tick
-    End Function
-
-    ' Presses Save or Open on the file dialog (Mono's CommonDialog form), keeping the name it shows.
-    Private Shared Sub AcceptFileDialog(ByVal dialog As Form)
-        If dialog.GetType().Name <> "DialogForm" Then Exit Sub
-        Dim pending As New Stack(Of Control)(dialog.Controls.Cast(Of Control))
-        While pending.Count > 0
-            Dim ctl As Control = pending.Pop()
-            If TypeOf ctl Is Button AndAlso (ctl.Text = "Save" Or ctl.Text = "Open") Then
-                CType(ctl, Button).PerformClick()
-                Exit Sub
-            End If
-            For Each child As Control In ctl.Controls
-                pending.Push(child)
-            Next
-        End While
-    End Sub
-
     Private Shared Sub FillIn(ByVal form As frmPasswordBackup, ByVal password As String)
         form.tbYear.Text = "1980"
         form.tbFirstName.Text = "Ada"

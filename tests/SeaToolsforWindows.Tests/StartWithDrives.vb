@@ -8,13 +8,31 @@ Module StartWithDrives
         File.WriteAllLines(drives, lines)
         Environment.SetEnvironmentVariable("STXCON_DRIVES", drives)
         Environment.SetEnvironmentVariable("STXCON_STEP_MS", "5")
-        Using accept As New Timer With {.Interval = 100}
-            AddHandler accept.Tick, Sub() Array.ForEach(Application.OpenForms.OfType(Of frmEULA).ToArray(), Sub(eula) eula.Accept_Button.PerformClick())
-            accept.Start()
+        Using accept As Timer = Answer(Of frmEULA)(Sub(eula) eula.Accept_Button.PerformClick())
             Dim main As New frmCALDEVIAMain
             main.Show()
             Return main
         End Using
+    End Function
+
+    ' A timer that hands each open form of type T to the action: the test's answer to a dialog.
+    Function Answer(Of T As Form)(ByVal action As Action(Of T)) As Timer
+        Dim tick As New Timer With {.Interval = 50}
+        AddHandler tick.Tick, Sub() Array.ForEach(Application.OpenForms.OfType(Of T).ToArray(), action)
+        tick.Start()
+        Return tick
+    End Function
+
+    ' Presses Save or Open on the file dialog (Mono's CommonDialog form), keeping the name it shows.
+    Sub AcceptFileDialog(ByVal dialog As Form)
+        If dialog.GetType().Name <> "DialogForm" Then Exit Sub
+        Dim button As Button = AllControls(dialog).OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "Save" Or b.Text = "Open")
+        If button IsNot Nothing Then button.PerformClick()
+    End Sub
+
+    ' Every control inside the parent, at any depth.
+    Function AllControls(ByVal parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
     End Function
 
     ' Lets the main window's Timer (and any dialog's) fire until the condition holds, 20 s at most.
