@@ -49,15 +49,15 @@ Partial Public Class frmCALDEVIAMain
         Call UpDateCheckMark(device, tlpDevices)
     End Sub
 
-    ' The drive whose sector 0 the erase validation window shows (0: none).
-    Private validatedDrive As Integer
-
     Private Sub Reenable_Rescan_When_Idle()
         For x As Integer = 1 To deviceCount
             If Not myDevices(x).Idle Then Exit Sub
         Next
         tsBtnRescan.Enabled = True
     End Sub
+
+    ' The drive whose sector 0 the erase validation window shows (0: none).
+    Private validatedDrive As Integer
 
     ''' <summary>
     ''' Reads the lines the engine printed for each busy drive (not Idle, with a link) until none
