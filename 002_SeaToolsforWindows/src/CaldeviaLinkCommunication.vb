@@ -21,8 +21,10 @@ Module CaldeviaLinkCommunication
         caldeviaLinkLocal = Nothing
         Call myLinks.GetRealSpawnCLRRef(linkNumber, caldeviaLinkLocal)
         ' A CrLf is always appended, so the execute marker arrives as "<EOF>" followed by two line
-        ' breaks.
-        varRet = caldeviaLinkLocal.Write(command + vbCrLf)
+        ' breaks. With no live link nothing is written.
+        If Not caldeviaLinkLocal Is Nothing Then
+            varRet = caldeviaLinkLocal.Write(command + vbCrLf)
+        End If
         Return varRet
     End Function
 

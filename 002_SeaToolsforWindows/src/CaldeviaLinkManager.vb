@@ -32,6 +32,7 @@ Public Class CaldeviaLinkManager
             If LinkHandle(i) Is Nothing Then
                 Call StartLink(i)
             ElseIf LinkHandle(i).IsValid = False Then
+                LinkHandle(i).Dispose()
                 Call StartLink(i)
             End If
             If inUse(i) = False Then

@@ -16,7 +16,7 @@ Public Class ModelNumberValidation
         If (testModelNumber IsNot String.Empty) Then
 
             ' ATA : model number checking
-            If (String.Compare(testModelNumber.Substring(0, 2), "ST") = 0 Or testModelNumber.Contains("DALVETIA") = True) Then
+            If (testModelNumber.StartsWith("ST") Or testModelNumber.Contains("DALVETIA") = True) Then
 
                 okToContinue = True
 

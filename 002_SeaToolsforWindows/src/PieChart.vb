@@ -57,6 +57,9 @@ Public Class PieChart
         Dim Radius As Double
         Dim myAngles As Array = Nothing
         myAngles = Me.ConvertValuesToAngles(m_values.ToArray)
+        If m_BitmapDark IsNot Nothing Then m_BitmapDark.Dispose()
+        If m_BitmapLight IsNot Nothing Then m_BitmapLight.Dispose()
+        If m_BitmapLabel IsNot Nothing Then m_BitmapLabel.Dispose()
         m_BitmapDark = Nothing
         m_BitmapLight = Nothing
         m_BitmapLabel = Nothing
@@ -123,15 +126,17 @@ Public Class PieChart
 
                 ' colorIndex counts only drawn slices, and it is fixed before iNDX changes so both
                 ' layers share one colour.
-                colorIndex = CShort(iNDX Mod (m_Colors.Length - 1))
+                colorIndex = CShort(iNDX Mod m_Colors.Length)
                 ColrA = Me.DarkShade(m_Colors(colorIndex))
+                Dim darkBrush As New SolidBrush(ColrA), lightBrush As New SolidBrush(m_Colors(colorIndex))
 
                 X = CInt(Convert.ToInt32(Radius * (Math.Cos(sX) * widthAdjust)) + Radius + XOFFSET)
                 Y = CInt(Convert.ToInt32(Radius * (Math.Sin(sX) * heightAdjust)) + Radius + YOFFSET)
-                gg.FillPie(New SolidBrush(ColrA), X, Y, pWIDTH, pHEIGHT, myAngles(Counter), myAngles(Counter + 1) - myAngles(Counter))
+                gg.FillPie(darkBrush, X, Y, pWIDTH, pHEIGHT, myAngles(Counter), myAngles(Counter + 1) - myAngles(Counter))
 
                 iNDX += 1
-                g2.FillPie(New SolidBrush(m_Colors(colorIndex)), X, Y, pWIDTH, pHEIGHT, myAngles(Counter), myAngles(Counter + 1) - myAngles(Counter))
+                g2.FillPie(lightBrush, X, Y, pWIDTH, pHEIGHT, myAngles(Counter), myAngles(Counter + 1) - myAngles(Counter))
+                darkBrush.Dispose() : lightBrush.Dispose()
             End If
         Next
 
@@ -230,6 +235,7 @@ Public Class PieChart
         Next
 
         picGraphics.Dispose()
+        g.Dispose() : gg.Dispose() : g2.Dispose()
 
         RedrawChart(PicBox)
     End Sub
@@ -243,6 +249,7 @@ Public Class PieChart
         SlcNum = SelectedSlice(X, Y, PicBox)
         If SlcNum <> m_lastSliceSelected Then
             ' Drops the old outline before repainting. HighlightSlice then draws the new one.
+            If m_HilightedBitmap IsNot Nothing Then m_HilightedBitmap.Dispose()
             m_HilightedBitmap = Nothing
             RedrawChart(PicBox)
             If SlcNum > -1 Then
@@ -311,7 +318,7 @@ Public Class PieChart
 
                 X1 = CInt(Convert.ToInt32(Radius * (Math.Cos(sX) * widthAdjust)) + Radius + XOFFSET)
                 Y1 = CInt(Convert.ToInt32(Radius * (Math.Sin(sX) * heightAdjust)) + Radius + YOFFSET)
-                gg.FillPie(New SolidBrush(Color.Black), X1, Y1, pWIDTH, pHEIGHT, myAngles(Counter), myAngles(Counter + 1) - myAngles(Counter))
+                gg.FillPie(Brushes.Black, X1, Y1, pWIDTH, pHEIGHT, myAngles(Counter), myAngles(Counter + 1) - myAngles(Counter))
 
                 If DarkBmp.GetPixel(X, Y).ToArgb() = Color.Black.ToArgb() Then
                     SelectedSlice = Counter
@@ -320,6 +327,8 @@ Public Class PieChart
             End If
         Next
         g.Dispose()
+        gg.Dispose()
+        DarkBmp.Dispose()
     End Function
 
     Private Sub HighlightSlice(ByVal SelectedSlice As Integer, ByVal PicBox As PictureBox)
@@ -378,6 +387,7 @@ Public Class PieChart
         gg.DrawPie(Pens.Black, X1, Y1, pWIDTH, pHEIGHT, myAngles(iNDX), myAngles(iNDX + 1) - myAngles(iNDX))
 
         g.Dispose()
+        gg.Dispose()
 
         RedrawChart(PicBox)
     End Sub
@@ -391,6 +401,7 @@ Public Class PieChart
         Dim JUST_BLENDED As Short = 10
         Dim g As Graphics = PicBox.CreateGraphics()
         Dim offscreenBmp As New Bitmap(PicBox.ClientSize.Width, PicBox.ClientSize.Height, g)
+        Dim previousImage As Image = PicBox.Image
         PicBox.Image = offscreenBmp
 
         g.Dispose()
@@ -415,6 +426,8 @@ Public Class PieChart
         g.DrawImage(m_BitmapLabel, 0, 0)
         g.Dispose()
         PicBox.Image = myImage
+        offscreenBmp.Dispose()
+        If previousImage IsNot Nothing Then previousImage.Dispose()
     End Sub
 
     ''' <summary>

@@ -85,7 +85,7 @@ Public Class RmaValidationCode
             RmaRet = RmaRet Or RMA_VC_RET_INVALID_TEST_RESULT
         End If
 
-        ' If any flag is set, the field's current value is returned unchanged, not the flags.
+        ' If any flag is set, the flags are returned.
         If RmaRet = RMA_VC_RET_PASS Then
 
             serialNumber.Trim()
@@ -189,6 +189,8 @@ Public Class RmaValidationCode
                 Return RMA_VC_RET_INVALID_SN_STRING
             End If
 
+        Else
+            Return RmaRet
         End If
 
         Return rmaValidationCode

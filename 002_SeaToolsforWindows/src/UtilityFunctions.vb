@@ -332,7 +332,7 @@ Module UtilityFunctions
             logmsg = "TestPassword(" + userMaster.ToString + ",upw);" & vbCrLf
 
         Else
-            logmsg = "TestPasswordText(" + userMaster.ToString + ",""" + pw + """);" & vbCrLf
+            logmsg = "TestPasswordText(" + userMaster.ToString + ",""" + pw.Replace("\", "\\").Replace("""", "\""") + """);" & vbCrLf
         End If
 
         Link_Write_With_Execute(myDevices(index).LinkNumber, logmsg)
@@ -665,7 +665,7 @@ Module UtilityFunctions
                 Return Hex(KeyScanCodes(keys).ScanCode).PadLeft(2, "0"c)
             End If
         Next keys
-        Return 0
+        Return "00"
     End Function
 
     Sub EncryptData(ByVal data As String, ByVal outName As String, ByVal desKey() As Byte, ByVal desIV() As Byte)
@@ -752,8 +752,8 @@ Module UtilityFunctions
             'Check the version on the web
             str = Split(myString, ".", , CompareMethod.Text)
             major = Val(str(0))
-            minor = Val(str(2))
-            buildNumber = Val(str(1))
+            minor = Val(str(1))
+            buildNumber = Val(str(2))
             revision = Val(str(3))
 
 
@@ -764,14 +764,14 @@ Module UtilityFunctions
             If (major >= ver.Major) Then
                 If (major > ver.Major) Then
                     retval = True
-                ElseIf (minor >= ver.MajorRevision) Then
-                    If (minor > ver.MajorRevision) Then
+                ElseIf (minor >= ver.Minor) Then
+                    If (minor > ver.Minor) Then
                         retval = True
-                    ElseIf buildNumber >= ver.Minor Then
-                        If buildNumber > ver.Minor Then
+                    ElseIf buildNumber >= ver.Build Then
+                        If buildNumber > ver.Build Then
                             retval = True
-                        ElseIf (revision >= ver.MinorRevision) Then
-                            If (revision > ver.MinorRevision) Then
+                        ElseIf (revision >= ver.Revision) Then
+                            If (revision > ver.Revision) Then
                                 retval = True
                             End If
                         End If

@@ -364,8 +364,8 @@ Partial Public Class frmCALDEVIAMain
         End If
 
         ' The first argument true marks the enhanced erase. The master flag is lowered to
-        ' "true"/"false" for the script.
-        Call Link_Write_With_Execute(mydevice.LinkNumber, "ATASecurityErase(true," & mydevice.ATAdeviceInfo.master.ToString.ToLower & "," & mydevice.ATAdeviceInfo.SecurityPassword.ToString & ", " & mydevice.fullOverwriteAfterCrypto.ToString() & ");")
+        ' "true"/"false" for the script, and the security password is sent inside quotes.
+        Call Link_Write_With_Execute(mydevice.LinkNumber, "ATASecurityErase(true," & mydevice.ATAdeviceInfo.master.ToString.ToLower & ",""" & mydevice.ATAdeviceInfo.SecurityPassword.ToString & """, " & mydevice.fullOverwriteAfterCrypto.ToString() & ");")
 
         'initialize the state of the progress row at a 0....updates the color also 
         Call InitializeRow(mydevice)
@@ -395,8 +395,8 @@ Partial Public Class frmCALDEVIAMain
             frmCryptValidation.PostEraseText.Text = ""
         End If
 
-        ' The first argument false marks the normal erase. Here the security password is sent
-        ' inside quotes.
+        ' The first argument false marks the normal erase. The security password is sent inside
+        ' quotes.
         Call Link_Write_With_Execute(mydevice.LinkNumber, "ATASecurityErase(false," & mydevice.ATAdeviceInfo.master.ToString.ToLower & ",""" & mydevice.ATAdeviceInfo.SecurityPassword.ToString & """," & mydevice.fullOverwriteAfterCrypto.ToString() & ");")
         'initialize the state of the progress row at a 0....updates the color also 
         Call InitializeRow(mydevice)

@@ -68,9 +68,9 @@ Partial Public Class frmCALDEVIAMain
             CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "use spti;")
         End If
         If enableDisable = True Then
-            CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "SetActivationIEEE1667Port(true);")
-        Else
             CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "SetActivationIEEE1667Port(false);")
+        Else
+            CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "SetActivationIEEE1667Port(true);")
         End If
         InitializeRow(mydevice)
         drivesRun += 1

@@ -30,6 +30,7 @@ Partial Public Class frmCALDEVIAMain
             ' it again in this session.
             MaliciousSoftwareRemovalToolToolStripMenuItem1.Visible = False
         End Try
+        MRTprocess.Dispose()
     End Sub
 
     Private Sub gbDevices_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gbDevices.Enter
@@ -311,7 +312,7 @@ Partial Public Class frmCALDEVIAMain
         Dim validDeviceArray As ArrayList = Get_Valid_Devices(test)
         Dim FinalAnswer As Boolean = False
 
-        For Each Device In validDeviceArray
+        For Each Device In validDeviceArray.Clone()
             frmUserWarning.ShowDialog()
             If frmUserWarning.DialogResult = Windows.Forms.DialogResult.OK Then
                 'Set PW to Dalvetia for erasing
@@ -321,6 +322,7 @@ Partial Public Class frmCALDEVIAMain
             ElseIf frmUserWarning.DialogResult = Windows.Forms.DialogResult.Cancel Then
                 'user click cancel, don't erase drive. Return GUI item to an original state.
                 frmUserWarning.Close()
+                validDeviceArray.Remove(Device)
                 Clean_Up_After_Declined_Test()
             End If
         Next
@@ -374,6 +376,7 @@ Partial Public Class frmCALDEVIAMain
                 FinalAnswer = True
                 frmSanitizeOverwrite.Close()
                 Clean_Up_After_Declined_Test()
+                Exit For
             ElseIf frmSanitizeOverwrite.DialogResult() = Windows.Forms.DialogResult.OK Then
                 'set overwrite parameters
                 myDevices(Device).SanitizeOverwriteInvert = CUInt(frmSanitizeOverwrite.InvertBetweenPasses.CheckState)
@@ -403,7 +406,7 @@ Partial Public Class frmCALDEVIAMain
         If frmDisableSidWarning.DialogResult() = Windows.Forms.DialogResult.Cancel Then
             'user click cancel, don't erase drive. Return GUI item to an original state.
             FinalAnswer = True
-            frmUserWarning.Close()
+            frmDisableSidWarning.Close()
         End If
 
 

@@ -24,9 +24,8 @@ Partial Public Class frmCALDEVIAMain
         Dim osInfo As OperatingSystem = Environment.OSVersion
         Dim is7Macant As Boolean = False
         Dim SATADevice = False
-        ' Major and minor are tested separately. For example, 6.2 and 6.3 set the flag, while 6.0
-        ' and 6.1 do not.
-        If ((osInfo.Version.Major >= 6) And (osInfo.Version.Minor >= 2)) Then
+        ' Versions from 6.2 on set the flag (6.2, 6.3, 10.0), while 6.0 and 6.1 do not.
+        If osInfo.Version >= New Version(6, 2) Then
             ' When set, the ISE, SANITIZE_ERASE and SANITIZE_OVERWRITE branches are skipped unless
             ' the drive counts as SATA below.
             is7Macant = True

@@ -84,7 +84,7 @@ Public Class frmDeviceDisplay
             odometerLink.Location = New System.Drawing.Point(0, 20)
             odometerLink.Width = 500
             odometerLink.Text = My.Resources.RunTimeStrings.ODOMETER_TEXT
-            odometerLink.LinkArea = New LinkArea(46, odometerLink.Text.Length() - 1)
+            odometerLink.LinkArea = New LinkArea(46, odometerLink.Text.Length() - 46)
             odometerLink.Visible = True
         End If
     End Sub

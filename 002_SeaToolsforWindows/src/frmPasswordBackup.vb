@@ -163,14 +163,14 @@ Public Class frmPasswordBackup
 
                     btnButton.Visible = True
 
-                    If pwAttemptCounter = 4 Then
+                    If success = False And pwAttemptCounter >= 4 Then
                         frmCALDEVIAMain.tsmfdeutilities.Visible = False
                         btnButton.Visible = False
                         lblPasswordMatch.Text = "Attempt counter has been exceeded, you must reboot your computer to try again."
                         lblPasswordMatch.Visible = True
                         lblPasswordMatch.ForeColor = Color.Red
                         btnButton.Visible = False
-                    Else
+                    ElseIf success = False Then
                         'set the buttons for testing
                         btnSave.Visible = True
                         'set the message on password failed and allow to save
@@ -181,23 +181,20 @@ Public Class frmPasswordBackup
                         lblPasswordMatch.Visible = True
                         lblPasswordMatch.ForeColor = Color.Red
                     End If
-                ElseIf success = True Then
+                End If
+                If success = True Then
                     'remove the previous buffered strings from password fields
                     If saveDialogPassword.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
                         ' Write the text to a file. 
                         Dim filePath As String = saveDialogPassword.FileName
                         Dim directoryName As String = filePath.Substring(0, filePath.LastIndexOf(IO.Path.DirectorySeparatorChar))   'location where file will be stored
-                        selectedDrive = selectedDrive & ".tmp"
                         filePath = filePath.Substring(filePath.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)    'file name
-                        My.Computer.FileSystem.WriteAllText(directoryName & "\" & selectedDrive, (tbPassword.Text.ToString & vbCrLf), False)
 
                         ' The file goes into the chosen folder by its full path: only Windows' dialog makes that folder current.
                         UtilityFunctions.EncryptData(tbPassword.Text, directoryName & "\" & filePath, bKey, bIV)
 
-                        ' Delete the temporary file.
                         tbPassword.Text = vbNullString
                         tbrtpassword.Text = vbNullString
-                        System.IO.File.Delete(directoryName & "\" & selectedDrive)
 
                     End If
                     'after the password has been successfully written and the user says ok to save set default values for the top fields above the
@@ -280,11 +277,17 @@ Public Class frmPasswordBackup
                         Dim oStreamReader As New StreamReader(oCryptoStream)
                         Dim temp As String = vbNullString
 
-                        ' Read stream and put password in text box
-                        If Not oStreamReader.EndOfStream Then
-                            temp = oStreamReader.ReadLine
-                            tbPassword.Text = temp
-                        End If
+                        ' Read stream and put password in text box; a key from other details fails to decrypt
+                        Try
+                            If Not oStreamReader.EndOfStream Then
+                                temp = oStreamReader.ReadLine
+                                tbPassword.Text = temp
+                            End If
+                        Catch ex As CryptographicException
+                            tbPassword.Text = "Error: Unable to get password"
+                        Finally
+                            oFileStream.Close()
+                        End Try
                     Else
                         tbPassword.Text = "Error: Unable to get password"
                     End If

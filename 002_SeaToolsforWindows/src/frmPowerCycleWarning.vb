@@ -5,12 +5,10 @@ Public Class frmPowerCycleWarning
     End Sub
 
     ''' <summary>
-    ''' Only checking acts here; clearing the box again leaves showPowerCycle False.
+    ''' Clearing the box again shows the warning again.
     ''' </summary>
     Private Sub CheckBox1_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles powerCyleChecked.CheckedChanged
-        If powerCyleChecked.Checked = True Then
-            showPowerCycle = False
-        End If
+        showPowerCycle = Not powerCyleChecked.Checked
     End Sub
 
     Private Sub Ok_Button_Click(sender As System.Object, e As System.EventArgs) Handles Ok_Button.Click

@@ -8,10 +8,13 @@ Partial Public Class frmRescan
         Thread.CurrentThread.CurrentCulture = ci
         Me.Cursor = Cursors.WaitCursor
 
-        ' Controls are rebuilt so resources reload under ci.
+        ' Controls are rebuilt so resources reload under ci; the old ones are disposed.
         If components IsNot Nothing Then
             components.Dispose()
         End If
+        For Each old As Control In Me.Controls.Cast(Of Control)().ToArray()
+            old.Dispose()
+        Next
         Me.Controls.Clear()
 
         InitializeComponent()

@@ -11,6 +11,7 @@ Public Class AdvancedTestsTests
     Private ReadOnly firmware As String = Path.GetTempFileName()
     Private ReadOnly answerer As Timer
     Private answer As DialogResult = DialogResult.OK
+    Private ReadOnly answers As New Queue(Of DialogResult)
     Private typedPsid As String = Psid
     Private ReadOnly main As frmCALDEVIAMain
 
@@ -34,7 +35,7 @@ Public Class AdvancedTestsTests
         File.Delete(firmware)
     End Sub
 
-    ' Every dialog gets the prepared answer (F8 gives OK, Cancel gives Cancel); the file dialog gets
+    ' Every dialog gets the next queued answer, else the prepared one; the file dialog gets
     ' the firmware file typed in and Open pressed.
     Private Sub AnswerDialog(dialog As Form)
         If Not (dialog.Visible AndAlso dialog.Modal) Then Exit Sub
@@ -44,7 +45,7 @@ Public Class AdvancedTestsTests
             AcceptFileDialog(dialog)
         Else
             If TypeOf dialog Is frmCryptoErase Then CType(dialog, frmCryptoErase).TextBox1.Text = typedPsid
-            dialog.DialogResult = If(TypeOf dialog Is frmAdvancedTestConsent, DialogResult.OK, answer)
+            dialog.DialogResult = If(TypeOf dialog Is frmAdvancedTestConsent, DialogResult.OK, If(answers.Count > 0, answers.Dequeue(), answer))
         End If
     End Sub
 
@@ -117,6 +118,14 @@ Public Class AdvancedTestsTests
         Assert.True(CType(main.tlpDevices.GetControlFromPosition(0, myDevices(2).DisplayRow), CheckBox).Checked)
         Assert.True(main.tsBtnAdvancedTests.Visible And main.tsBtnRescan.Enabled)
         Assert.False(myDevices(2).Selected)
+    End Sub
+
+    ' The enhanced erase warns for each drive; the one declined is left out of the erase.
+    <Fact>
+    Public Sub EnhancedEraseLeavesOutTheDriveDeclinedAtItsWarning()
+        answers.Enqueue(DialogResult.Cancel)
+        Dim before As String = myDevices(2).deviceStatus.Text
+        Assert.Equal({before, RTS.ATA_ENHANCED_SECURITY_ERASE & " - " & RTS.PASS}, Run(main.EnhancedSecurityEraseToolStripMenuItem, 2, 3))
     End Sub
 
     ' Remove SED capability on a drive it does not fit.

@@ -10,6 +10,8 @@ Public Class HelpMenuTests
     Private ReadOnly drives As String = Path.GetTempFileName()
 
     Private Const FdeDrive As String = "interface=apti|Device=0|Model=ST500LM100|Serial=W0Q4FD3E|FWRev=0001|fdeSupported=True|ATAdeviceInfo.SecurityEnabled=True|password=secret"
+    ' Its password has a key with no scan code, so only the typed text verifies it.
+    Private Const TypedOnlyDrive As String = "interface=apti|Device=2|Model=ST500LM100|Serial=W0Q4FD3F|FWRev=0001|fdeSupported=True|ATAdeviceInfo.SecurityEnabled=True|password=se""cr~t"
     Private Const UnsafeDrive As String = "interface=apti|Device=1|Model=ST1000DM100|Serial=Z1D6M5KX|FWRev=MS04|ATAdeviceInfo.fullFWVersion=MS04"
 
     <Fact>
@@ -113,23 +115,19 @@ Public Class HelpMenuTests
         Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
         Dim main As frmCALDEVIAMain = StartMain(FdeDrive)
         pwAttemptCounter = 0
-        main.tsmiPWBackup.PerformClick()
-        Dim form As frmPasswordBackup = Global.SeaToolsforWindows.My.MyProject.Forms.frmPasswordBackup
-        FillIn(form, "secret")
+        Dim form As frmPasswordBackup = OpenFilled(main.tsmiPWBackup, "secret")
         form.saveDialogPassword.InitialDirectory = folder
-        Using save As Timer = Answer(Of Form)(AddressOf AcceptFileDialog)
-            form.btnButton.PerformClick()
-        End Using
+        ClickThroughFileDialog(form)
         Assert.Equal({Path.Combine(folder, "W0Q4FD3E.pwb")}, Directory.GetFiles(folder))
 
-        main.tsmiPWRestore.PerformClick()
-        form = Global.SeaToolsforWindows.My.MyProject.Forms.frmPasswordBackup
-        FillIn(form, "")
+        form = OpenFilled(main.tsmiPWRestore, "")
         form.openDialogPassword.FileName = Path.Combine(folder, "W0Q4FD3E.pwb")
-        Using open As Timer = Answer(Of Form)(AddressOf AcceptFileDialog)
-            form.btnButton.PerformClick()
-        End Using
+        ClickThroughFileDialog(form)
         Assert.Equal("secret", form.tbPassword.Text)
+        ' other details give another key, which cannot read the file
+        form.tbZip.Text = "54321"
+        ClickThroughFileDialog(form)
+        Assert.Equal("Error: Unable to get password", form.tbPassword.Text)
         form.Close()
         myLinks.FreeLink(myDevices(1).LinkNumber)
         main.Close()
@@ -141,9 +139,7 @@ Public Class HelpMenuTests
     Public Sub BackupRefusesAWrongPasswordAndCountsTheAttempts()
         Dim main As frmCALDEVIAMain = StartMain(FdeDrive)
         pwAttemptCounter = 0
-        main.tsmiPWBackup.PerformClick()
-        Dim form As frmPasswordBackup = Global.SeaToolsforWindows.My.MyProject.Forms.frmPasswordBackup
-        FillIn(form, "wrong")
+        Dim form As frmPasswordBackup = OpenFilled(main.tsmiPWBackup, "wrong")
         form.btnButton.PerformClick()
         ' the scan codes and then the typed text were both tried and refused
         Assert.EndsWith("Attempt 2/4", form.lblPasswordMatch.Text)
@@ -155,6 +151,30 @@ Public Class HelpMenuTests
         myLinks.FreeLink(myDevices(1).LinkNumber)
         main.Close()
         main.Dispose()
+    End Sub
+
+    ' A password that only its typed text verifies is backed up, and that attempt counts once:
+    ' a failed try after it still reaches the limit.
+    <Fact>
+    Public Sub BackupTakesAPasswordVerifiedAsTypedTextAndKeepsCounting()
+        Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+        Dim main As frmCALDEVIAMain = StartMain(FdeDrive, TypedOnlyDrive)
+        pwAttemptCounter = 0
+        Dim form As frmPasswordBackup = OpenFilled(main.tsmiPWBackup, "wrong")
+        form.btnButton.PerformClick()
+        Assert.EndsWith("Attempt 2/4", form.lblPasswordMatch.Text)
+        FillIn(form, "se""cr~t")
+        form.saveDialogPassword.InitialDirectory = folder
+        ClickThroughFileDialog(form)
+        Assert.Equal({Path.Combine(folder, "W0Q4FD3E.pwb")}, Directory.GetFiles(folder))
+        form = OpenFilled(main.tsmiPWBackup, "wrong")
+        form.btnButton.PerformClick()
+        Assert.StartsWith("Attempt counter has been exceeded", form.lblPasswordMatch.Text)
+        form.Close()
+        myLinks.FreeLink(myDevices(1).LinkNumber)
+        main.Close()
+        main.Dispose()
+        Directory.Delete(folder, True)
     End Sub
 
     <Fact>
@@ -243,6 +263,21 @@ Public Class HelpMenuTests
         End Try
         Return shown
     End Function
+
+    ' Opens the backup or restore window from its item, with the details and password filled in.
+    Private Shared Function OpenFilled(ByVal item As ToolStripItem, ByVal password As String) As frmPasswordBackup
+        item.PerformClick()
+        Dim form As frmPasswordBackup = Global.SeaToolsforWindows.My.MyProject.Forms.frmPasswordBackup
+        FillIn(form, password)
+        Return form
+    End Function
+
+    ' Clicks the window's button; its file dialog is answered with Save or Open.
+    Private Shared Sub ClickThroughFileDialog(ByVal form As frmPasswordBackup)
+        Using dialog As Timer = Answer(Of Form)(AddressOf AcceptFileDialog)
+            form.btnButton.PerformClick()
+        End Using
+    End Sub
 
     Private Shared Sub FillIn(ByVal form As frmPasswordBackup, ByVal password As String)
         form.tbYear.Text = "1980"

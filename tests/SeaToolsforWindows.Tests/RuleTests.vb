@@ -8,8 +8,10 @@ Public Class RuleTests
             check.modelNumber = model
             Assert.True(check.IsDalvetiaModelNum(), model)
         Next
-        check.modelNumber = "WDC WD10EZEX"
-        Assert.False(check.IsDalvetiaModelNum())
+        For Each model As String In {"WDC WD10EZEX", "S"}
+            check.modelNumber = model
+            Assert.False(check.IsDalvetiaModelNum(), model)
+        Next
     End Sub
 
     <Fact>
@@ -17,8 +19,15 @@ Public Class RuleTests
         Assert.Equal(RmaValidationCode.RMA_VC_RET_INVALID_SN_STRING,
                      New RmaValidationCode().GetRMAValidationCode("5LY2-3QK", 0, 0, 0, 0))
         Assert.Equal("6C9AC2A4", New RmaValidationCode().GetRMAValidationCode("123456789", 0, 0, 0, 0))
-        ' a bad test type leaves the code as it was
-        Assert.Equal("        ", New RmaValidationCode().GetRMAValidationCode("5LY2H3QK", 7, 0, 0, 0))
+        ' a bad test type or a short serial gives its flag
+        Assert.Equal(RmaValidationCode.RMA_VC_RET_INVALID_TEST_TYPE, New RmaValidationCode().GetRMAValidationCode("5LY2H3QK", 7, 0, 0, 0))
+        Assert.Equal(RmaValidationCode.RMA_VC_RET_INVALID_STR_LENGTH, New RmaValidationCode().GetRMAValidationCode("5LY2H3Q", 0, 0, 0, 0))
+    End Sub
+
+    ' A write on a link that is not there (none was free) sends nothing.
+    <Fact>
+    Public Sub WriteWithoutALinkSendsNothing()
+        Assert.Null(Link_Write(-1, "quit(0);"))
     End Sub
 
     <Fact>
