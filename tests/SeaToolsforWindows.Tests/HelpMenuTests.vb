@@ -67,9 +67,7 @@ Public Class HelpMenuTests
 
     <Fact>
     Public Sub ViewLogFileWarnsWithoutATickedDriveAndOpensTheTickedDrivesLog()
-        Dim log As String = Path.GetTempFileName()
-        Environment.SetEnvironmentVariable("WINDOWS_TOOLS_LOG", log)
-        Environment.SetEnvironmentVariable("PATH", Path.GetFullPath("../../../../stubs/tools") & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Dim log As String = UseToolStandIns()
         Dim main As frmCALDEVIAMain = StartMain(FdeDrive)
         Dim warned As Boolean = False
         Using box As Timer = Answer(Of Form)(Sub(f)
@@ -85,11 +83,7 @@ Public Class HelpMenuTests
 
         main.tlpDevices.Controls.OfType(Of CheckBox).Single().Checked = True
         main.ViewLogFileMenuItem.PerformClick()
-        For i As Integer = 1 To 50
-            If File.ReadAllText(log) <> "" Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
-        Assert.EndsWith("notepad.exe " & Path.Combine(mainDirectory, "W0Q4FD3E.log") & vbLf, File.ReadAllText(log))
+        Assert.EndsWith("notepad.exe " & Path.Combine(mainDirectory, "W0Q4FD3E.log") & vbLf, ToolsLogOnce(log, Function(text) text <> ""))
         main.Close()
         main.Dispose()
         File.Delete(log)

@@ -35,6 +35,23 @@ Module StartWithDrives
         Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
     End Function
 
+    ' Puts the Windows tool stand-ins on PATH, logging to a new temporary file; gives that file.
+    Function UseToolStandIns() As String
+        Dim log As String = Path.GetTempFileName()
+        Environment.SetEnvironmentVariable("WINDOWS_TOOLS_LOG", log)
+        Environment.SetEnvironmentVariable("PATH", Path.GetFullPath("../../../../stubs/tools") & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Return log
+    End Function
+
+    ' The tool log's text once it holds what is looked for, or after 5 s.
+    Function ToolsLogOnce(ByVal log As String, ByVal holds As Func(Of String, Boolean)) As String
+        For i As Integer = 1 To 50
+            If holds(File.ReadAllText(log)) Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Return File.ReadAllText(log)
+    End Function
+
     ' Lets the main window's Timer (and any dialog's) fire until the condition holds, 20 s at most.
     Sub PumpUntil(ByVal done As Func(Of Boolean))
         Dim deadline As DateTime = Now.AddSeconds(20)

@@ -36,16 +36,10 @@ Public Class SystemInfoTests
 
     <Fact>
     Public Sub DeviceManagerItemStartsTheTool()
-        Dim log As String = Path.GetTempFileName()
-        Environment.SetEnvironmentVariable("WINDOWS_TOOLS_LOG", log)
-        Environment.SetEnvironmentVariable("PATH", Path.GetFullPath("../../../../stubs/tools") & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Dim log As String = UseToolStandIns()
         Dim main As New frmCALDEVIAMain
         main.DeviceMaToolStripMenuItem.PerformClick()
-        For i As Integer = 1 To 50
-            If File.ReadAllText(log).Contains("devmgmt.msc") Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
-        Assert.Contains("devmgmt.msc", File.ReadAllText(log))
+        Assert.Contains("devmgmt.msc", ToolsLogOnce(log, Function(text) text.Contains("devmgmt.msc")))
         main.Dispose()
         File.Delete(log)
     End Sub
