@@ -104,7 +104,7 @@ namespace TorroLix {
             // alert user of errors
             string errorDescription = "";
             string title = "";
-            Microsoft.VisualBasic.Interaction.MsgBox(errorDescription, MsgBoxStyle.OkOnly, title);
+            Interaction.MsgBox(errorDescription, MsgBoxStyle.OkOnly, title);
         }
 
         public const int PASS = 0;
