@@ -1,4 +1,4 @@
-Public Class a
+Public Class DriveSelectCheckBox
     Inherits System.Windows.Forms.CheckBox
 
     ''' <summary>
