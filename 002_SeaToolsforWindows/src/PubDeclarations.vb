@@ -167,7 +167,7 @@ Module PubDeclarations
         Dim companyName As String
         Dim displayName As String
         Dim versionNumber As String
-        Dim onAcessScanningEnable As Boolean
+        Dim onAccessScanningEnabled As Boolean
         Dim upToDate As Boolean
     End Structure
 

@@ -467,7 +467,7 @@ Module UtilityFunctions
     End Function
 
     'Initializes the scancode structure 
-    Public Sub IntializeScanCodes()
+    Public Sub InitializeScanCodes()
         KeyScanCodes(0).ScanCode = &H2
         KeyScanCodes(0).KeysByte0 = "1"
         KeyScanCodes(0).KeysByte1 = "!"

@@ -21,7 +21,7 @@ Public Class frmAV
 
             ' Green for enabled and red for disabled; the same pair is used for the update state
             ' below.
-            If avdetection.onAcessScanningEnable = True Then
+            If avdetection.onAccessScanningEnabled = True Then
                 Me.lblAVAcessScan.ForeColor = Color.FromArgb(&H6E, &HBE, &H4A)
             Else
                 Me.lblAVAcessScan.ForeColor = Color.FromArgb(&HDC, &H1F, &H2E)
@@ -34,7 +34,7 @@ Public Class frmAV
             End If
 
             ' The label shows the Boolean as True or False.
-            lblAVAcessScan.Text = avdetection.onAcessScanningEnable.ToString()
+            lblAVAcessScan.Text = avdetection.onAccessScanningEnabled.ToString()
             lblAVUptoDate.Text = avdetection.upToDate.ToString()
         End If
     End Sub

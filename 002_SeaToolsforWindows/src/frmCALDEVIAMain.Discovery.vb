@@ -17,7 +17,7 @@ Partial Public Class frmCALDEVIAMain
         Dim link As Integer
         Dim line As String
 
-        Call TestForNividaDrivers()
+        Call TestForNvidiaDrivers()
         deviceCount = 0
         For i As Integer = 0 To 2
             If switchedOff(i) Then Continue For

@@ -258,7 +258,7 @@ Partial Class frmCALDEVIAMain
         End If
 
         FDEDriveDetected()
-        IntializeScanCodes()
+        InitializeScanCodes()
 
         Opacity = 0
 

@@ -448,7 +448,7 @@ Partial Public Class frmCALDEVIAMain
             avdetection.companyName = CStr(objItem.companyName)
             avdetection.versionNumber = CStr(objItem.versionNumber)
             avdetection.displayName = CStr(objItem.displayname)
-            avdetection.onAcessScanningEnable = CBool(objItem.onAccessScanningEnabled)
+            avdetection.onAccessScanningEnabled = CBool(objItem.onAccessScanningEnabled)
             avdetection.upToDate = CBool(objItem.productUptoDate)
         Next
 
@@ -469,7 +469,7 @@ Partial Public Class frmCALDEVIAMain
         Next
 
     End Sub
-    Private Sub TestForNividaDrivers()
+    Private Sub TestForNvidiaDrivers()
 
         Dim driverinfo = wmi_functions.WMI_IDE_Query()
         ' After sorting, acpi entries come before pci entries, so the RAID check is reached first.

@@ -218,7 +218,7 @@ static class Stxcon {
         }
     }
 
-    // Scan codes of the keys, as UtilityFunctions.IntializeScanCodes and TranslateKey give them:
+    // Scan codes of the keys, as UtilityFunctions.InitializeScanCodes and TranslateKey give them:
     // each row starts at a code and holds the unshifted and shifted character of each key.
     static readonly Dictionary<char, byte> scanCodes = new Dictionary<char, byte>();
     static Stxcon() {
