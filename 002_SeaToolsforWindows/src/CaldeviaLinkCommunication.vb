@@ -18,7 +18,6 @@ Module CaldeviaLinkCommunication
             UtilityFunctions.DebugPrint(ProcedureName, DisplayString)
         End If
 
-        caldeviaLinkLocal = Nothing
         Call myLinks.GetRealSpawnCLRRef(linkNumber, caldeviaLinkLocal)
         ' A CrLf is always appended, so the execute marker arrives as "<EOF>" followed by two line
         ' breaks. With no live link nothing is written.
@@ -29,23 +28,15 @@ Module CaldeviaLinkCommunication
     End Function
 
     Function Link_Execute(ByVal linkNumber As Int32)
-        Dim varRet As Object = Nothing
-        varRet = Link_Write(linkNumber, "<EOF>" & vbCrLf)
-        Return varRet
+        Return Link_Write(linkNumber, "<EOF>" & vbCrLf)
     End Function
     Function Link_Write_With_Execute(ByVal linkNumber As Int32, ByRef command As String)
-        Dim varRet As Object = Nothing
-        Dim ProcedureName As String
-        ProcedureName = "CALDEVIA Command"
-
-        UtilityFunctions.DebugPrint(ProcedureName, command)
+        UtilityFunctions.DebugPrint("CALDEVIA Command", command)
         ' An empty command sends only the execute marker.
         If command <> "" Then
             Link_Write(linkNumber, command)
         End If
-        varRet = Link_Execute(linkNumber)
-
-        Return varRet
+        Return Link_Execute(linkNumber)
     End Function
 
     Function Get_Next_Line(ByVal linkNumber As Int32, ByRef NoData As String, ByRef Invalid As String)

@@ -28,7 +28,7 @@ Public Class CaldeviaLinkManager
     End Sub
 
     Public Function GetAvailableLink()
-        For i = 0 To 19
+        For i = 0 To NumberOfLinks - 1
             If LinkHandle(i) Is Nothing Then
                 Call StartLink(i)
             ElseIf LinkHandle(i).IsValid = False Then
@@ -44,7 +44,7 @@ Public Class CaldeviaLinkManager
         ' link was free.
         Call Sleep(2)
 
-        For i = 0 To 19
+        For i = 0 To NumberOfLinks - 1
             If LinkHandle(i) Is Nothing Then
                 Call StartLink(i)
             End If
@@ -73,7 +73,7 @@ Public Class CaldeviaLinkManager
                 End If
             End If
         Catch ex As Exception
-            MsgBox(ex.Message.ToString, MsgBoxStyle.Critical, "Critical Error")
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Critical Error")
         End Try
     End Sub
 

@@ -30,12 +30,8 @@ Public Class ColorProgressBar
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Public Sub New(ByVal container As System.ComponentModel.IContainer)
-        ' MyClass calls this class's own parameterless constructor, so the container exists before
-        ' the component is added to the parent.
         MyClass.New()
 
-        ' A Nothing container is allowed. The component then is not disposed along with any
-        ' parent.
         If (container IsNot Nothing) Then
             container.Add(Me)
         End If
@@ -51,7 +47,6 @@ Public Class ColorProgressBar
     'Component overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        ' Finally makes sure the base Dispose still runs if disposing the children throws.
         Try
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()

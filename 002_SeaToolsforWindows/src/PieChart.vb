@@ -69,7 +69,6 @@ Public Class PieChart
 
         Dim iNDX As Short
         Dim colorIndex As Short
-        Dim myAngle As Integer
         Dim X, Y, X2, Y2 As Integer
         Dim ColrA As Color
         Dim pieRadius As Integer
@@ -115,11 +114,10 @@ Public Class PieChart
 
 
         iNDX = 0
-        iNDX = 0
         ' Slice N spans angle N to angle N+1. Slices that round to zero width are skipped.
         For Counter = myAngles.GetLowerBound(0) To myAngles.GetUpperBound(0) - 1
             If myAngles(Counter + 1) <> myAngles(Counter) Then
-                UnitAngle = CInt(myAngles(Counter) + ((myAngles(Counter + 1) - myAngles(Counter + 0)) / 2))
+                UnitAngle = CInt(myAngles(Counter) + ((myAngles(Counter + 1) - myAngles(Counter)) / 2))
                 ' Degrees to radians. GDI+ angles and these Sin/Cos values both run clockwise from
                 ' 3 o'clock, because screen Y grows downward.
                 sX = UnitAngle / 57.29577951308232
@@ -158,7 +156,7 @@ Public Class PieChart
             Dim outerR As Double = labelerR + labelThickness
 
             If myAngles(Counter + 1) <> myAngles(Counter) Then
-                UnitAngle = CInt(myAngles(Counter) + ((myAngles(Counter + 1) - myAngles(Counter + 0)) / 2))
+                UnitAngle = CInt(myAngles(Counter) + ((myAngles(Counter + 1) - myAngles(Counter)) / 2))
                 sX = UnitAngle / 57.29577951308232
 
                 ' labelerR is the longer half-axis plus 10. Scaled by the same factors, the leader
@@ -217,12 +215,12 @@ Public Class PieChart
                 End While
                 ' The spacing is recorded before curveOffset is added.
                 lastLabel = Y2
-                Y2 = CInt(Y2 + curveOffset)
+                Y2 = Y2 + curveOffset
 
                 Dim textX1 As Integer = X2 - RectHeight
                 ' curveOffset is already in Y2 and is added again here, so the text sits 2x
                 ' curveOffset from the nudged point.
-                Dim textY1 As Integer = CInt(Y2 + curveOffset - fontHeight + verticalAdjust)
+                Dim textY1 As Integer = Y2 + curveOffset - fontHeight + verticalAdjust
 
                 'draw label line under it
 
@@ -274,8 +272,6 @@ Public Class PieChart
         Dim g As Graphics, gg As Graphics
         Dim sX As Double
 
-        Dim myAngle As Integer
-
         g = PicBox.CreateGraphics()
 
         Dim DarkBmp As New Bitmap(PicBox.ClientSize.Width, PicBox.ClientSize.Height, g)
@@ -313,7 +309,7 @@ Public Class PieChart
         Dim X1, Y1 As Integer
         For Counter = myAngles.GetLowerBound(0) To myAngles.GetUpperBound(0) - 1
             If myAngles(Counter + 1) <> myAngles(Counter) Then
-                UnitAngle = CInt(myAngles(Counter) + ((myAngles(Counter + 1) - myAngles(Counter + 0)) / 2))
+                UnitAngle = CInt(myAngles(Counter) + ((myAngles(Counter + 1) - myAngles(Counter)) / 2))
                 sX = UnitAngle / 57.29577951308232
 
                 X1 = CInt(Convert.ToInt32(Radius * (Math.Cos(sX) * widthAdjust)) + Radius + XOFFSET)
@@ -334,17 +330,13 @@ Public Class PieChart
     Private Sub HighlightSlice(ByVal SelectedSlice As Integer, ByVal PicBox As PictureBox)
         ' Outlines a clone so m_BitmapLight stays unmarked for the next selection.
         m_HilightedBitmap = CType(m_BitmapLight.Clone, Bitmap)
-        Dim UnitAngle, Counter As Integer
+        Dim UnitAngle As Integer
         Dim Radius As Double
         Dim myAngles As Array = Nothing
         myAngles = Me.ConvertValuesToAngles(m_values.ToArray)
 
         Dim g As Graphics, gg As Graphics
         Dim sX As Double
-
-        Dim myAngle As Integer
-        Dim X, Y As Integer
-        Dim ColrA As Color
 
         g = PicBox.CreateGraphics()
 
@@ -373,11 +365,8 @@ Public Class PieChart
             heightAdjust = 1
         End If
 
-        ' Start with outer layer
-        X = -1
-
         Dim iNDX As Integer = SelectedSlice
-        UnitAngle = CInt(myAngles(iNDX) + ((myAngles(iNDX + 1) - myAngles(iNDX + 0)) / 2))
+        UnitAngle = CInt(myAngles(iNDX) + ((myAngles(iNDX + 1) - myAngles(iNDX)) / 2))
         sX = UnitAngle / 57.29577951308232
 
         Dim X1, Y1 As Integer
@@ -398,7 +387,7 @@ Public Class PieChart
     Public Sub RedrawChart(ByRef PicBox As PictureBox)
         ' Goal: copy the bitmaps to the picturebox
 
-        Dim JUST_BLENDED As Short = 10
+        Dim shadowDepth As Short = 10
         Dim g As Graphics = PicBox.CreateGraphics()
         Dim offscreenBmp As New Bitmap(PicBox.ClientSize.Width, PicBox.ClientSize.Height, g)
         Dim previousImage As Image = PicBox.Image
@@ -411,10 +400,10 @@ Public Class PieChart
         ' Dark copies are drawn from 10 px down to 1 px below, giving the shaded edge. When a
         ' slice is highlighted, each dark copy is followed by the highlighted face one pixel
         ' higher.
-        For iNDX As Short = JUST_BLENDED To 1 Step -1
-            g.DrawImage(m_BitmapDark, 0, 0 + iNDX)
+        For iNDX As Short = shadowDepth To 1 Step -1
+            g.DrawImage(m_BitmapDark, 0, iNDX)
             If Not (m_HilightedBitmap Is Nothing) Then
-                g.DrawImage(m_HilightedBitmap, 0, 0 + iNDX - 1)
+                g.DrawImage(m_HilightedBitmap, 0, iNDX - 1)
             End If
         Next
         If Not (m_HilightedBitmap Is Nothing) Then
@@ -435,7 +424,7 @@ Public Class PieChart
     ''' are values. The values' total must not be zero.
     ''' </summary>
     Private Function ConvertValuesToAngles(ByVal ValueList As Array) As Array
-        Dim UnitAngle, Counter As Short
+        Dim UnitAngle As Short
 
         Dim iAngles As New ArrayList
         iAngles.Add(0)
@@ -473,13 +462,9 @@ Public Class PieChart
         If r < 0 Then r = 0
         If g < 0 Then g = 0
         If b < 0 Then b = 0
-        Dim dark As System.Drawing.Color = System.Drawing.Color.FromArgb(Colr.A, r, g, b)
-        Return dark
+        Return System.Drawing.Color.FromArgb(Colr.A, r, g, b)
     End Function
 
-    ''' <summary>
-    ''' Field initializers run before this body, so m_sortAngles already exists here.
-    ''' </summary>
     Public Sub New()
         MyBase.New()
         Dim sortAngle As Short

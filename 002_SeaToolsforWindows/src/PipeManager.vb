@@ -5,11 +5,11 @@ Module PipeManager
         ' separator line.
         If command = "<EOF>" & vbNewLine Then
             Dim text As String = ""
-            Dim linecmd As String
+            Dim procedureName As String
             Call DebugPrint(text, command)
-            linecmd = "EXECUTE_SCRIPT"
+            procedureName = "EXECUTE_SCRIPT"
             text = "*************************************************************************************************************************"
-            Call DebugPrint(linecmd, text)
+            Call DebugPrint(procedureName, text)
         End If
         ' A newline is always appended, so "<EOF>" is sent followed by two line breaks.
         Pipe_Write = pipe.Write(command & vbNewLine)

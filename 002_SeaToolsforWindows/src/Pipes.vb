@@ -39,7 +39,7 @@ Public Class Pipes
 
         ' Empty slots are started only when scanned. Returns the slot index and passes the process
         ' out through pipe, or -1 if every slot is still busy after the second pass.
-        For i = 0 To 19
+        For i = 0 To NumberOfPipes - 1
             If PipeHandle(i) Is Nothing Then
                 StartPipe(i)
             End If
@@ -51,7 +51,7 @@ Public Class Pipes
         Next
         ' A second pass after a 2 ms pause can pick up a slot freed in the meantime.
         System.Threading.Thread.Sleep(2)
-        For i = 0 To 19
+        For i = 0 To NumberOfPipes - 1
             If PipeHandle(i) Is Nothing Then
                 StartPipe(i)
             End If
@@ -76,7 +76,7 @@ Public Class Pipes
             End If
             PipeHandle(pipenumber) = Nothing
         Catch ex As Exception
-            MsgBox(ex.Message.ToString, MsgBoxStyle.Critical, "Critical Error")
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Critical Error")
         End Try
     End Sub
 

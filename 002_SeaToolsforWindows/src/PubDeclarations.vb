@@ -7,10 +7,6 @@ Imports System.IO
 Module PubDeclarations
 
     Public mainDirectory As String = My.Application.Info.DirectoryPath
-    ''' <summary>
-    ''' Both paths start as the application folder. They are separate variables, so either can be
-    ''' reassigned without moving the other.
-    ''' </summary>
     Public caldeviaEngDirectory As String = My.Application.Info.DirectoryPath
 
     'Variables for Dev/Non-Developer
@@ -52,10 +48,6 @@ Module PubDeclarations
         Dim WarnedAboutLongTest As Boolean
         Dim ModifiedMaxLba As String
         Dim FWRev As String
-        ''' <summary>
-        ''' Reference fields such as this process, the reader, label and progress bar are shared by
-        ''' every copy of the structure. Disposing one through a copy affects them all.
-        ''' </summary>
         Dim devProcess As System.Diagnostics.Process
         Dim IsSamsung As Boolean
         Dim IsMaxtor As Boolean
@@ -81,10 +73,6 @@ Module PubDeclarations
         Dim LastResult As String
         Dim BootDrive As Boolean
         Dim DriveType As String
-        ''' <summary>
-        ''' The nested information structures are embedded by value. Their strings start as Nothing
-        ''' rather than empty, and their numbers start at zero.
-        ''' </summary>
         Dim SCSIdeviceInfo As deviceSCSIInformation
         Dim ATAdeviceInfo As deviceATAInformation
         Dim USBdeviceInfo As deviceUSBInformation
@@ -132,9 +120,6 @@ Module PubDeclarations
 
     'options and settings
     Public techOverRide As Boolean = False
-    ''' <summary>
-    ''' One shared link manager, created when the module is first touched.
-    ''' </summary>
     Public myLinks As New CaldeviaLinkManager
 
     Public WVC As Boolean = True
@@ -177,9 +162,6 @@ Module PubDeclarations
         Dim KeysByte1 As Char
     End Structure
 
-    ''' <summary>
-    ''' The bound is the highest index, so this holds 46 entries, indices 0 to 45.
-    ''' </summary>
     Public KeyScanCodes(45) As ScanCodes
 
     Public Structure deviceATAInformation
@@ -192,10 +174,6 @@ Module PubDeclarations
         Dim downloadMicrocode As Boolean
         Dim smartSelfTest As Boolean
         Dim smartErrorLogging As Boolean
-        ''' <summary>
-        ''' A UInt32 holds at most 4,294,967,295 sectors. The per-drive MaxLba is a ULong and is not
-        ''' limited to this range.
-        ''' </summary>
         Dim maxlba As UInt32
         Dim gpl As Boolean
         Dim temperature As UInt16
@@ -327,9 +305,6 @@ Module PubDeclarations
     End Structure
 
     Public avdetection As AVSoftware
-    ''' <summary>
-    ''' Untyped lists hold Object, so every item read back must be cast to the expected type.
-    ''' </summary>
     Public runTimeFile As New ArrayList
     Public loaderFileGeneral As New ArrayList
     Public loaderFileATA As New ArrayList
@@ -349,10 +324,6 @@ Module PubDeclarations
     Public ts
     Public fc
     Public fld
-    ''' <summary>
-    ''' Declared without a type, so these are Object and start as Nothing. Any use of them is
-    ''' late-bound.
-    ''' </summary>
     Public AdvancedMenuOpen
     Public os_fullName As String
     Public os_version As String

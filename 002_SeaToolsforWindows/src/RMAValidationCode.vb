@@ -63,8 +63,8 @@ Public Class RmaValidationCode
 
         ' Longer serials have already returned, so only a serial of exactly eight characters gets
         ' past this check.
-        If serialNumber.Length < 8 OrElse _
-            rmaValidationCode.Length < 8 Then
+        If serialNumber.Length < RMA_LENGTH OrElse _
+            rmaValidationCode.Length < RMA_LENGTH Then
             RmaRet = RmaRet Or RMA_VC_RET_INVALID_STR_LENGTH
         End If
 
@@ -99,11 +99,11 @@ Public Class RmaValidationCode
 
                 Dim currentChar As Char
                 ' Lower-casing first means "ABC" and "abc" give the same code.
-                Dim numEnumerator As CharEnumerator = serialNumberLowerCase.GetEnumerator
+                Dim charEnumerator As CharEnumerator = serialNumberLowerCase.GetEnumerator
 
-                While numEnumerator.MoveNext
+                While charEnumerator.MoveNext
 
-                    currentChar = numEnumerator.Current
+                    currentChar = charEnumerator.Current
 
                     If Char.IsLetterOrDigit(currentChar) = False Then
                         ' Returns an Integer here rather than a String, so callers must check the

@@ -20,12 +20,11 @@ Module UtilityFunctions
         previousPipeCloseMsg = False
     End Sub
 
-    Sub DebugPrint(ByRef device As String, ByRef s As String)
+    Sub DebugPrint(ByRef procedureName As String, ByRef message As String)
     End Sub
 
     Sub DisplayDriveNotSelectedWarning()
-        Dim results As Integer
-        results = MsgBox(My.Resources.RunTimeStrings.SELECT_DRIVE) 'You must select a drive.
+        MsgBox(My.Resources.RunTimeStrings.SELECT_DRIVE) 'You must select a drive.
     End Sub
 
     Sub UpdateStatus(ByVal device As deviceStruct, ByVal message As String, ByVal tlpDevices As TableLayoutPanel)
@@ -41,7 +40,7 @@ Module UtilityFunctions
     End Sub
 
     Sub UpDateCheckMark(ByVal device As deviceStruct, ByVal tlpDevices As TableLayoutPanel)
-        Dim sbox As New CheckBox()
+        Dim sbox As CheckBox
         sbox = tlpDevices.GetControlFromPosition(0, device.DisplayRow)
         sbox.Checked = False
         sbox.Enabled = True
@@ -50,10 +49,8 @@ Module UtilityFunctions
 
     Sub LogToFile(ByVal filename As String, ByVal message As String, ByVal device As deviceStruct)
         Dim sWorkingDirectory As String
-        Dim LocalPath As String
         If Logging = False Then Exit Sub
-        LocalPath = My.Computer.FileSystem.CurrentDirectory
-        sWorkingDirectory = LocalPath
+        sWorkingDirectory = My.Computer.FileSystem.CurrentDirectory
         If device.CALDEVIAInterface = "upti" Then
             filename = device.USBdeviceInfo.UnitSerial & ".log"
         Else
@@ -99,7 +96,7 @@ Module UtilityFunctions
             Try
                 My.Computer.FileSystem.WriteAllText(filename, message & vbCrLf, True)
             Catch expt As Exception
-                MsgBox("Problem logging to file, log not saved", MsgBoxStyle.Information, My.Computer.FileSystem.CurrentDirectory.ToString)
+                MsgBox("Problem logging to file, log not saved", MsgBoxStyle.Information, My.Computer.FileSystem.CurrentDirectory)
             End Try
         End If
         My.Computer.FileSystem.CurrentDirectory = sWorkingDirectory
@@ -150,9 +147,7 @@ Module UtilityFunctions
                 Case CryptoAction.ActionDecrypt
                     csCryptoStream = New CryptoStream(fsInput, rmCrypto.CreateDecryptor(bytKey, bytIV), CryptoStreamMode.Read)
                     Dim srOutput As StreamReader
-                    Dim FoundRunTimeStart As Boolean = False
                     srOutput = New StreamReader(csCryptoStream)
-                    Dim buffer As String = Nothing
                     If strInputFile.Contains(".xss") Then
                         runTimeFile.Clear()
                         While srOutput.Peek <> srOutput.EndOfStream
@@ -164,7 +159,6 @@ Module UtilityFunctions
                                 Else
                                     runTimeFile.Add(endOfLine)
                                 End If
-                                buffer = endOfLine
                             End If
 
                         End While
@@ -201,23 +195,16 @@ Module UtilityFunctions
     End Sub
 
     Sub DecryptData(ByVal inName As String, ByVal desKey() As Byte, ByVal desIV() As Byte, ByRef decryptedFile As System.Collections.ArrayList)
-        Dim line As String = Nothing
-
         decryptedFile.Clear()
 
         Dim fin As FileStream = New FileStream(inName, FileMode.Open, FileAccess.Read)
-        Dim buffer(4096) As Byte
 
         ' Read in the encrypted file 
-        Dim bytesProcessed As Long = 0
-        Dim fileLength As Long = fin.Length
-
         Dim des As DESCryptoServiceProvider = New DESCryptoServiceProvider()
         Dim cs As CryptoStream = New CryptoStream(fin, des.CreateDecryptor(desKey, desIV), CryptoStreamMode.Read)
 
         Dim srOutput As StreamReader
         srOutput = New StreamReader(cs)
-        Dim buff As String = Nothing
         Dim endofline As String
         While srOutput.Peek <> srOutput.EndOfStream
             endofline = srOutput.ReadLine
@@ -227,7 +214,6 @@ Module UtilityFunctions
             End If
             If endofline.Length > 0 Then
                 decryptedFile.Add(endofline & vbCrLf)
-                buff = endofline
             End If
 
         End While
@@ -312,7 +298,7 @@ Module UtilityFunctions
         Dim index As Integer = GetDeviceIndexBySN(sn)
         Dim errorCount As Integer
         Dim message As String
-        Dim logmsg As String = Nothing
+        Dim testCommand As String = Nothing
         myDevices(index).LinkNumber = myLinks.GetAvailableLink()
         LoadScriptFileToCaldeviaCon(myDevices(index).LinkNumber, "apti")
         If scanCode Then
@@ -329,13 +315,13 @@ Module UtilityFunctions
                 Link_Write(myDevices(index).LinkNumber, input)
                 errorCount = errorCount + 1
             Next
-            logmsg = "TestPassword(" + userMaster.ToString + ",upw);" & vbCrLf
+            testCommand = "TestPassword(" + userMaster.ToString + ",upw);" & vbCrLf
 
         Else
-            logmsg = "TestPasswordText(" + userMaster.ToString + ",""" + pw.Replace("\", "\\").Replace("""", "\""") + """);" & vbCrLf
+            testCommand = "TestPasswordText(" + userMaster.ToString + ",""" + pw.Replace("\", "\\").Replace("""", "\""") + """);" & vbCrLf
         End If
 
-        Link_Write_With_Execute(myDevices(index).LinkNumber, logmsg)
+        Link_Write_With_Execute(myDevices(index).LinkNumber, testCommand)
         For errorCount = 0 To 14
             message = Get_Next_Line(myDevices(index).LinkNumber, vbCrLf, "Fail")
             DebugPrint("VerifyPassword", message)
@@ -356,64 +342,59 @@ Module UtilityFunctions
         Return False
     End Function
 
-    Sub LoadScriptFileToCaldeviaCon(ByVal pipeNumber As Integer, ByVal STXinterface As String)
-        Dim errorCount As Integer = 0
-        Dim message As String = Nothing
-
+    Sub LoadScriptFileToCaldeviaCon(ByVal linkNumber As Integer, ByVal STXinterface As String)
         Dim input As String
-        Dim logmsg As String
         Application.DoEvents()
-        logmsg = "#clearall;"
-        Link_Write_With_Execute(pipeNumber, logmsg)
+        Link_Write_With_Execute(linkNumber, "#clearall;")
         If STXinterface = "apti" Then
             input = "use apti;"
-            Link_Write(pipeNumber, input)
+            Link_Write(linkNumber, input)
         ElseIf STXinterface = "spti" Then
             input = "use spti;"
-            Link_Write(pipeNumber, input)
+            Link_Write(linkNumber, input)
         ElseIf STXinterface = "upti" Then
             input = "use upti;"
-            Link_Write(pipeNumber, input)
+            Link_Write(linkNumber, input)
         End If
         Dim combinedLoaderString As String
 
         combinedLoaderString = String.Join(" ", loaderFileGeneral.ToArray())
-        Link_Write(pipeNumber, combinedLoaderString)
+        Link_Write(linkNumber, combinedLoaderString)
 
         Select Case STXinterface
             Case "apti", "upti"
                 combinedLoaderString = String.Join(" ", loaderFileATA.ToArray())
-                Link_Write(pipeNumber, combinedLoaderString)
+                Link_Write(linkNumber, combinedLoaderString)
                 combinedLoaderString = String.Join(" ", loaderFileIScanATA.ToArray())
-                Link_Write(pipeNumber, combinedLoaderString)
+                Link_Write(linkNumber, combinedLoaderString)
             Case "spti"
                 combinedLoaderString = String.Join(" ", loaderFileSCSI.ToArray())
-                Link_Write(pipeNumber, combinedLoaderString)
+                Link_Write(linkNumber, combinedLoaderString)
             Case Else
         End Select
 
         combinedLoaderString = String.Join(" ", runTimeFile.ToArray())
-        Link_Write(pipeNumber, combinedLoaderString)
+        Link_Write(linkNumber, combinedLoaderString)
         input = ""
-        Link_Write_With_Execute(pipeNumber, input)
+        Link_Write_With_Execute(linkNumber, input)
         If STXinterface = "apti" Then
             input = "PushEH(""EHata"", SeaToolsAptiErrorHandler );"
-            Link_Write(pipeNumber, input)
+            Link_Write(linkNumber, input)
             input = "PushEH(""DiagAtaTransportErrorHandler"" , SeaToolsAtaTransportErrorHandler );"
-            Link_Write(pipeNumber, input)
+            Link_Write(linkNumber, input)
         ElseIf STXinterface = "spti" Then
             input = "PushEH(""DiagScsiSenseErrorHandler"" , SeaToolsScsiSenseErrorHandler );"
-            Link_Write(pipeNumber, input)
+            Link_Write(linkNumber, input)
             input = "PushEH(""EHscsi"", SeaToolsSptiErrorHandler );"
-            Link_Write(pipeNumber, input)
+            Link_Write(linkNumber, input)
 
             input = "PushEH(""DiagScsiTransportErrorHandler"" , SeaToolsScsiTransportErrorHandler );"
-            Link_Write(pipeNumber, input)
+            Link_Write(linkNumber, input)
         ElseIf STXinterface = "upti" Then
             input = "PushEH(""EHata"", SeaToolsAptiErrorHandler );"
-            Link_Write(pipeNumber, input)
+            Link_Write(linkNumber, input)
             input = "PushEH(""DiagAtaTransportErrorHandler"" , SeaToolsAtaTransportErrorHandler );"
-            Link_Write(pipeNumber, input)
+            Link_Write(linkNumber, input)
         End If
 
     End Sub
@@ -651,7 +632,7 @@ Module UtilityFunctions
 
     'Translates a key to scan code 
     Public Function TranslateKey(ByVal key As Char) As String
-        Dim keys As Integer
+        Dim index As Integer
         If key = "\"c Then
             Return Hex(&H2B)
         ElseIf key = ControlChars.Quote Or key = "'" Then
@@ -660,11 +641,11 @@ Module UtilityFunctions
             Return Hex(&H39)
         End If
 
-        For keys = 0 To 44
-            If key = KeyScanCodes(keys).KeysByte1 Or key = KeyScanCodes(keys).KeysByte0 Then
-                Return Hex(KeyScanCodes(keys).ScanCode).PadLeft(2, "0"c)
+        For index = 0 To 44
+            If key = KeyScanCodes(index).KeysByte1 Or key = KeyScanCodes(index).KeysByte0 Then
+                Return Hex(KeyScanCodes(index).ScanCode).PadLeft(2, "0"c)
             End If
-        Next keys
+        Next index
         Return "00"
     End Function
 

@@ -8,7 +8,6 @@ Namespace My
         Private Sub MyApplication_Startup(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.StartupEventArgs) Handles Me.Startup
             ' Apply the configured culture to the application
             PubDeclarations.myCulture = PubDeclarations.ci.Name
-            ' UI culture selects resources; the other call sets number and date formatting.
             Me.ChangeUICulture(PubDeclarations.myCulture)
             Me.ChangeCulture(PubDeclarations.myCulture)
         End Sub
