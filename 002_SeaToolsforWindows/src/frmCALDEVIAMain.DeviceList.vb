@@ -25,18 +25,11 @@ Partial Public Class frmCALDEVIAMain
         Dim testStatusHeader As New Label
         Dim partitionInfoHeader As New Label
 
-        Dim spcer1 As New Label
-        Dim spcer2 As New Label
-        Dim noDevicesLink As New Label
-        Dim refreshPicture As New PictureBox
-
         With serialNumberHeader
             .Text = My.Resources.RunTimeStrings.SERIAL_NUMBER
             .Parent = Me.tlpDevices
             .TextAlign = ContentAlignment.MiddleLeft
             .ForeColor = Drawing.Color.White
-            ' Assigns a new Font object with the same face and style instead of sharing the
-            ' inherited one.
             .Font = New System.Drawing.Font(.Font, .Font.Style)
             ' A height of Nothing is 0, which means no height limit. Only the width is capped at
             ' 170, and AutoSize grows the label to fit.
@@ -112,30 +105,22 @@ Partial Public Class frmCALDEVIAMain
 
     Public Sub DisplayDevices()
 
-        Dim indexA As Integer
+        Dim deviceIndex As Integer
         Dim aptiLabelAdded As Boolean = False
         Dim spiLabelAdded As Boolean = False
         Dim upiLabelAdded As Boolean = False
 
-        Dim spcer1 As New Label
-        Dim spcer2 As New Label
-        Dim spcer3 As New Label
-        Dim noDevicesLink As New Label
-        Dim refreshLabel As New Label
-        Dim statusLabel As New Label
         Dim aptiLabel As New Label
         Dim spiLabel As New Label
         Dim upiLabel As New Label
-        Dim refreshPicture As New PictureBox
 
         ' myDevices is read from index 1 through deviceCount. When deviceCount is zero, only the
         ' header stays in the panel.
-        For indexA = 1 To deviceCount
-            ' Lets the window keep processing messages while the rows are being built.
+        For deviceIndex = 1 To deviceCount
             My.Application.DoEvents()
             ' Checks for aptiLabel, so it's added before ATA devices                
             If aptiLabelAdded = False And _
-                        myDevices(indexA).CALDEVIAInterface = "apti" Then
+                        myDevices(deviceIndex).CALDEVIAInterface = "apti" Then
 
                 ' adds empty row for the APTI label
                 tlpDevices.RowCount += 1
@@ -163,7 +148,7 @@ Partial Public Class frmCALDEVIAMain
 
             ' Checks for spiLabel, so it's added before SCSI devices     
             If spiLabelAdded = False And _
-                        myDevices(indexA).CALDEVIAInterface = "spti" Then
+                        myDevices(deviceIndex).CALDEVIAInterface = "spti" Then
 
                 ' adds empty row for the SPI label
                 tlpDevices.RowCount += 1
@@ -188,7 +173,7 @@ Partial Public Class frmCALDEVIAMain
 
             ' Checks for USB devices, so it add the usb label, before the usb devices
             If upiLabelAdded = False And _
-                        myDevices(indexA).CALDEVIAInterface = "upti" Then
+                        myDevices(deviceIndex).CALDEVIAInterface = "upti" Then
 
                 ' adds empty row for the USB label
                 tlpDevices.RowCount += 1
@@ -212,31 +197,29 @@ Partial Public Class frmCALDEVIAMain
             End If
 
             ' If the device is a SCSI Raid device then skip it. There will be no entry.
-            If IsSCSIRaidDevice(myDevices(indexA)) Then
+            If IsSCSIRaidDevice(myDevices(deviceIndex)) Then
                 Continue For
             End If
 
-            createRow(True, myDevices(indexA))
+            createRow(True, myDevices(deviceIndex))
 
-        Next indexA
+        Next deviceIndex
 
         ' Repositions the panel to override a behavior during finalize layout
         Me.tlpDevices.Show()
 
     End Sub
 
-    Private Sub CloseCaldeviaConLink(ByVal xd As Integer)
+    Private Sub CloseCaldeviaConLink(ByVal deviceIndex As Integer)
 
-        Dim caldeviaCmd As String
         ' A LinkNumber of -1 marks a device with no open link. Resetting it after freeing makes a
         ' repeated call do nothing.
-        If myDevices(xd).LinkNumber >= 0 Then
+        If myDevices(deviceIndex).LinkNumber >= 0 Then
             ' The quit command is sent before the link is freed, while the link number is still
             ' valid.
-            caldeviaCmd = "quit(0);"
-            CaldeviaLinkCommunication.Link_Write_With_Execute(myDevices(xd).LinkNumber, caldeviaCmd)
-            myLinks.FreeLink(myDevices(xd).LinkNumber)
-            myDevices(xd).LinkNumber = -1
+            CaldeviaLinkCommunication.Link_Write_With_Execute(myDevices(deviceIndex).LinkNumber, "quit(0);")
+            myLinks.FreeLink(myDevices(deviceIndex).LinkNumber)
+            myDevices(deviceIndex).LinkNumber = -1
         End If
     End Sub
 
@@ -285,7 +268,7 @@ Partial Public Class frmCALDEVIAMain
             DeviceDiscovery()
 
         Catch ex As System.IO.FileLoadException
-            MsgBox(ex.Message.ToString & ex.FileName, MsgBoxStyle.Critical, "Fatal Error: Device Discovery")
+            MsgBox(ex.Message & ex.FileName, MsgBoxStyle.Critical, "Fatal Error: Device Discovery")
             End
 
         Catch ex As System.BadImageFormatException
@@ -293,7 +276,7 @@ Partial Public Class frmCALDEVIAMain
                     "Fatal Error: Device Discovery")
             End
         Catch ex As Exception
-            MsgBox(ex.Message.ToString & " " & ex.TargetSite.ToString & " ", MsgBoxStyle.Critical, _
+            MsgBox(ex.Message & " " & ex.TargetSite.ToString & " ", MsgBoxStyle.Critical, _
                     "Fatal Error: Device Discovery")
             End
         End Try

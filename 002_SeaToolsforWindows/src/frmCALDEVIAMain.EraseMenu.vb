@@ -1,7 +1,5 @@
 Option Compare Text
 Option Explicit On
-Imports SpawnCLR.Quartet.Common
-Imports System.Runtime.CompilerServices
 
 Partial Public Class frmCALDEVIAMain
     Inherits System.Windows.Forms.Form
@@ -22,13 +20,13 @@ Partial Public Class frmCALDEVIAMain
         Dim selectedDevices As ArrayList = GetSelectedDevices(False)
         Dim canceled As Boolean = False
         Dim osInfo As OperatingSystem = Environment.OSVersion
-        Dim is7Macant As Boolean = False
+        Dim isWindows8OrLater As Boolean = False
         Dim SATADevice = False
         ' Versions from 6.2 on set the flag (6.2, 6.3, 10.0), while 6.0 and 6.1 do not.
         If osInfo.Version >= New Version(6, 2) Then
             ' When set, the ISE, SANITIZE_ERASE and SANITIZE_OVERWRITE branches are skipped unless
             ' the drive counts as SATA below.
-            is7Macant = True
+            isWindows8OrLater = True
         End If
         frmErase.ShowDialog()
 
@@ -104,7 +102,7 @@ Partial Public Class frmCALDEVIAMain
                             frmCryptoErase.Close()
                             Clean_Up_After_Declined_Test()
                         End If
-                    ElseIf myDevices(deviceNumber).cryptoScrambleSupported And Not myDevices(deviceNumber).sanitizeFrozen And (Not is7Macant Or (SATADevice = True)) Then
+                    ElseIf myDevices(deviceNumber).cryptoScrambleSupported And Not myDevices(deviceNumber).sanitizeFrozen And (Not isWindows8OrLater Or (SATADevice = True)) Then
 
                         '*********************************************************************************
                         ' Process ISE option                                                             *
@@ -117,7 +115,7 @@ Partial Public Class frmCALDEVIAMain
                         Dim Valid_Device_List As ArrayList = Get_Valid_Devices("ISE")
                         ProcessTest("ISE", Valid_Device_List)
 
-                    ElseIf myDevices(deviceNumber).blockEraseSupported And Not myDevices(deviceNumber).sanitizeFrozen And (Not is7Macant Or (SATADevice = True)) Then
+                    ElseIf myDevices(deviceNumber).blockEraseSupported And Not myDevices(deviceNumber).sanitizeFrozen And (Not isWindows8OrLater Or (SATADevice = True)) Then
 
                         '*********************************************************************************
                         ' Process SANITIZE_ERASE option                                                  *
@@ -129,7 +127,7 @@ Partial Public Class frmCALDEVIAMain
                         myDevices(deviceNumber).fullOverwriteAfterCrypto = over_write_Erase
                         ProcessTest("SANITIZE_ERASE", Valid_Device_List)
 
-                    ElseIf myDevices(deviceNumber).overwriteSupported And Not myDevices(deviceNumber).sanitizeFrozen And (Not is7Macant Or (SATADevice = True)) Then
+                    ElseIf myDevices(deviceNumber).overwriteSupported And Not myDevices(deviceNumber).sanitizeFrozen And (Not isWindows8OrLater Or (SATADevice = True)) Then
 
                         '*********************************************************************************
                         ' Process SANITIZE_OVERWRITE option                                              *
@@ -236,10 +234,7 @@ Partial Public Class frmCALDEVIAMain
 
     Private Sub SRS_Click(sender As System.Object, e As System.EventArgs) Handles SRS.Click
         Dim url As String = My.Resources.RunTimeStrings.DALVETIA_RECOVERY_SERVICES
-        ' With VB string comparison, Nothing and an empty string both equal vbNullString. A blank
-        ' resource therefore opens nothing.
         If Not (url = vbNullString) Then
-            ' A URL passed to Process.Start is opened by the shell in the default browser.
             System.Diagnostics.Process.Start(url)
         End If
     End Sub

@@ -20,8 +20,6 @@ Partial Public Class frmCALDEVIAMain
         Dim MRTprocess As New Process
         MRTprocess.StartInfo.FileName = "mrt.exe"
         MRTprocess.StartInfo.CreateNoWindow = False 'TRUE doesn't show mb in higher windows
-        ' With shell execute, Windows resolves mrt.exe by name through its normal search, so no
-        ' full path is needed.
         MRTprocess.StartInfo.UseShellExecute = True
         Try
             MRTprocess.Start()
@@ -43,17 +41,15 @@ Partial Public Class frmCALDEVIAMain
     Private Function Warn_Users_About_Possible_Data_Loss()
         ' The result is inverted: True means the user cancelled and nothing may run. Any dialog
         ' result other than Cancel, including OK, lets the destructive test go ahead.
-        Dim UserDataLoss As Boolean = False
+        Dim userCancelled As Boolean = False
 
-        ' The default form instance is shown modally, and its DialogResult is read after
-        ' ShowDialog returns.
         frmUserWarning.ShowDialog()
 
         If frmUserWarning.DialogResult = DialogResult.Cancel Then
-            UserDataLoss = True
+            userCancelled = True
             frmUserWarning.Close()
         End If
-        Return UserDataLoss
+        Return userCancelled
     End Function
 
     ''' <summary>
@@ -78,143 +74,138 @@ Partial Public Class frmCALDEVIAMain
     ''' <param name="test">String of test to run</param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    'Original description of function
-    'This sub converts the long if-then with ands and ors to a 
-    'more readable algorithm. Basically, by setting the flag
-    'to true, this disqualifies the device for certain tests.
     Private Function Get_Valid_Devices(ByVal test As String) As ArrayList
-        Dim Device As Object
-        Dim disqualifyInBase As Boolean
-        Dim backgroundValidDeviceArray As New ArrayList
+        Dim deviceIndex As Object
+        Dim disqualified As Boolean
+        Dim validDeviceArray As New ArrayList
         Dim selectedDevices As ArrayList = GetSelectedDevices(True)
 
-        For Each Device In selectedDevices
-            disqualifyInBase = False
+        For Each deviceIndex In selectedDevices
+            disqualified = False
 
-            ' What general tests disqualify the device? This section of the code was behind the
-            ' caller's sub and complicated the method of its execution
+            ' What general tests disqualify the device?
             Select Case test
                 Case "SMART"
-                    disqualifyInBase = True
+                    disqualified = True
                     ' ToUpper is needed here because String.Contains is an ordinal comparison and
                     ' is not affected by Option Compare Text.
-                    If (myDevices(Device).RealInterface.ToUpper().Contains("ATA")) Then
-                        disqualifyInBase = False 'any ATA device can do SMART
+                    If (myDevices(deviceIndex).RealInterface.ToUpper().Contains("ATA")) Then
+                        disqualified = False 'any ATA device can do SMART
                     End If
                 Case "ShortDST"
                     'USB device that is unknown
-                    If myDevices(Device).CALDEVIAInterface = "upti" Then
-                        If myDevices(Device).USBdeviceInfo.USBBridgeType.ToUpper = "UNKNOWN" Then
-                            disqualifyInBase = True
+                    If myDevices(deviceIndex).CALDEVIAInterface = "upti" Then
+                        If myDevices(deviceIndex).USBdeviceInfo.USBBridgeType.ToUpper = "UNKNOWN" Then
+                            disqualified = True
                         End If
                     End If
                 Case "LongDST"
                     ' USB devices are never offered the long self-test.
-                    If myDevices(Device).CALDEVIAInterface = "upti" Then
-                        disqualifyInBase = True
-                    ElseIf myDevices(Device).CALDEVIAInterface = "spti" And myDevices(Device).RealInterface.Contains("ATA") Then
-                        disqualifyInBase = True
+                    If myDevices(deviceIndex).CALDEVIAInterface = "upti" Then
+                        disqualified = True
+                    ElseIf myDevices(deviceIndex).CALDEVIAInterface = "spti" And myDevices(deviceIndex).RealInterface.Contains("ATA") Then
+                        disqualified = True
                     End If
 
                 Case "ShortGeneric", "LongGeneric"
                     'CALDEVIA can run generic tests on all supported drives
                 Case "Inquiry"
 
-                    If myDevices(Device).CALDEVIAInterface = "upti" Then
-                        If myDevices(Device).USBdeviceInfo.USBBridgeType.ToUpper = "UNKNOWN" Then
-                            disqualifyInBase = True
+                    If myDevices(deviceIndex).CALDEVIAInterface = "upti" Then
+                        If myDevices(deviceIndex).USBdeviceInfo.USBBridgeType.ToUpper = "UNKNOWN" Then
+                            disqualified = True
                         End If
                     End If
                 Case "Format"
                     ' Format and firmware download are limited to interfaces other than apti and
                     ' upti.
-                    If myDevices(Device).CALDEVIAInterface = "apti" Or myDevices(Device).CALDEVIAInterface = "upti" Then
-                        disqualifyInBase = True
+                    If myDevices(deviceIndex).CALDEVIAInterface = "apti" Or myDevices(deviceIndex).CALDEVIAInterface = "upti" Then
+                        disqualified = True
                     End If
                 Case "FirmwareDownload"
-                    If myDevices(Device).CALDEVIAInterface = "apti" Or myDevices(Device).CALDEVIAInterface = "upti" Then
-                        disqualifyInBase = True
+                    If myDevices(deviceIndex).CALDEVIAInterface = "apti" Or myDevices(deviceIndex).CALDEVIAInterface = "upti" Then
+                        disqualified = True
                     End If
                 Case "Inoculate"
                     ' Inoculate is limited to interfaces other than spti and upti.
-                    If myDevices(Device).CALDEVIAInterface = "spti" Or myDevices(Device).CALDEVIAInterface = "upti" Then
-                        disqualifyInBase = True
+                    If myDevices(deviceIndex).CALDEVIAInterface = "spti" Or myDevices(deviceIndex).CALDEVIAInterface = "upti" Then
+                        disqualified = True
                     End If
                 Case "ERASE_BOOT_SECTORS"
                     ' Boot-drive and IsDalvetia checks are independent, and either one alone
                     ' disqualifies the device.
-                    If myDevices(Device).BootDrive Then disqualifyInBase = True
-                    If Not myDevices(Device).IsDalvetia Then disqualifyInBase = True
+                    If myDevices(deviceIndex).BootDrive Then disqualified = True
+                    If Not myDevices(deviceIndex).IsDalvetia Then disqualified = True
                 Case "FixAllFast"
-                    disqualifyInBase = True
-                    If myDevices(Device).IsDalvetia Then disqualifyInBase = False
+                    disqualified = True
+                    If myDevices(deviceIndex).IsDalvetia Then disqualified = False
                     'fix all fast doesn't fix temps or smart on usb devices
-                    If myDevices(Device).CALDEVIAInterface = "spti" Then disqualifyInBase = True
+                    If myDevices(deviceIndex).CALDEVIAInterface = "spti" Then disqualified = True
                 Case "FixAllLong"
-                    disqualifyInBase = True
-                    If myDevices(Device).IsDalvetia Then
-                        disqualifyInBase = False
+                    disqualified = True
+                    If myDevices(deviceIndex).IsDalvetia Then
+                        disqualified = False
                         ' The nested check can only re-disqualify a device that already passed
                         ' IsDalvetia.
-                        If myDevices(Device).IsMaxtor Then disqualifyInBase = True
+                        If myDevices(deviceIndex).IsMaxtor Then disqualified = True
                     End If
                 Case "OverwriteErase"
-                    If myDevices(Device).BootDrive Then disqualifyInBase = True
-                    If Not myDevices(Device).IsDalvetia Then disqualifyInBase = True
+                    If myDevices(deviceIndex).BootDrive Then disqualified = True
+                    If Not myDevices(deviceIndex).IsDalvetia Then disqualified = True
 
                 Case "FIRMWARE_CHECKER"
                     'disqualify these drive. This is safest route, otherwise there become too many exceptions
                     'in the code to track down. This is a simple test, but maintenance is key
-                    disqualifyInBase = True
+                    disqualified = True
                     ' Only IsDalvetia drives carrying neither of the two flags below stay valid.
-                    If myDevices(Device).IsDalvetia Then
-                        disqualifyInBase = False
-                        If myDevices(Device).IsSamsung Then disqualifyInBase = True
-                        If myDevices(Device).IsMaxtor Then disqualifyInBase = True
+                    If myDevices(deviceIndex).IsDalvetia Then
+                        disqualified = False
+                        If myDevices(deviceIndex).IsSamsung Then disqualified = True
+                        If myDevices(deviceIndex).IsMaxtor Then disqualified = True
                     End If
 
                 Case "SED_Crypto_Erase"
-                    disqualifyInBase = True
-                    If myDevices(Device).sedSupported Then disqualifyInBase = False
+                    disqualified = True
+                    If myDevices(deviceIndex).sedSupported Then disqualified = False
                 Case "SANITIZE_ERASE"
-                    disqualifyInBase = True
+                    disqualified = True
                     ' Both block erase support and IsDalvetia are required. The ISE case below uses
                     ' the same pattern with crypto scramble support.
-                    If myDevices(Device).blockEraseSupported And myDevices(Device).IsDalvetia Then disqualifyInBase = False
+                    If myDevices(deviceIndex).blockEraseSupported And myDevices(deviceIndex).IsDalvetia Then disqualified = False
                 Case "SANITIZE_OVERWRITE"
-                    disqualifyInBase = True
+                    disqualified = True
                     ' A boot drive is excluded even when overwrite is supported, so the running
                     ' system disk can never be sanitized.
-                    If myDevices(Device).overwriteSupported And myDevices(Device).IsDalvetia And
-                        Not myDevices(Device).BootDrive Then disqualifyInBase = False
+                    If myDevices(deviceIndex).overwriteSupported And myDevices(deviceIndex).IsDalvetia And
+                        Not myDevices(deviceIndex).BootDrive Then disqualified = False
                 Case "ISE"
-                    disqualifyInBase = True
-                    If myDevices(Device).cryptoScrambleSupported And myDevices(Device).IsDalvetia Then
-                        disqualifyInBase = False
+                    disqualified = True
+                    If myDevices(deviceIndex).cryptoScrambleSupported And myDevices(deviceIndex).IsDalvetia Then
+                        disqualified = False
                     End If
                 Case "DISABLE_SID"
-                    disqualifyInBase = True
+                    disqualified = True
                     ' A drive reporting both TCGOpal and TCGEnterprise is excluded. Only Opal-only
                     ' drives qualify.
-                    If myDevices(Device).sedSupported And myDevices(Device).TCGOpal And
-                        myDevices(Device).IsDalvetia And Not myDevices(Device).TCGEnterprise Then
-                        disqualifyInBase = False
+                    If myDevices(deviceIndex).sedSupported And myDevices(deviceIndex).TCGOpal And
+                        myDevices(deviceIndex).IsDalvetia And Not myDevices(deviceIndex).TCGEnterprise Then
+                        disqualified = False
                     End If
                 Case "NVC_CLEAR_NAND"
-                    disqualifyInBase = True
-                    If myDevices(Device).isHybrid Then disqualifyInBase = False
+                    disqualified = True
+                    If myDevices(deviceIndex).isHybrid Then disqualified = False
             End Select
 
             ' A disqualified device is not dropped silently. TestUnavailable reports it, and only
             ' the devices that remain are returned for the test.
-            If disqualifyInBase Then
-                TestUnavailable(myDevices(Device))
+            If disqualified Then
+                TestUnavailable(myDevices(deviceIndex))
             Else
-                backgroundValidDeviceArray.Add(Device)
+                validDeviceArray.Add(deviceIndex)
             End If
         Next
 
-        Return backgroundValidDeviceArray
+        Return validDeviceArray
     End Function
 
     ''' <summary>
@@ -224,12 +215,12 @@ Partial Public Class frmCALDEVIAMain
     ''' <remarks></remarks>
     Private Sub Process_Generic_Test_No_Warning(ByVal test As String)
         ' Unlike Process_Generic_Test, this path does not call EnableTimer.
-        Dim backgroundValidDeviceArray As ArrayList = Get_Valid_Devices(test) 'determine device validity based on the test to run
+        Dim validDeviceArray As ArrayList = Get_Valid_Devices(test) 'determine device validity based on the test to run
 
         tsBtnAbortTests.Enabled = True
 
         'perform generic test
-        ProcessTest(test, backgroundValidDeviceArray)
+        ProcessTest(test, validDeviceArray)
     End Sub
 
     ''' <summary>
@@ -238,15 +229,15 @@ Partial Public Class frmCALDEVIAMain
     ''' <param name="test">string name of test to run</param>
     ''' <remarks></remarks>
     Private Sub Process_Generic_Test_With_Warning(ByVal test As String)
-        Dim backgroundValidDeviceArray As ArrayList = Get_Valid_Devices(test) 'determine device validity based on the test to run
-        Dim FinalAnswer As Boolean = False
+        Dim validDeviceArray As ArrayList = Get_Valid_Devices(test) 'determine device validity based on the test to run
+        Dim declined As Boolean = False
 
         ' Valid devices are worked out before the warning. Disqualified devices are therefore
         ' reported even when the user then declines.
-        FinalAnswer = Warn_Users_About_Possible_Data_Loss() 'Warn user about data loss
-        If Not FinalAnswer Then
+        declined = Warn_Users_About_Possible_Data_Loss() 'Warn user about data loss
+        If Not declined Then
             'perform generic test
-            Process_Generic_Test(test, backgroundValidDeviceArray)
+            Process_Generic_Test(test, validDeviceArray)
 
         Else
             ' On decline, cleanup returns the menu and GUI items to the state they had before the
@@ -258,14 +249,14 @@ Partial Public Class frmCALDEVIAMain
 
     Private Sub Process_Fix_All_With_Warning(ByVal test As String)
         'fixall specific routine
-        Dim backgroundValidDeviceArray As ArrayList = Get_Valid_Devices(test)
-        Dim FinalAnswer As Boolean = False
+        Dim validDeviceArray As ArrayList = Get_Valid_Devices(test)
+        Dim declined As Boolean = False
 
         ' FixAllPrompt uses the same convention as the data loss warning: True means declined.
-        FinalAnswer = FixAllPrompt()
+        declined = FixAllPrompt()
 
-        If Not FinalAnswer Then
-            Process_Generic_Test(test, backgroundValidDeviceArray)
+        If Not declined Then
+            Process_Generic_Test(test, validDeviceArray)
 
 
         Else
@@ -279,20 +270,19 @@ Partial Public Class frmCALDEVIAMain
     ''' </summary>
     Private Sub Process_SED(ByVal test As String)
         Dim validDeviceArray As ArrayList = Get_Valid_Devices(test)
-        Dim Device As Object
+        Dim deviceIndex As Object
 
         ' Only an exact count of one device opens the PSID dialog. Zero or several valid devices
         ' skip the dialog and go straight to cleanup, so nothing runs.
         If validDeviceArray.Count = 1 Then
-            ' The dialog is modal, so the code below runs only after the user closes it.
             frmCryptoErase.ShowDialog()
 
             If frmCryptoErase.DialogResult() = Windows.Forms.DialogResult.OK Then
                 'Assign PSID to drive so it may be used in the background worker
-                For Each Device In validDeviceArray
+                For Each deviceIndex In validDeviceArray
                     ' The PSID has to be stored on the device before ProcessTest starts, because
                     ' the background work reads it from the device and not from the form.
-                    myDevices(Device).PSID = frmCryptoErase.TextBox1.Text
+                    myDevices(deviceIndex).PSID = frmCryptoErase.TextBox1.Text
                 Next
 
                 Process_Generic_Test(test, validDeviceArray)
@@ -308,26 +298,26 @@ Partial Public Class frmCALDEVIAMain
     End Sub
 
     Private Sub Process_ATA_Enhanced_Security_Erase(ByVal test As String)
-        Dim Device As Object
+        Dim deviceIndex As Object
         Dim validDeviceArray As ArrayList = Get_Valid_Devices(test)
-        Dim FinalAnswer As Boolean = False
+        Dim anyAccepted As Boolean = False
 
-        For Each Device In validDeviceArray.Clone()
+        For Each deviceIndex In validDeviceArray.Clone()
             frmUserWarning.ShowDialog()
             If frmUserWarning.DialogResult = Windows.Forms.DialogResult.OK Then
                 'Set PW to Dalvetia for erasing
-                myDevices(Device).ATAdeviceInfo.SecurityPassword = "Dalvetia"
-                myDevices(Device).ATAdeviceInfo.master = False
-                FinalAnswer = True
+                myDevices(deviceIndex).ATAdeviceInfo.SecurityPassword = "Dalvetia"
+                myDevices(deviceIndex).ATAdeviceInfo.master = False
+                anyAccepted = True
             ElseIf frmUserWarning.DialogResult = Windows.Forms.DialogResult.Cancel Then
                 'user click cancel, don't erase drive. Return GUI item to an original state.
                 frmUserWarning.Close()
-                validDeviceArray.Remove(Device)
+                validDeviceArray.Remove(deviceIndex)
                 Clean_Up_After_Declined_Test()
             End If
         Next
 
-        If FinalAnswer Then
+        If anyAccepted Then
             Process_Generic_Test(test, validDeviceArray)
         End If
 
@@ -338,20 +328,20 @@ Partial Public Class frmCALDEVIAMain
     ''' </summary>
     Private Sub Process_Sanitize(ByVal test As String)
         'sanitize specific test
-        Dim backgroundValidDeviceArray As ArrayList = Get_Valid_Devices(test)
-        Dim FinalAnswer As Boolean = False
+        Dim validDeviceArray As ArrayList = Get_Valid_Devices(test)
+        Dim declined As Boolean = False
 
         ' One sanitize warning covers every valid device. This routine is shared by SANITIZE_ERASE
         ' and ISE.
         frmSanitizeWarning.ShowDialog()
         If frmSanitizeWarning.DialogResult() = Windows.Forms.DialogResult.Cancel Then
             'user click cancel, don't erase drive. Return GUI item to an original state.
-            FinalAnswer = True
+            declined = True
             frmSanitizeWarning.Close()
         End If
-        If FinalAnswer = False Then
+        If declined = False Then
             'erases drive
-            Process_Generic_Test(test, backgroundValidDeviceArray)
+            Process_Generic_Test(test, validDeviceArray)
         Else
             'user click cancel, don't erase drive. Return GUI item to an original state.
             Clean_Up_After_Declined_Test()
@@ -363,33 +353,31 @@ Partial Public Class frmCALDEVIAMain
     ''' </summary>
     Private Sub Process_Sanitize_Overwrite(ByVal test As String)
         'sanitize specific test
-        Dim Device As Object
-        Dim backgroundValidDeviceArray As ArrayList = Get_Valid_Devices(test)
-        Dim FinalAnswer As Boolean = False
+        Dim deviceIndex As Object
+        Dim validDeviceArray As ArrayList = Get_Valid_Devices(test)
+        Dim declined As Boolean = False
 
-        For Each Device In backgroundValidDeviceArray
+        For Each deviceIndex In validDeviceArray
             ' The overwrite settings are asked for and stored per device, so each drive can get
             ' its own pass count and invert choice.
             frmSanitizeOverwrite.ShowDialog()
             If frmSanitizeOverwrite.DialogResult() = Windows.Forms.DialogResult.Cancel Then
                 'user click cancel, don't erase drive. Return GUI item to an original state.
-                FinalAnswer = True
+                declined = True
                 frmSanitizeOverwrite.Close()
                 Clean_Up_After_Declined_Test()
                 Exit For
             ElseIf frmSanitizeOverwrite.DialogResult() = Windows.Forms.DialogResult.OK Then
                 'set overwrite parameters
-                myDevices(Device).SanitizeOverwriteInvert = CUInt(frmSanitizeOverwrite.InvertBetweenPasses.CheckState)
-                ' Convert.ToUInt16 returns 0 when no pass count is selected, and throws if the
-                ' selected item is not a number in the range 0 to 65535.
-                myDevices(Device).SanitizeOverwritePasses = Convert.ToUInt16(frmSanitizeOverwrite.NumberOfPasses.SelectedItem)
+                myDevices(deviceIndex).SanitizeOverwriteInvert = CUInt(frmSanitizeOverwrite.InvertBetweenPasses.CheckState)
+                myDevices(deviceIndex).SanitizeOverwritePasses = Convert.ToUInt16(frmSanitizeOverwrite.NumberOfPasses.SelectedItem)
             End If
         Next
 
 
-        If Not FinalAnswer Then
+        If Not declined Then
             'erases drive
-            Process_Generic_Test(test, backgroundValidDeviceArray)
+            Process_Generic_Test(test, validDeviceArray)
         End If
 
     End Sub
@@ -398,20 +386,20 @@ Partial Public Class frmCALDEVIAMain
     ''' Cancelling the Disable SID warning stops the operation, and cleanup resets the GUI.
     ''' </summary>
     Private Sub Process_RemoveSED(ByVal test As String)
-        Dim backgroundValidDeviceArray As ArrayList = Get_Valid_Devices(test)
-        Dim FinalAnswer As Boolean = False
+        Dim validDeviceArray As ArrayList = Get_Valid_Devices(test)
+        Dim declined As Boolean = False
 
         frmDisableSidWarning.ShowDialog()
 
         If frmDisableSidWarning.DialogResult() = Windows.Forms.DialogResult.Cancel Then
             'user click cancel, don't erase drive. Return GUI item to an original state.
-            FinalAnswer = True
+            declined = True
             frmDisableSidWarning.Close()
         End If
 
 
-        If FinalAnswer = False Then
-            Process_Generic_Test(test, backgroundValidDeviceArray)
+        If declined = False Then
+            Process_Generic_Test(test, validDeviceArray)
         Else
             Clean_Up_After_Declined_Test()
         End If
@@ -422,13 +410,13 @@ Partial Public Class frmCALDEVIAMain
     ''' NVC_CLEAR_NAND uses the generic data loss warning, and only hybrid drives are valid for it.
     ''' </summary>
     Private Sub Process_HybridClearNand(ByVal test As String)
-        Dim backgroundValidDeviceArray As ArrayList = Get_Valid_Devices(test)
-        Dim FinalAnswer As Boolean = False
+        Dim validDeviceArray As ArrayList = Get_Valid_Devices(test)
+        Dim declined As Boolean = False
 
-        FinalAnswer = Warn_Users_About_Possible_Data_Loss() 'Warn user about data loss
-        If Not FinalAnswer Then
+        declined = Warn_Users_About_Possible_Data_Loss() 'Warn user about data loss
+        If Not declined Then
             'perform generic test
-            Process_Generic_Test(test, backgroundValidDeviceArray)
+            Process_Generic_Test(test, validDeviceArray)
 
         Else
             Clean_Up_After_Declined_Test()
@@ -590,30 +578,29 @@ Partial Public Class frmCALDEVIAMain
         ' The culture name is rewritten with underscores and then gets a trailing underscore. For
         ' example, vi-VN becomes vi_VN_ in the link.
         Dim newLang As String = myCulture.Replace("-", "_")
-        Dim backgroundValidDeviceArray As ArrayList = Get_Valid_Devices("FIRMWARE_CHECKER")
+        Dim validDeviceArray As ArrayList = Get_Valid_Devices("FIRMWARE_CHECKER")
         Dim currentYear As Object = Year(Now())
         ' The seed is the current calendar year as text, appended after the serial. The code
         ' therefore changes when the year changes.
         Dim CalculatedSeed As Object = Convert.ToString(currentYear)
-        Dim Device As Object
+        Dim deviceIndex As Object
 
-        For Each Device In backgroundValidDeviceArray
+        For Each deviceIndex In validDeviceArray
             ' For USB devices the bridge's UnitSerial is preferred. When the bridge reports none,
             ' the drive serial is used, as it is for every other interface.
-            If myDevices(Device).CALDEVIAInterface = "upti" Then
-                If Not (myDevices(Device).USBdeviceInfo.UnitSerial Is Nothing) Then
-                    Code = "ST4W" + myDevices(Device).USBdeviceInfo.UnitSerial + CalculatedSeed
+            If myDevices(deviceIndex).CALDEVIAInterface = "upti" Then
+                If Not (myDevices(deviceIndex).USBdeviceInfo.UnitSerial Is Nothing) Then
+                    Code = "ST4W" + myDevices(deviceIndex).USBdeviceInfo.UnitSerial + CalculatedSeed
                 Else
-                    Code = "ST4W" + myDevices(Device).Serial + CalculatedSeed
+                    Code = "ST4W" + myDevices(deviceIndex).Serial + CalculatedSeed
                 End If
             Else
-                Code = "ST4W" + myDevices(Device).Serial + CalculatedSeed
+                Code = "ST4W" + myDevices(deviceIndex).Serial + CalculatedSeed
             End If
             Code18 = ConvertToROT18(Code)
             myFinalString = url + newLang + "_" + button + Code18
 
-            ' Process.Start with a link opens it in the default browser. One page is opened for
-            ' each valid device.
+            ' One page is opened for each valid device.
             System.Diagnostics.Process.Start(myFinalString)
         Next
 
@@ -761,15 +748,15 @@ Partial Public Class frmCALDEVIAMain
         Me.AntiVirusToolStripMenuItem.ForeColor = Color.Black
     End Sub
 
-    Private Sub BasicToolStripMenuItem_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AdvancedToolStripMenuItem.MouseEnter
+    Private Sub AdvancedToolStripMenuItem_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AdvancedToolStripMenuItem.MouseEnter
         Me.AdvancedToolStripMenuItem.ForeColor = Color.White
     End Sub
 
-    Private Sub BasicToolStripMenuItem_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AdvancedToolStripMenuItem.MouseHover
+    Private Sub AdvancedToolStripMenuItem_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AdvancedToolStripMenuItem.MouseHover
         Me.AdvancedToolStripMenuItem.ForeColor = Color.White
     End Sub
 
-    Private Sub BasicToolStripMenuItem_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AdvancedToolStripMenuItem.MouseLeave
+    Private Sub AdvancedToolStripMenuItem_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AdvancedToolStripMenuItem.MouseLeave
         Me.AdvancedToolStripMenuItem.ForeColor = Color.Black
     End Sub
 

@@ -1,62 +1,25 @@
-Imports SeaToolsforWindows.WMI.ManagementObjects
-Imports SeaToolsforWindows.WMI.Open_Source_Utilities
-Imports System.Management
-Imports SeaToolsforWindows.WMI.OSUtilities
-Imports Microsoft.Win32
-Imports Microsoft.VisualBasic.CompilerServices
-
-
-Imports SeaToolsforWindows.FormFunctions
-Imports SeaToolsforWindows.FirmwareDownloader.FirmwareDownloaderPrimary
-Imports SeaToolsforWindows.FirmwareDownloader.modFirmwareDownload
-Imports SeaToolsforWindows.CSVReader.cCSVParser
-Imports Spawnsoft
-
 Partial Public Class frmCALDEVIAMain
     Inherits System.Windows.Forms.Form
 
 #Region "'Main Toolbar Items Mouse Actions'"
 
-    ''' <summary>
-    ''' This item has only hover and leave handlers, so its text turns white only after the pointer
-    ''' has rested on it for the hover delay, not the moment the pointer arrives. It turns black
-    ''' again when the pointer leaves.
-    ''' </summary>
     Private Sub ChineseTraditionalToolStripMenuItem_MouseHover(ByVal sender As Object, ByVal e As EventArgs) Handles ChineseTraditionalToolStripMenuItem.MouseHover
         ChineseTraditionalToolStripMenuItem.ForeColor = Color.White
     End Sub
 
 
-    ''' <summary>
-    ''' Leave always sets plain black rather than restoring a saved colour, so any other ForeColor
-    ''' this item had is gone after the pointer first passes over it.
-    ''' </summary>
     Private Sub ChineseTraditionalToolStripMenuItem_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles ChineseTraditionalToolStripMenuItem.MouseLeave
         ChineseTraditionalToolStripMenuItem.ForeColor = Color.Black
     End Sub
 
-    ''' <summary>
-    ''' Most items in this region use the same three handlers: MouseEnter turns the text white at
-    ''' once, MouseHover sets white again once the pointer has rested, and MouseLeave puts it back
-    ''' to black. Setting white twice does no harm because the second assignment gives the same
-    ''' colour.
-    ''' </summary>
     Private Sub FirmwareUpdateToolStripMenuItem_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles FirmwareUpdateToolStripMenuItem.MouseEnter
         FirmwareUpdateToolStripMenuItem.ForeColor = Color.White
     End Sub
 
-    ''' <summary>
-    ''' Hover follows Enter while the pointer stays on the item. If anything set another colour
-    ''' between the two events, this puts white back.
-    ''' </summary>
     Private Sub FirmwareUpdateToolStripMenuItem_MouseHover(ByVal sender As Object, ByVal e As EventArgs) Handles FirmwareUpdateToolStripMenuItem.MouseHover
         FirmwareUpdateToolStripMenuItem.ForeColor = Color.White
     End Sub
 
-    ''' <summary>
-    ''' Each handler writes to its own field rather than to sender. Adding another item to this
-    ''' Handles clause would still recolour only FirmwareUpdateToolStripMenuItem.
-    ''' </summary>
     Private Sub FirmwareUpdateToolStripMenuItem_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles FirmwareUpdateToolStripMenuItem.MouseLeave
         FirmwareUpdateToolStripMenuItem.ForeColor = Color.Black
     End Sub
@@ -86,10 +49,6 @@ Partial Public Class frmCALDEVIAMain
         Process_Generic_Test_With_Warning("FirmwareDownload")
     End Sub
 
-    ''' <summary>
-    ''' Items with a drop-down are also reset to black when the drop-down closes. This way the text
-    ''' returns to black however the drop-down is closed, not only when the pointer leaves the item.
-    ''' </summary>
     Private Sub SCSISASFCFormatToolStripMenuItem_DropDownClosed(ByVal sender As Object, ByVal e As EventArgs) Handles SCSISASFCFormatToolStripMenuItem.DropDownClosed
         SCSISASFCFormatToolStripMenuItem.ForeColor = Color.Black
     End Sub
@@ -114,13 +73,7 @@ Partial Public Class frmCALDEVIAMain
         OverwriteEraseToolStripMenuItem.ForeColor = Color.White
     End Sub
 
-    ''' <summary>
-    ''' The method name spells OverWrite with a capital W, but Visual Basic names are
-    ''' case-insensitive. The Handles clause, not the name, ties it to
-    ''' OverwriteEraseToolStripMenuItem, so renaming the method changes nothing while that clause
-    ''' stays.
-    ''' </summary>
-    Private Sub OverWriteEraseToolStripMenuItem_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles OverwriteEraseToolStripMenuItem.MouseLeave
+    Private Sub OverwriteEraseToolStripMenuItem_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles OverwriteEraseToolStripMenuItem.MouseLeave
         OverwriteEraseToolStripMenuItem.ForeColor = Color.Black
     End Sub
 
@@ -148,10 +101,6 @@ Partial Public Class frmCALDEVIAMain
         SanitizeEraseToolStripMenuItem.ForeColor = Color.Black
     End Sub
 
-    ''' <summary>
-    ''' The erase items, including this one and ISEToolStripMenuItem, share one rule. Each is white
-    ''' only between its own Enter and Leave, and no handler here recolours a sibling.
-    ''' </summary>
     Private Sub HybridClearNANDToolStripMenuItem_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles HybridClearNANDToolStripMenuItem.MouseEnter
         HybridClearNANDToolStripMenuItem.ForeColor = Color.White
     End Sub
@@ -176,11 +125,6 @@ Partial Public Class frmCALDEVIAMain
         FixAllFastToolStripMenuItem.ForeColor = Color.Black
     End Sub
 
-    ''' <summary>
-    ''' This item opens a drop-down, so like the format item it is reset to black both on leave and
-    ''' when the drop-down closes. Dropping either handler removes one of the two paths back to
-    ''' black.
-    ''' </summary>
     Private Sub MicrosoftSystemToolsToolStripMenuItem_DropDownClosed(ByVal sender As Object, ByVal e As EventArgs) Handles MicrosoftSystemToolsToolStripMenuItem.DropDownClosed
         MicrosoftSystemToolsToolStripMenuItem.ForeColor = Color.Black
     End Sub
@@ -197,11 +141,6 @@ Partial Public Class frmCALDEVIAMain
         MicrosoftSystemToolsToolStripMenuItem.ForeColor = Color.Black
     End Sub
 
-    ''' <summary>
-    ''' The system tools sub-items recolour only themselves. Their colour does not depend on the
-    ''' parent's DropDownClosed handler, because that handler touches only
-    ''' MicrosoftSystemToolsToolStripMenuItem.
-    ''' </summary>
     Private Sub SystemInfoToolStripMenuItem1_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles SystemInfoToolStripMenuItem1.MouseEnter
         SystemInfoToolStripMenuItem1.ForeColor = Color.White
     End Sub
@@ -275,11 +214,6 @@ Partial Public Class frmCALDEVIAMain
         SeaToolsHelpToolStripMenuItem.ForeColor = Color.Black
     End Sub
 
-    ''' <summary>
-    ''' This item gets the same drop-down reset as the system tools item. The language sub-items
-    ''' below have their own handlers, so this item and its children change colour independently of
-    ''' each other.
-    ''' </summary>
     Private Sub LanguageToolStripMenuItem_DropDownClosed(ByVal sender As Object, ByVal e As EventArgs) Handles LanguageToolStripMenuItem.DropDownClosed
         LanguageToolStripMenuItem.ForeColor = Color.Black
     End Sub
@@ -296,10 +230,6 @@ Partial Public Class frmCALDEVIAMain
         LanguageToolStripMenuItem.ForeColor = Color.Black
     End Sub
 
-    ''' <summary>
-    ''' tsmfdeutilities also opens a drop-down and gets the same two paths back to black: leave and
-    ''' drop-down close.
-    ''' </summary>
     Private Sub tsmfdeutilities_DropDownClosed(ByVal sender As Object, ByVal e As EventArgs) Handles tsmfdeutilities.DropDownClosed
         tsmfdeutilities.ForeColor = Color.Black
     End Sub
@@ -328,10 +258,6 @@ Partial Public Class frmCALDEVIAMain
         ViewLogFileMenuItem.ForeColor = Color.Black
     End Sub
 
-    ''' <summary>
-    ''' Each language sub-item recolours only itself. Pointing at one does not touch
-    ''' LanguageToolStripMenuItem, which keeps whatever colour its own handlers last set.
-    ''' </summary>
     Private Sub EnglishToolStripMenuItem_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles EnglishToolStripMenuItem.MouseEnter
         EnglishToolStripMenuItem.ForeColor = Color.White
     End Sub
@@ -467,11 +393,6 @@ Partial Public Class frmCALDEVIAMain
         ThaiToolStripMenuItem.ForeColor = Color.Black
     End Sub
 
-    ''' <summary>
-    ''' tsmiPWBackup and tsmiPWRestore keep the same three-handler pattern. Their Leave handlers are
-    ''' the only code in this region that sets them back to black, so removing one would leave that
-    ''' item white after the pointer moves away.
-    ''' </summary>
     Private Sub tsmiPWBackup_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiPWBackup.MouseEnter
         tsmiPWBackup.ForeColor = Color.White
     End Sub
@@ -496,10 +417,6 @@ Partial Public Class frmCALDEVIAMain
         tsmiPWRestore.ForeColor = Color.Black
     End Sub
 
-    ''' <summary>
-    ''' FixAllLongToolStripMenuItem has the full Enter, Hover and Leave set, the same as
-    ''' FixAllFastToolStripMenuItem above.
-    ''' </summary>
     Private Sub FixAllLongToolStripMenuItem_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles FixAllLongToolStripMenuItem.MouseEnter
         FixAllLongToolStripMenuItem.ForeColor = Color.White
     End Sub
@@ -512,10 +429,6 @@ Partial Public Class frmCALDEVIAMain
         FixAllLongToolStripMenuItem.ForeColor = Color.Black
     End Sub
 
-    ''' <summary>
-    ''' This region gives FixAllToolStripMenuItem only a Leave handler. It forces the text black
-    ''' whenever the pointer leaves, whatever colour the item had before.
-    ''' </summary>
     Private Sub FixAllToolStripMenuItem_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles FixAllToolStripMenuItem.MouseLeave
         FixAllToolStripMenuItem.ForeColor = Color.Black
     End Sub

@@ -110,51 +110,51 @@ Partial Public Class frmCALDEVIAMain
     End Sub
 
     ''' <summary>
-    ''' Ends the job of drive x with the engine's result ("Pass", "Fail|why" or "Aborted"): the row
-    ''' and the drive's log say it, the link is freed, the drive is idle with its check box back, and
-    ''' the pass or error button reports the drive.
+    ''' Ends the job of drive deviceIndex with the engine's result ("Pass", "Fail|why" or
+    ''' "Aborted"): the row and the drive's log say it, the link is freed, the drive is idle with its
+    ''' check box back, and the pass or error button reports the drive.
     ''' </summary>
-    Private Sub Finish_Test(ByVal x As Integer, ByVal result As String)
+    Private Sub Finish_Test(ByVal deviceIndex As Integer, ByVal result As String)
         Dim text As String = My.Resources.RunTimeStrings.ABORTED
         Dim resultColor As Color = Color.Orange
         Dim msg As String
 
-        myDevices(x).LastResult = result.Split("|"c)(0)
-        If myDevices(x).LastResult = "Pass" Then
+        myDevices(deviceIndex).LastResult = result.Split("|"c)(0)
+        If myDevices(deviceIndex).LastResult = "Pass" Then
             text = My.Resources.RunTimeStrings.PASS
             resultColor = tsbPassInfo.ForeColor
-            myDevices(x).deviceProgress.Value = myDevices(x).deviceProgress.Maximum
-            tsbPassInfo.Tag = x
+            myDevices(deviceIndex).deviceProgress.Value = myDevices(deviceIndex).deviceProgress.Maximum
+            tsbPassInfo.Tag = deviceIndex
             tsbPassInfo.Visible = True
-        ElseIf myDevices(x).LastResult = "Fail" Then
+        ElseIf myDevices(deviceIndex).LastResult = "Fail" Then
             text = My.Resources.RunTimeStrings.FAIL
             resultColor = tsbErrorInfo.ForeColor
-            tsbErrorInfo.Tag = x
+            tsbErrorInfo.Tag = deviceIndex
             tsbErrorInfo.Visible = True
         Else
-            myDevices(x).LastResult = "Aborted"
+            myDevices(deviceIndex).LastResult = "Aborted"
         End If
-        myDevices(x).deviceProgress.BarColor = resultColor
+        myDevices(deviceIndex).deviceProgress.BarColor = resultColor
         ' The validation window tells, in the result's colour, whether the erase changed sector 0.
-        If CRYPT_VALIDATION And validatedDrive = x And frmCryptValidation.PostEraseText.Text <> "" Then
-            frmCryptValidation.Label3.Text = myDevices(x).CurrentTest & " - Drive Erase Successful? " & If(frmCryptValidation.PreEraseText.Text <> frmCryptValidation.PostEraseText.Text, My.Resources.RunTimeStrings.TRUE_YES, My.Resources.RunTimeStrings.FALSE_NO)
+        If CRYPT_VALIDATION And validatedDrive = deviceIndex And frmCryptValidation.PostEraseText.Text <> "" Then
+            frmCryptValidation.Label3.Text = myDevices(deviceIndex).CurrentTest & " - Drive Erase Successful? " & If(frmCryptValidation.PreEraseText.Text <> frmCryptValidation.PostEraseText.Text, My.Resources.RunTimeStrings.TRUE_YES, My.Resources.RunTimeStrings.FALSE_NO)
             frmCryptValidation.Label3.ForeColor = resultColor
             validatedDrive = 0
         End If
-        myDevices(x).TestElapsedTime = Now - myDevices(x).TestStartTime
-        Call AppendToStatus(myDevices(x), " - " & text, resultColor, tlpDevices)
+        myDevices(deviceIndex).TestElapsedTime = Now - myDevices(deviceIndex).TestStartTime
+        Call AppendToStatus(myDevices(deviceIndex), " - " & text, resultColor, tlpDevices)
 
         ' The same form as the start line ProcessTest writes; a failure adds the engine's reason.
-        msg = myDevices(x).CurrentTest & " - " & text
-        If myDevices(x).LastResult <> "Aborted" Then msg = myDevices(x).CurrentTest & " - " & My.Resources.RunTimeStrings.COMPLETED_TESTING & " - " & text
-        Dim reason As String = Mid(result, Len(myDevices(x).LastResult) + 2)
+        msg = myDevices(deviceIndex).CurrentTest & " - " & text
+        If myDevices(deviceIndex).LastResult <> "Aborted" Then msg = myDevices(deviceIndex).CurrentTest & " - " & My.Resources.RunTimeStrings.COMPLETED_TESTING & " - " & text
+        Dim reason As String = Mid(result, Len(myDevices(deviceIndex).LastResult) + 2)
         If reason <> "" Then msg = msg & " (" & reason & ")"
-        LogToFile(myDevices(x).Serial & ".log", msg & " " & DateTime.Now.ToString(), myDevices(x))
+        LogToFile(myDevices(deviceIndex).Serial & ".log", msg & " " & DateTime.Now.ToString(), myDevices(deviceIndex))
 
-        Call CloseCaldeviaConLink(x)
-        myDevices(x).Idle = True
-        myDevices(x).Selected = False
-        Call UpDateCheckMark(myDevices(x), tlpDevices)
+        Call CloseCaldeviaConLink(deviceIndex)
+        myDevices(deviceIndex).Idle = True
+        myDevices(deviceIndex).Selected = False
+        Call UpDateCheckMark(myDevices(deviceIndex), tlpDevices)
         Call Reenable_Rescan_When_Idle()
     End Sub
 
@@ -162,7 +162,7 @@ Partial Public Class frmCALDEVIAMain
     ''' The pass and error buttons open the result window for the drive they last reported; a test
     ''' that IsRMATest names gets its warranty validation code.
     ''' </summary>
-    Private Sub tsbPassInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbPassInfo.Click, tsbErrorInfo.Click
+    Private Sub tsbResultInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbPassInfo.Click, tsbErrorInfo.Click
         Dim x As Integer = CInt(CType(sender, ToolStripItem).Tag)
         Dim info As New frmWarrantyInfo
         Dim serial As String = myDevices(x).Serial

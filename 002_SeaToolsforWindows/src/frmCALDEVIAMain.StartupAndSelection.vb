@@ -7,11 +7,9 @@ Partial Class frmCALDEVIAMain
         ' Create a CheckBox.
         Dim cb As New CheckBox
         Dim meter As New ColorProgressBar.ColorProgressBar
-        Dim btn As New Button
         Dim status As Label
         Dim model As Label
         Dim rev As Label
-        Dim bg As Color
         Dim driveImage As PictureBox
 
         driveImage = New PictureBox
@@ -60,49 +58,49 @@ Partial Class frmCALDEVIAMain
             .Parent = Me.tlpDevices
             If targetdevice.IsDalvetia Then
                 If targetdevice.RealInterface = "USB" Then
-                    .Image = (My.Resources.BackUp_Plus_Front_small_icon)
+                    .Image = My.Resources.BackUp_Plus_Front_small_icon
                 ElseIf targetdevice.RealInterface = "SCSI" Or targetdevice.RealInterface = "FC" Or targetdevice.RealInterface = "SAS" Then '--------------------------------------EnterPRIZE drive images by interface-------------------------------------------
                     If targetdevice.isSSD Then
                         If targetdevice.SCSIdeviceInfo.port0maxSpeed.Contains("12") Or targetdevice.SCSIdeviceInfo.port1maxSpeed.Contains("12") Then '--------------------------------------1200 drives-------------------------------------------
-                            .Image = (My.Resources._1200SSD_small_icon)
+                            .Image = My.Resources._1200SSD_small_icon
                         Else '-------------------------------------600 drives---------------------------------------------
-                            .Image = (My.Resources.PulsarSSD_small_icon)
+                            .Image = My.Resources.PulsarSSD_small_icon
                         End If
 
                     ElseIf targetdevice.isHybrid Then   '------------------------------------------------------------ESSHD ADDED ------------------------------------
-                        .Image = (My.Resources.EnterpriseSSHD_small_icon)
+                        .Image = My.Resources.EnterpriseSSHD_small_icon
                     ElseIf targetdevice.SCSIdeviceInfo.rotationRate = 15000 Then
 
-                        .Image = (My.Resources.EnterpriseHDD_15K_small_icon)
+                        .Image = My.Resources.EnterpriseHDD_15K_small_icon
                     ElseIf targetdevice.SCSIdeviceInfo.rotationRate = 10000 Then
 
-                        .Image = (My.Resources.EnterpriseHDD_10K_small_icon)
+                        .Image = My.Resources.EnterpriseHDD_10K_small_icon
 
                     ElseIf targetdevice.SCSIdeviceInfo.formFactor.Contains("2.5") Then
 
-                        .Image = (My.Resources.EnterpriseHDD_2_5_small_icon)
+                        .Image = My.Resources.EnterpriseHDD_2_5_small_icon
                     Else
 
-                        .Image = (My.Resources.EnterpriseHDD_3_5_small_icon)
+                        .Image = My.Resources.EnterpriseHDD_3_5_small_icon
                     End If '---------------------------------------------------------------------------------------------------------------------------------------------
 
                 ElseIf targetdevice.isSSD Then  '-------------------------------------------------SSD-------------------------------------------------------------
-                    .Image = (My.Resources._600SSD_small_icon)
+                    .Image = My.Resources._600SSD_small_icon
 
                 ElseIf targetdevice.isHybrid Then
                     If targetdevice.ATAdeviceInfo.formFactor.Contains("2.5") Then
-                        .Image = (My.Resources.LaptopSSHD_small_icon)
+                        .Image = My.Resources.LaptopSSHD_small_icon
                     Else
-                        .Image = (My.Resources.DesktopSSHD_small_icon)
+                        .Image = My.Resources.DesktopSSHD_small_icon
 
                     End If
 
                 ElseIf targetdevice.ATAdeviceInfo.formFactor.Contains("2.5") Then    '-------------------------------------------------ATA HDD----------------------------------------------------------
 
-                    .Image = (My.Resources.LaptopHDD_small_icon)
+                    .Image = My.Resources.LaptopHDD_small_icon
                 Else
 
-                    .Image = (My.Resources.DesktopHDD_small_icon)
+                    .Image = My.Resources.DesktopHDD_small_icon
                 End If
 
 
@@ -110,19 +108,19 @@ Partial Class frmCALDEVIAMain
                 If targetdevice.RealInterface = "SCSI" Or targetdevice.RealInterface = "FC" Or targetdevice.RealInterface = "SAS" Then '-------------------------------------- Non-dalvetia SCSI images -------------------------------------------
 
                     If targetdevice.isSSD Then
-                        .Image = (My.Resources.ssd_bw)
+                        .Image = My.Resources.ssd_bw
                     Else
-                        .Image = (My.Resources.Generic_Enterprise_small_icon)
+                        .Image = My.Resources.Generic_Enterprise_small_icon
 
                     End If
                 ElseIf targetdevice.isSSD Then
-                    .Image = (My.Resources.ssd_bw)
+                    .Image = My.Resources.ssd_bw
 
                 ElseIf targetdevice.ATAdeviceInfo.formFactor.Contains("2.5") Then '-------------------------------------- Non-dalvetia ATA images -------------------------------------------
 
-                    .Image = (My.Resources.Generic_Laptop_Drive_small_icon)
+                    .Image = My.Resources.Generic_Laptop_Drive_small_icon
                 Else
-                    .Image = (My.Resources.Generic_Desktop_Drive_small_icon)
+                    .Image = My.Resources.Generic_Desktop_Drive_small_icon
                 End If
 
             End If
@@ -195,7 +193,6 @@ Partial Class frmCALDEVIAMain
 
         InitUtilityVars()
         Dim arg As String = UCase(Command())
-        Dim result As Integer
 
         WVC = True
 
@@ -229,8 +226,6 @@ Partial Class frmCALDEVIAMain
         LoadEncryptedFile("IScanATA.xss", loaderFileIScanATA)
 
         OverrideLocalization(arg)
-
-        result = 50
 
 
         fso = CreateObject("scripting.filesystemobject")
@@ -400,7 +395,6 @@ Partial Class frmCALDEVIAMain
     End Function
     Public Sub SelectTestInfectedDrives()
         Dim cb As New CheckBox
-        Dim ctl_ID As ArrayList
         For i = 0 To tlpDevices.RowCount
             If Not IsNothing(tlpDevices.GetControlFromPosition(0, i)) Then
                 If tlpDevices.GetControlFromPosition(0, i).GetType.Equals(cb.GetType) Then
@@ -417,7 +411,7 @@ Partial Class frmCALDEVIAMain
                 End If
             End If
         Next
-        ctl_ID = Get_Valid_Devices("Inoculate")
+        Get_Valid_Devices("Inoculate")
         Process_Generic_Test_No_Warning("Inoculate")
 
     End Sub
@@ -469,7 +463,7 @@ Partial Class frmCALDEVIAMain
             End If
         End If
     End Sub
-    Private Sub tsBtnRescan_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsBtnRescan.Click
+    Private Sub tsBtnRescan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsBtnRescan.Click
         tsBtnRescan.Enabled = False
         frmRescan.Opacity = 0
         frmRescan.Label1.Text = My.Resources.RunTimeStrings.SCAN_GENERAL
@@ -490,25 +484,25 @@ Partial Class frmCALDEVIAMain
     Private Sub frmCALDEVIAMain_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
         Dim trans As Integer
 
-        Dim thread As Integer
+        Dim fadeSteps As Integer
         Dim videoRAM As Double
         videoRAM = GetVideoRamSize()
         frmRescan.Refresh()
         Me.Refresh()
 
         If videoRAM < 67108864 Then 'less than 64MB... slow things down...
-            thread = 5
+            fadeSteps = 5
             trans = 5
         Else
-            thread = 50
+            fadeSteps = 50
             trans = 50
         End If
-        For i = thread To 0 Step -1
+        For i = fadeSteps To 0 Step -1
             frmRescan.Opacity = i / trans
 
         Next
         frmRescan.Close()
-        For i = 0 To thread
+        For i = 0 To fadeSteps
 
             Me.Opacity = i / trans
 

@@ -11,14 +11,13 @@ Partial Public Class frmCALDEVIAMain
         mydevice.CurrentTest = My.Resources.RunTimeStrings.NVC_CLEAR_NAND
         mydevice.LoggedProcess = False
 
-        ' StrComp mode 1 is a text compare, so "APTI" and "apti" both match. If CALDEVIAInterface
-        ' matches none of the three, no use line is sent and the next command goes down whatever
-        ' interface the link last selected.
-        If StrComp(mydevice.CALDEVIAInterface, "apti", 1) = 0 Then
+        ' If CALDEVIAInterface matches none of the three, no use line is sent and the next command
+        ' goes down whatever interface the link last selected.
+        If StrComp(mydevice.CALDEVIAInterface, "apti", CompareMethod.Text) = 0 Then
             CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "use apti;")
-        ElseIf StrComp(mydevice.CALDEVIAInterface, "upti", 1) = 0 Then
+        ElseIf StrComp(mydevice.CALDEVIAInterface, "upti", CompareMethod.Text) = 0 Then
             CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "use upti;")
-        ElseIf StrComp(mydevice.CALDEVIAInterface, "spti", 1) = 0 Then
+        ElseIf StrComp(mydevice.CALDEVIAInterface, "spti", CompareMethod.Text) = 0 Then
             CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "use spti;")
 
         End If
@@ -36,11 +35,11 @@ Partial Public Class frmCALDEVIAMain
         mydevice.CurrentTest = My.Resources.RunTimeStrings.DISABLE_SID
         mydevice.LoggedProcess = False
 
-        If StrComp(mydevice.CALDEVIAInterface, "apti", 1) = 0 Then
+        If StrComp(mydevice.CALDEVIAInterface, "apti", CompareMethod.Text) = 0 Then
             CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "use apti;")
-        ElseIf StrComp(mydevice.CALDEVIAInterface, "upti", 1) = 0 Then
+        ElseIf StrComp(mydevice.CALDEVIAInterface, "upti", CompareMethod.Text) = 0 Then
             CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "use upti;")
-        ElseIf StrComp(mydevice.CALDEVIAInterface, "spti", 1) = 0 Then
+        ElseIf StrComp(mydevice.CALDEVIAInterface, "spti", CompareMethod.Text) = 0 Then
             CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "use spti;")
         End If
 
@@ -50,9 +49,9 @@ Partial Public Class frmCALDEVIAMain
 
     End Sub
 
-    Private Sub IEEE1667(ByRef mydevice As deviceStruct, ByVal enableDisable As Boolean)
+    Private Sub IEEE1667(ByRef mydevice As deviceStruct, ByVal disable As Boolean)
 
-        If enableDisable = True Then
+        If disable = True Then
             mydevice.CurrentTest = My.Resources.RunTimeStrings.IEEE1667DISABLE
         Else
             mydevice.CurrentTest = My.Resources.RunTimeStrings.IEEE1667ENABLE
@@ -60,14 +59,14 @@ Partial Public Class frmCALDEVIAMain
 
         mydevice.LoggedProcess = False
 
-        If StrComp(mydevice.CALDEVIAInterface, "apti", 1) = 0 Then
+        If StrComp(mydevice.CALDEVIAInterface, "apti", CompareMethod.Text) = 0 Then
             CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "use apti;")
-        ElseIf StrComp(mydevice.CALDEVIAInterface, "upti", 1) = 0 Then
+        ElseIf StrComp(mydevice.CALDEVIAInterface, "upti", CompareMethod.Text) = 0 Then
             CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "use upti;")
-        ElseIf StrComp(mydevice.CALDEVIAInterface, "spti", 1) = 0 Then
+        ElseIf StrComp(mydevice.CALDEVIAInterface, "spti", CompareMethod.Text) = 0 Then
             CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "use spti;")
         End If
-        If enableDisable = True Then
+        If disable = True Then
             CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "SetActivationIEEE1667Port(false);")
         Else
             CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "SetActivationIEEE1667Port(true);")
@@ -83,8 +82,8 @@ Partial Public Class frmCALDEVIAMain
 
     Private Sub TestInquiry(ByRef mydevice As deviceStruct)
 
-        ' Option Compare Text makes these comparisons case-insensitive. ATA, PATA, SATA and USB
-        ' drives get an IDENTIFY tab, and all others get a SCSI INQUIRY tab.
+        ' ATA, PATA, SATA and USB drives get an IDENTIFY tab, and all others get a SCSI INQUIRY
+        ' tab.
         If (mydevice.RealInterface = "ATA" Or mydevice.RealInterface = "PATA" Or mydevice.RealInterface = "SATA" Or mydevice.RealInterface = "USB") Then
             mydevice.CurrentTest = My.Resources.RunTimeStrings.IDENTIFY
         Else
@@ -92,8 +91,6 @@ Partial Public Class frmCALDEVIAMain
         End If
 
         If Not (mydevice.RealInterface = "ATA" Or mydevice.RealInterface = "PATA" Or mydevice.RealInterface = "SATA" Or mydevice.RealInterface = "USB") Then
-            Dim inquiryFileName As String = mydevice.Serial + ".ss"
-
             InitializeRow(mydevice)
             Dim myInquiryTab As New System.Windows.Forms.TabPage()
             CreateSCSIInquiryTab(myInquiryTab, mydevice)
@@ -129,30 +126,29 @@ Partial Public Class frmCALDEVIAMain
         Else
             mydevice.CurrentTest = My.Resources.RunTimeStrings.LONG_DST
         End If
-        Dim myWriteString As String = Nothing
         mydevice.LoggedProcess = False
         ' Only "Short" and "Long" on a known interface send a DST command. Any other pair still
         ' initializes the row and counts the drive.
-        If StrComp(mydevice.CALDEVIAInterface, "spti", 1) = 0 And testType Is "Short" Then
+        If StrComp(mydevice.CALDEVIAInterface, "spti", CompareMethod.Text) = 0 And testType Is "Short" Then
             CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "use spti;")
             CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "DST(""short"");")
-        ElseIf StrComp(mydevice.CALDEVIAInterface, "spti", 1) = 0 And testType Is "Long" Then
+        ElseIf StrComp(mydevice.CALDEVIAInterface, "spti", CompareMethod.Text) = 0 And testType Is "Long" Then
 
             CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "use spti;")
             CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "DST(""long"");")
 
-        ElseIf StrComp(mydevice.CALDEVIAInterface, "apti", 1) = 0 And testType Is "Short" Then
+        ElseIf StrComp(mydevice.CALDEVIAInterface, "apti", CompareMethod.Text) = 0 And testType Is "Short" Then
             CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "use apti;")
             CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "DST(""short"");")
-        ElseIf StrComp(mydevice.CALDEVIAInterface, "apti", 1) = 0 And testType Is "Long" Then
+        ElseIf StrComp(mydevice.CALDEVIAInterface, "apti", CompareMethod.Text) = 0 And testType Is "Long" Then
 
             CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "use apti;")
             CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "DST(""long"");")
 
-        ElseIf StrComp(mydevice.CALDEVIAInterface, "upti", 1) = 0 And testType Is "Short" Then
+        ElseIf StrComp(mydevice.CALDEVIAInterface, "upti", CompareMethod.Text) = 0 And testType Is "Short" Then
             CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "use upti;")
             CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "DST(""short"");")
-        ElseIf StrComp(mydevice.CALDEVIAInterface, "upti", 1) = 0 And testType Is "Long" Then
+        ElseIf StrComp(mydevice.CALDEVIAInterface, "upti", CompareMethod.Text) = 0 And testType Is "Long" Then
 
             CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "use upti;")
             CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "DST(""long"");")
@@ -191,11 +187,11 @@ Partial Public Class frmCALDEVIAMain
         ' Errors from an earlier run on this device would otherwise carry into this one.
         mydevice.errorCnt = 0
 
-        If StrComp(mydevice.CALDEVIAInterface, "apti", 1) = 0 Then
+        If StrComp(mydevice.CALDEVIAInterface, "apti", CompareMethod.Text) = 0 Then
             CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "use apti;") ' -> Specify the interface to send CAM CCB commands down, also resets serial device list.
-        ElseIf StrComp(mydevice.CALDEVIAInterface, "upti", 1) = 0 Then
+        ElseIf StrComp(mydevice.CALDEVIAInterface, "upti", CompareMethod.Text) = 0 Then
             CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "use upti;") ' -> Specify the interface to send CAM CCB commands down, also resets serial device list.
-        ElseIf StrComp(mydevice.CALDEVIAInterface, "spti", 1) = 0 Then
+        ElseIf StrComp(mydevice.CALDEVIAInterface, "spti", CompareMethod.Text) = 0 Then
             CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "use spti;") ' Specify the interface to send CAM CCB commands down, also resets serial device list.
         End If
 
@@ -221,18 +217,17 @@ Partial Public Class frmCALDEVIAMain
 
             mydevice.LoggedProcess = True
 
-            If StrComp(mydevice.CALDEVIAInterface, "apti", 1) = 0 Then
+            If StrComp(mydevice.CALDEVIAInterface, "apti", CompareMethod.Text) = 0 Then
                 CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "use apti;")
-            ElseIf StrComp(mydevice.CALDEVIAInterface, "upti", 1) = 0 Then
+            ElseIf StrComp(mydevice.CALDEVIAInterface, "upti", CompareMethod.Text) = 0 Then
                 CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "use upti;")
-            ElseIf StrComp(mydevice.CALDEVIAInterface, "spti", 1) = 0 Then
+            ElseIf StrComp(mydevice.CALDEVIAInterface, "spti", CompareMethod.Text) = 0 Then
                 CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "use spti;")
             End If
 
             ' This command goes out with a trailing newline, unlike the other commands in this
             ' file.
-            Dim eraseBootCommand As String = "EraseBootSectors();" + vbNewLine
-            CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, eraseBootCommand)
+            CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "EraseBootSectors();" + vbNewLine)
             InitializeRow(mydevice)
             drivesRun += 1
         End If
@@ -272,47 +267,38 @@ Partial Public Class frmCALDEVIAMain
 
     Private Sub FirmwareDownloadTest(ByRef mydevice As deviceStruct)
 
-        Dim fileExists As Boolean = True
-        Dim fileopen As Boolean = False
-        Dim openFolder As String = ""
-
         If mydevice.LinkNumber < 0 Then 'no connection
             Exit Sub
         End If
-
-        Dim inquiryFileName As String = Nothing
-        inquiryFileName = mydevice.Serial + ".ss"
 
         Dim downloadFirmwareNow As String = Nothing
         mydevice.CurrentTest = My.Resources.RunTimeStrings.DOWNLOAD_FIRMWARE
         mydevice.LoggedProcess = True
 
-        ' Setting FileName to the empty folder string clears the previous pick before the dialog
+        ' Setting FileName to the empty string clears the previous pick before the dialog
         ' opens.
-        OpenFWFileDialog.FileName = openFolder
-        Dim fwFileResult As Integer = OpenFWFileDialog.ShowDialog
+        OpenFWFileDialog.FileName = ""
 
-        If Not fwFileResult = Windows.Forms.DialogResult.Cancel Then
+        If OpenFWFileDialog.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
 
-            If StrComp(mydevice.CALDEVIAInterface, "spti", 1) = 0 Then
+            If StrComp(mydevice.CALDEVIAInterface, "spti", CompareMethod.Text) = 0 Then
                 ' Backslashes are doubled inside the quoted script string, so C:\fw\x.bin is sent
                 ' as "C:\\fw\\x.bin".
-                downloadFirmwareNow = "coe=true; SegmentedDownload(0," + Chr(34) + OpenFWFileDialog.FileName.ToString.Replace("\", "\\") + Chr(34) + ");" + vbNewLine
-            ElseIf StrComp(mydevice.CALDEVIAInterface, "apti", 1) = 0 Then
-                downloadFirmwareNow = "ATASegmentedDownload(" + Chr(34) + OpenFWFileDialog.FileName.ToString.Replace("\", "\\") + Chr(34) + ",0,90,1);" + vbNewLine
+                downloadFirmwareNow = "coe=true; SegmentedDownload(0," + Chr(34) + OpenFWFileDialog.FileName.Replace("\", "\\") + Chr(34) + ");" + vbNewLine
+            ElseIf StrComp(mydevice.CALDEVIAInterface, "apti", CompareMethod.Text) = 0 Then
+                downloadFirmwareNow = "ATASegmentedDownload(" + Chr(34) + OpenFWFileDialog.FileName.Replace("\", "\\") + Chr(34) + ",0,90,1);" + vbNewLine
             End If
 
-            If StrComp(mydevice.CALDEVIAInterface, "apti", 1) = 0 Then
+            If StrComp(mydevice.CALDEVIAInterface, "apti", CompareMethod.Text) = 0 Then
                 CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "use apti;")
-            ElseIf StrComp(mydevice.CALDEVIAInterface, "upti", 1) = 0 Then
+            ElseIf StrComp(mydevice.CALDEVIAInterface, "upti", CompareMethod.Text) = 0 Then
                 CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "use upti;")
-            ElseIf StrComp(mydevice.CALDEVIAInterface, "spti", 1) = 0 Then
+            ElseIf StrComp(mydevice.CALDEVIAInterface, "spti", CompareMethod.Text) = 0 Then
                 CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, "use spti;")
             End If
 
             CaldeviaLinkCommunication.Link_Write_With_Execute(mydevice.LinkNumber, downloadFirmwareNow)
             InitializeRow(mydevice)
-            fileExists = False
 
         Else
 
@@ -477,7 +463,7 @@ Partial Public Class frmCALDEVIAMain
         For Each s As String In driverinfo
             If s.ToLower.StartsWith("acpi\nvraid") Then
                 frmRescan.Close()
-                frmRaidDriver.Text = s.ToString
+                frmRaidDriver.Text = s
                 frmRaidDriver.ShowDialog()
                 If frmRaidDriver.DialogResult = Windows.Forms.DialogResult.Cancel Then
                     End
@@ -527,7 +513,7 @@ Partial Public Class frmCALDEVIAMain
         tsbSystemInfo.ShowDropDown()
     End Sub
 
-    Private Sub FDEPasswordBackupRestoreToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiPWBackup.Click
+    Private Sub tsmiPWBackup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiPWBackup.Click
 
         ' Backup and Restore share one form. Each handler sets every control the other one
         ' toggles, so no state from the last mode is left behind.
@@ -542,7 +528,7 @@ Partial Public Class frmCALDEVIAMain
 
     End Sub
 
-    Private Sub FDEPreQualToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiPWRestore.Click
+    Private Sub tsmiPWRestore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiPWRestore.Click
 
         frmPasswordBackup.Text = "FDE Password Restore"
         frmPasswordBackup.btnButton.Text = "Restore"
@@ -558,8 +544,6 @@ Partial Public Class frmCALDEVIAMain
         Dim myProcess As New System.Diagnostics.Process
         myProcess.StartInfo.FileName = "msinfo32"
         myProcess.StartInfo.CreateNoWindow = False
-        ' .msc and .cpl files are not executables and open only through their shell association,
-        ' which needs UseShellExecute set to True.
         myProcess.StartInfo.UseShellExecute = True
         myProcess.Start()
 

@@ -17,94 +17,91 @@ Partial Public Class frmCALDEVIAMain
         tsbPassInfo.Visible = False
         tsbErrorInfo.Visible = False
 
-        Dim device As Object
         Dim msg As String
 
         DebugPrint("ProcessTest", test)
 
-        ' Each entry is an index into myDevices. CInt is applied to every use because the list
-        ' holds boxed Objects.
-        For Each device In validDevices
-            UpdateSubTestByDevice(My.Resources.RunTimeStrings.STARTED, myDevices(CInt(device)))
+        For Each deviceIndex As Integer In validDevices
+            UpdateSubTestByDevice(My.Resources.RunTimeStrings.STARTED, myDevices(deviceIndex))
             ' The start time and the long-test warning flag are reset for every device before a
             ' link is sought. A device skipped below for lack of a link still gets them.
-            myDevices(CInt(device)).TestStartTime = Now
-            myDevices(CInt(device)).WarnedAboutLongTest = False
+            myDevices(deviceIndex).TestStartTime = Now
+            myDevices(deviceIndex).WarnedAboutLongTest = False
 
             'Get available link
             If Not (test = "Inquiry") Then
-                myDevices(CInt(device)).LinkNumber = CInt(myLinks.GetAvailableLink)
+                myDevices(deviceIndex).LinkNumber = CInt(myLinks.GetAvailableLink)
                 ' A negative link number means no link was free. The device gets the max-pipes
                 ' window and its check mark updated, then is skipped. No test runs and no start
                 ' line is logged for it.
-                If myDevices(CInt(device)).LinkNumber < 0 And Not (test = "Inquiry") Then
+                If myDevices(deviceIndex).LinkNumber < 0 And Not (test = "Inquiry") Then
                     frmMaxPipes.Show()
-                    UpDateCheckMark(myDevices(CInt(device)), Me.tlpDevices)
+                    UpDateCheckMark(myDevices(deviceIndex), Me.tlpDevices)
                     Continue For
                 Else
                     ' This must run before the Select Case, because every test below writes to the
                     ' link reserved here.
-                    Call SelectInterfaceAndLoadScript(myDevices(CInt(device)))
+                    Call SelectInterfaceAndLoadScript(myDevices(deviceIndex))
                 End If
             End If
 
             ''''''''''''''''CALL THE CORRECT TEST based on test that is passed in''''''''''
             Select Case test
                 Case "SMART"
-                    SmartCheckTest(myDevices(CInt(device)))
+                    SmartCheckTest(myDevices(deviceIndex))
                 Case "ShortDST"
-                    DSTTest("Short", myDevices(CInt(device)))
+                    DSTTest("Short", myDevices(deviceIndex))
                 Case "LongDST"
-                    DSTTest("Long", myDevices(CInt(device)))
+                    DSTTest("Long", myDevices(deviceIndex))
                 Case "ShortGeneric"
-                    GenericTest("Short", myDevices(CInt(device)))
+                    GenericTest("Short", myDevices(deviceIndex))
                 Case "LongGeneric"
-                    GenericTest("Long", myDevices(CInt(device)))
+                    GenericTest("Long", myDevices(deviceIndex))
                 Case "Inquiry"
-                    TestInquiry(myDevices(CInt(device)))
+                    TestInquiry(myDevices(deviceIndex))
                 Case "Format"
-                    SCSIFormat(myDevices(CInt(device)))
+                    SCSIFormat(myDevices(deviceIndex))
                 Case "FirmwareDownload"
-                    FirmwareDownloadTest(myDevices(CInt(device)))
+                    FirmwareDownloadTest(myDevices(deviceIndex))
                 Case "Inoculate"
-                    InoculateDrive(myDevices(CInt(device)))
+                    InoculateDrive(myDevices(deviceIndex))
                 Case "ERASE_BOOT_SECTORS"
-                    EraseBootSectors(myDevices(CInt(device)))
+                    EraseBootSectors(myDevices(deviceIndex))
                 Case "FixAllFast"
-                    FixAllFast(myDevices(CInt(device)))
+                    FixAllFast(myDevices(deviceIndex))
                 Case "FixAllLong"
-                    FixAllLong(myDevices(CInt(device)))
+                    FixAllLong(myDevices(deviceIndex))
                 Case "OverwriteErase"
-                    OverwriteErase(myDevices(CInt(device)))
+                    OverwriteErase(myDevices(deviceIndex))
                 Case "SED_Crypto_Erase"
-                    SEDCryptoErase(myDevices(CInt(device)))
+                    SEDCryptoErase(myDevices(deviceIndex))
                 Case "SANITIZE_ERASE"
-                    SanitizeErase(myDevices(CInt(device)))
+                    SanitizeErase(myDevices(deviceIndex))
                 Case "SANITIZE_OVERWRITE"
-                    SanitizeOverwrite(myDevices(CInt(device)))
+                    SanitizeOverwrite(myDevices(deviceIndex))
                 Case "ISE"
-                    ISE(myDevices(CInt(device)))
+                    ISE(myDevices(deviceIndex))
                 Case "NVC_CLEAR_NAND"
-                    ClearNAND(myDevices(CInt(device)))
+                    ClearNAND(myDevices(deviceIndex))
                 Case "DISABLE_SID"
-                    DisableSid(myDevices(CInt(device)))
+                    DisableSid(myDevices(deviceIndex))
                 Case "IEEE1667_ENABLE"
-                    IEEE1667(myDevices(CInt(device)), False)
+                    IEEE1667(myDevices(deviceIndex), False)
                 Case "IEEE1667_DISABLE"
-                    IEEE1667(myDevices(CInt(device)), True)
+                    IEEE1667(myDevices(deviceIndex), True)
                 Case "SCT_WRITE_SAME"
-                    SCTWriteSame(myDevices(CInt(device)))
+                    SCTWriteSame(myDevices(deviceIndex))
                 Case "ATA_ENHANCED_SECURITY_ERASE"
-                    ATA_Enhanced_Security_Erase(myDevices(CInt(device)))
+                    ATA_Enhanced_Security_Erase(myDevices(deviceIndex))
             End Select
 
             ' This must come after the Select Case: CurrentTest is set inside each test routine,
             ' so the log names the job just started.
-            msg = myDevices(CInt(device)).CurrentTest & " - " & My.Resources.RunTimeStrings.STARTED & " " & DateTime.Now.ToString()
+            msg = myDevices(deviceIndex).CurrentTest & " - " & My.Resources.RunTimeStrings.STARTED & " " & DateTime.Now.ToString()
 
             ' Each drive logs to its own file named by serial number, so several drives running at
             ' once don't share a log.
-            LogToFile(myDevices(CInt(device)).Serial & ".log", msg, myDevices(CInt(device)))
+            LogToFile(myDevices(deviceIndex).Serial & ".log", msg, myDevices(deviceIndex))
 
         Next
 
