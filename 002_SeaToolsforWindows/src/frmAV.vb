@@ -2,7 +2,7 @@ Public Class frmAV
     Private Sub frmAV_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Is compares references, so only a Nothing company name takes the no-antivirus branch; an
         ' empty string is shown as a detected vendor.
-        If avdetection.companyName Is vbNullString Then
+        If avdetection.companyName Is Nothing Then
             Me.lblCompany.Text = "No antivirus software vendor detected"
             Me.lblAVCompany.Text = vbNullString
             Me.lblName.Text = "Please consider installing antivirus software"

@@ -1,9 +1,9 @@
 Public Class frmAbout
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkButton.Click
+    Private Sub OkButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkButton.Click
         Me.Close()
     End Sub
 
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LicenseButton.Click
+    Private Sub LicenseButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LicenseButton.Click
         frmEULA.Show(True)
     End Sub
 
@@ -26,12 +26,12 @@ Public Class frmAbout
         ' Positions are set after InitializeComponent, since it resets them from the resource
         ' file.
         ST4WLabel.Location = New Point(28, 87)
-        CheckForUpdateButton.Location = New Size(31, 119)
-        LicenseButton.Location = New Size(31, 247)
-        OkButton.Location = New Size(267, 247)
+        CheckForUpdateButton.Location = New Point(31, 119)
+        LicenseButton.Location = New Point(31, 247)
+        OkButton.Location = New Point(267, 247)
         version.Location = New Point(250, 86)
         CopyrightLabel.Location = New Point(28, 174)
-        CopyrightLabel.Text = My.Application.Info.Copyright.ToString
+        CopyrightLabel.Text = My.Application.Info.Copyright
         AllRightsLabel.Location = New Point(28, 189)
     End Sub
 

@@ -23,7 +23,7 @@ Public Class frmAdvancedConsent
         End If
     End Sub
 
-    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llTechnicalSupport.LinkClicked
+    Private Sub llTechnicalSupport_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llTechnicalSupport.LinkClicked
         Dim target As String = CStr(e.Link.LinkData)
 
         ' In VB, Nothing compares equal to an empty string, so both missing and empty link data

@@ -12,34 +12,33 @@ Public Class frmBootDriveProperties
 
         ' Kept hidden while labels and chart are filled, then centred and shown at the end.
         Me.Hide()
-        ' declare structure
-        Dim structDriveProperties2 As PubDeclarations.DriveProperties = New PubDeclarations.DriveProperties
+        Dim driveProperties As PubDeclarations.DriveProperties = New PubDeclarations.DriveProperties
 
-        GetBootDriveInfo(structDriveProperties2)
+        GetBootDriveInfo(driveProperties)
 
         Dim capacityInGB As String
         Dim freeSpaceGB As String
         Dim usedSpaceGB As String
-        Dim capacityBytes As String
+        Dim bytesText As String
 
         Text = "SeaTools For Windows  -  Boot Drive Properties"
 
         ' Zero formats as an empty number, leaving just " bytes"; 1234567 shows as 1,234,567.
-        capacityBytes = String.Format("{0:#,###,###,###,###}", structDriveProperties2.freeSpace)
-        capacityBytes = capacityBytes & " bytes"
+        bytesText = String.Format("{0:#,###,###,###,###}", driveProperties.freeSpace)
+        bytesText = bytesText & " bytes"
         ' The argument is already a String, so the 25 format is ignored and the text is shown as
         ' is.
-        lblFreeSpaceBytes.Text = String.Format("{0:25}", capacityBytes)
+        lblFreeSpaceBytes.Text = String.Format("{0:25}", bytesText)
 
 
-        capacityBytes = String.Format("{0:#,###,###,###,###}", structDriveProperties2.capacity - structDriveProperties2.freeSpace)
-        capacityBytes = capacityBytes & " bytes"
-        lblUsedSpaceBytes.Text = String.Format("{0:25}", capacityBytes)
+        bytesText = String.Format("{0:#,###,###,###,###}", driveProperties.capacity - driveProperties.freeSpace)
+        bytesText = bytesText & " bytes"
+        lblUsedSpaceBytes.Text = String.Format("{0:25}", bytesText)
 
         ' 1073741824 is 2^30, so 500107862016 bytes shows as 465.8 GiB.
-        freeSpaceGB = String.Format("{0:F1} GiB", structDriveProperties2.freeSpace / 1073741824)
-        usedSpaceGB = String.Format("{0:F1} GiB", (structDriveProperties2.capacity - structDriveProperties2.freeSpace) / 1073741824)
-        capacityInGB = String.Format("{0:F1} GiB", structDriveProperties2.capacity / 1073741824)
+        freeSpaceGB = String.Format("{0:F1} GiB", driveProperties.freeSpace / 1073741824)
+        usedSpaceGB = String.Format("{0:F1} GiB", (driveProperties.capacity - driveProperties.freeSpace) / 1073741824)
+        capacityInGB = String.Format("{0:F1} GiB", driveProperties.capacity / 1073741824)
 
         lblFreeSpaceGB.Text = String.Format("{0:10}", freeSpaceGB)
         lblUsedSpaceGB.Text = String.Format("{0:10}", usedSpaceGB)
@@ -47,51 +46,44 @@ Public Class frmBootDriveProperties
 
         ' With =, a Nothing value compares equal to an empty string, so both leave the name blank;
         ' the other fields show Unknown instead.
-        If structDriveProperties2.volumeName = vbNullString Then
+        If driveProperties.volumeName = vbNullString Then
             lblVolumeNameValue.Text = ""
         Else
-            lblVolumeNameValue.Text = structDriveProperties2.volumeName
+            lblVolumeNameValue.Text = driveProperties.volumeName
         End If
 
-        If structDriveProperties2.fileSystem = vbNullString Then
+        If driveProperties.fileSystem = vbNullString Then
             lblFileSystemValue.Text = "Unknown"
         Else
-            lblFileSystemValue.Text = structDriveProperties2.fileSystem
+            lblFileSystemValue.Text = driveProperties.fileSystem
         End If
 
-        If structDriveProperties2.driveLetter = vbNullString Then
+        If driveProperties.driveLetter = vbNullString Then
             lblDriveLetterValue.Text = "Unknown"
         Else
-            lblDriveLetterValue.Text = structDriveProperties2.driveLetter
+            lblDriveLetterValue.Text = driveProperties.driveLetter
         End If
 
-        If structDriveProperties2.type = vbNullString Then
+        If driveProperties.type = vbNullString Then
             lblTypeValue.Text = "Unknown"
         Else
-            lblTypeValue.Text = structDriveProperties2.type
+            lblTypeValue.Text = driveProperties.type
         End If
 
-        capacityBytes = String.Format("{0:#,###,###,###,###}", structDriveProperties2.capacity)
-        capacityBytes = capacityBytes & " bytes"
-        lblCapacityValue.Text = String.Format("{0:25}", capacityBytes)
+        bytesText = String.Format("{0:#,###,###,###,###}", driveProperties.capacity)
+        bytesText = bytesText & " bytes"
+        lblCapacityValue.Text = String.Format("{0:25}", bytesText)
 
         lblSNValue.Text = GetBootDriveSerialNumber()
 
 
-        ' Create the pieChart instance that you will be adding values to.
-        '
         pieChart = New PieChart
 
         ' The chart uses this second read, so it can differ from the figures in the labels.
-        GetBootDriveInfo(structDriveProperties2)
-        ' Add values to slices.
-        '
-        pieChart.AddValue("Used Space", structDriveProperties2.capacity - structDriveProperties2.freeSpace)
-        pieChart.AddValue("Free Space", structDriveProperties2.freeSpace)
+        GetBootDriveInfo(driveProperties)
+        pieChart.AddValue("Used Space", driveProperties.capacity - driveProperties.freeSpace)
+        pieChart.AddValue("Free Space", driveProperties.freeSpace)
 
-        ' Close with the DrawChart call.
-        ' This call supplies the drawing surface to the class and it is from
-        ' that surface that the chart is generated.
         pieChart.DrawChart(pbPieChart)
 
         With Me

@@ -19,13 +19,13 @@ Public Class frmCachePages
     End Sub
 
     Private Sub Button1_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim obj As DrivePreferences
+        Dim preferences As DrivePreferences
         Dim newpage As TabPage
 
-        obj = New DrivePreferences()
+        preferences = New DrivePreferences()
         newpage = New TabPage()
         ' Each click adds one new preferences panel in its own tab.
-        newpage.Controls.Add(obj)
+        newpage.Controls.Add(preferences)
         ' Tabs are numbered from the current count, so with two tabs present the new one is "Tab
         ' 3".
         newpage.Text = "Tab " & drivePreferncedTabPage.TabPages.Count + 1

@@ -5,7 +5,7 @@ Option Compare Text
 ''' </summary>
 Public Class frmCryptValidation
 
-    Private Sub PSIDValidation_Load(sender As Object, e As System.EventArgs) Handles Me.Load
+    Private Sub frmCryptValidation_Load(sender As Object, e As System.EventArgs) Handles Me.Load
 
     End Sub
 End Class

@@ -5,7 +5,7 @@ Option Compare Text
 ''' </summary>
 Public Class frmDeviceDisplay
 
-    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Close()
     End Sub
@@ -16,37 +16,34 @@ Public Class frmDeviceDisplay
     End Sub
 
     Private Sub btnSavetoFile_Click(sender As Object, e As System.EventArgs) Handles btnSavetoFile.Click
-        Dim LogFilename As String
-        Dim deviceID As String
-        Dim currentDir As String
+        Dim tabSerial As String
         Dim index As Integer
         Dim number As Integer
-        Dim myCount As Integer
-        myCount = inquiryTabControl.TabPages.Count
+        Dim tabCount As Integer
+        tabCount = inquiryTabControl.TabPages.Count
 
-        currentDir = My.Computer.FileSystem.CurrentDirectory
         ' Matching is by substring, so one caption can match several drives, all logged to the
         ' same caption-named file.
-        For index = 0 To myCount - 1
-            deviceID = inquiryTabControl.TabPages(index).Text.ToString
+        For index = 0 To tabCount - 1
+            tabSerial = inquiryTabControl.TabPages(index).Text
             ' myDevices is read from index 1 to deviceCount.
             For number = 1 To deviceCount
-                If myDevices(number).CALDEVIAInterface Is "apti" And myDevices(number).Serial.Contains(deviceID) Then
-                    WriteIdentifyToLog(deviceID + ".log", myDevices(number))
+                If myDevices(number).CALDEVIAInterface Is "apti" And myDevices(number).Serial.Contains(tabSerial) Then
+                    WriteIdentifyToLog(tabSerial + ".log", myDevices(number))
                 ElseIf myDevices(number).CALDEVIAInterface Is "upti" Then
                     ' USB drives try the unit serial first, skipping it when null, then fall back
                     ' to Serial.
-                    If myDevices(number).USBdeviceInfo.UnitSerial IsNot Nothing AndAlso myDevices(number).USBdeviceInfo.UnitSerial.Contains(deviceID) Then
-                        WriteIdentifyToLog(deviceID + ".log", myDevices(number))
-                    ElseIf myDevices(number).Serial.Contains(deviceID) Then
-                        WriteIdentifyToLog(deviceID + ".log", myDevices(number))
+                    If myDevices(number).USBdeviceInfo.UnitSerial IsNot Nothing AndAlso myDevices(number).USBdeviceInfo.UnitSerial.Contains(tabSerial) Then
+                        WriteIdentifyToLog(tabSerial + ".log", myDevices(number))
+                    ElseIf myDevices(number).Serial.Contains(tabSerial) Then
+                        WriteIdentifyToLog(tabSerial + ".log", myDevices(number))
                     End If
-                ElseIf myDevices(number).CALDEVIAInterface Is "spti" And myDevices(number).RealInterface.Contains("ATA") = False And myDevices(number).Serial.Contains(deviceID) Then
+                ElseIf myDevices(number).CALDEVIAInterface Is "spti" And myDevices(number).RealInterface.Contains("ATA") = False And myDevices(number).Serial.Contains(tabSerial) Then
                     ' Non-ATA drives on spti get inquiry data; ATA drives on spti get identify
                     ' data below.
-                    WriteInquiryToLog(deviceID + ".log", myDevices(number))
-                ElseIf myDevices(number).CALDEVIAInterface Is "spti" And myDevices(number).RealInterface.Contains("ATA") And myDevices(number).Serial.Contains(deviceID) Then
-                    WriteIdentifyToLog(deviceID + ".log", myDevices(number))
+                    WriteInquiryToLog(tabSerial + ".log", myDevices(number))
+                ElseIf myDevices(number).CALDEVIAInterface Is "spti" And myDevices(number).RealInterface.Contains("ATA") And myDevices(number).Serial.Contains(tabSerial) Then
+                    WriteIdentifyToLog(tabSerial + ".log", myDevices(number))
                 End If
             Next
         Next
@@ -63,7 +60,7 @@ Public Class frmDeviceDisplay
         count = inquiryTabControl.TabPages.Count
 
         ' Assigning the WithEvents field wires odometerLink_LinkClicked to this new control.
-        odometerLink = New LinkLabel() 'create new link label control
+        odometerLink = New LinkLabel()
         odometerLink.LinkColor = System.Drawing.Color.FromArgb(107, 196, 239)
         odometerLink.VisitedLinkColor = System.Drawing.Color.FromArgb(0, 98, 166)
         odometerLink.Links.Add(0, odometerLink.Text.Length, "http://knowledge.dalvetia.com/articles/en_US/FAQ/005902en")

@@ -25,7 +25,7 @@ Public Class frmDrivers
     ''' Dutch and Italian have their own pages; every other language goes to the global page.
     ''' </summary>
     Public Sub DownloadDiagCD()
-        Dim languagecode As String = My.Application.UICulture.TwoLetterISOLanguageName.ToLower.ToString
+        Dim languagecode As String = My.Application.UICulture.TwoLetterISOLanguageName.ToLower
         ' Option Compare Text makes these comparisons case-insensitive.
         If languagecode = "en" Then
             ' Every English culture, whatever its region, gets the uk page.

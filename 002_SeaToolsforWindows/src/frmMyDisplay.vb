@@ -1,6 +1,6 @@
 Public Class frmMyDisplay
 
-    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
           Handles btnClose.Click
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
@@ -13,31 +13,29 @@ Public Class frmMyDisplay
 
     Private Sub btnSavetoFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
               Handles btnSavetoFile.Click
-        Dim i, n As Integer
-        Dim myname As String
-        Dim sCurrentFolder As String
+        Dim i, tabCount As Integer
+        Dim tabSerial As String
 
-        n = inquiryTabControl.TabPages.Count
-        sCurrentFolder = My.Computer.FileSystem.CurrentDirectory
+        tabCount = inquiryTabControl.TabPages.Count
 
-        For i = 0 To n - 1
+        For i = 0 To tabCount - 1
 
             ' The tab caption is both the serial to match and the log file name, so tab "ABC123"
             ' writes "ABC123.log".
-            myname = inquiryTabControl.TabPages(i).Text.ToString
+            tabSerial = inquiryTabControl.TabPages(i).Text
             For k As Integer = 1 To deviceCount
                 If myDevices(k).CALDEVIAInterface Is "upti" Then
                     ' Matching is by substring, so every device whose serial contains the caption
                     ' writes to that same file.
-                    If (myDevices(k).USBdeviceInfo.UnitSerial.Contains(myname)) _
-                        Or (myDevices(k).Serial.Contains(myname)) Then
-                        WriteIdentifyToLog(myname + ".log", myDevices(k))
+                    If (myDevices(k).USBdeviceInfo.UnitSerial.Contains(tabSerial)) _
+                        Or (myDevices(k).Serial.Contains(tabSerial)) Then
+                        WriteIdentifyToLog(tabSerial + ".log", myDevices(k))
                     End If
-                ElseIf myDevices(k).CALDEVIAInterface Is "apti" And myDevices(k).Serial.Contains(myname) Then
-                    WriteIdentifyToLog(myname + ".log", myDevices(k))
-                ElseIf myDevices(k).CALDEVIAInterface Is "spti" And myDevices(k).Serial.Contains(myname) Then
+                ElseIf myDevices(k).CALDEVIAInterface Is "apti" And myDevices(k).Serial.Contains(tabSerial) Then
+                    WriteIdentifyToLog(tabSerial + ".log", myDevices(k))
+                ElseIf myDevices(k).CALDEVIAInterface Is "spti" And myDevices(k).Serial.Contains(tabSerial) Then
                     ' SPTI devices log inquiry data; USB and APTI devices log identify data.
-                    WriteInquiryToLog(myname + ".log", myDevices(k))
+                    WriteInquiryToLog(tabSerial + ".log", myDevices(k))
                 End If
             Next
         Next

@@ -11,10 +11,9 @@ Public Class frmPasswordBackup
         If btnButton.Text = "Backup" Then
 
             'save password to file, create key/iv, encrypt
-            Dim RetVal As Object = True
+            Dim fieldsValid As Boolean = True
 
             'setup variables to get SN, 
-            Dim drives As ArrayList = UtilityFunctions.GetSerialNumberOfFDEDrives
             Dim selectedDrive As String = vbNullString
 
             'check to see if values have been entered for everything
@@ -27,7 +26,7 @@ Public Class frmPasswordBackup
             If tbYear.Text = vbNullString Then
                 lblWarning.Visible = True
                 lblYear.ForeColor = Color.Red
-                RetVal = False
+                fieldsValid = False
             Else
                 lblYear.ForeColor = Color.Black
             End If
@@ -35,7 +34,7 @@ Public Class frmPasswordBackup
             If tbFirstName.Text = vbNullString Then
                 lblWarning.Visible = True
                 lblFirstName.ForeColor = Color.Red
-                RetVal = False
+                fieldsValid = False
             Else
                 lblFirstName.ForeColor = Color.Black
             End If
@@ -43,7 +42,7 @@ Public Class frmPasswordBackup
             If tbZip.Text = vbNullString Then
                 lblWarning.Visible = True
                 lblZip.ForeColor = Color.Red
-                RetVal = False
+                fieldsValid = False
             Else
                 lblZip.ForeColor = Color.Black
             End If
@@ -51,7 +50,7 @@ Public Class frmPasswordBackup
             If tbPassword.Text = vbNullString Then
                 lblWarning.Visible = True
                 lblPassword.ForeColor = Color.Red
-                RetVal = False
+                fieldsValid = False
             Else
                 lblPassword.ForeColor = Color.Black
             End If
@@ -59,17 +58,17 @@ Public Class frmPasswordBackup
             If tbrtpassword.Text = vbNullString Then
                 lblWarning.Visible = True
                 lblretypepassword.ForeColor = Color.Red
-                RetVal = False
+                fieldsValid = False
             Else
                 lblretypepassword.ForeColor = Color.Black
             End If
 
-            If RetVal = True Then
+            If fieldsValid = True Then
                 'check to make sure that the password and retyped password match
                 If tbPassword.Text <> tbrtpassword.Text Then
                     lblPasswordMatch.Text = "Passwords do not match try again"
                     lblPasswordMatch.Visible = True
-                    RetVal = False
+                    fieldsValid = False
                     lblPassword.ForeColor = Color.Red
                     lblretypepassword.ForeColor = Color.Red
                 Else
@@ -79,7 +78,7 @@ Public Class frmPasswordBackup
             End If
 
             'if true write password to ram & verify via Bios
-            If RetVal = True Then
+            If fieldsValid = True Then
 
                 btnButton.Visible = False
                 Dim AuthKey As String
@@ -92,7 +91,7 @@ Public Class frmPasswordBackup
                 lblZip.ForeColor = Color.Black
                 lblPassword.ForeColor = Color.Black
 
-                AuthKey = tbYear.Text.ToString & tbFirstName.Text.ToString & tbZip.Text.ToString
+                AuthKey = tbYear.Text & tbFirstName.Text & tbZip.Text
 
                 'set key and iv
                 bKey = UtilityFunctions.CreateKey(AuthKey)
@@ -115,12 +114,12 @@ Public Class frmPasswordBackup
                 saveDialogPassword.AddExtension = True
 
                 'get drives with the selected SN
-                Dim comboTag As String = vbNullString
+                Dim selectedSerial As String = vbNullString
                 Dim j As Integer
                 For j = 0 To gbDrives.Controls.Count - 1
                     Dim currentRadioButton As RadioButton = gbDrives.Controls.Item(j)
                     If currentRadioButton.Checked Then
-                        comboTag = currentRadioButton.Text
+                        selectedSerial = currentRadioButton.Text
                         Exit For
                     End If
                 Next
@@ -136,25 +135,23 @@ Public Class frmPasswordBackup
                 'convert the password into a string of "keypresses"
                 Dim passwordBuffer As String = vbNullString
                 Dim passwordKeyStroke As Char = Nothing
-                Dim passwordString As Object = tbPassword.Text.ToString
-                Dim translatedkey As String
+                Dim passwordString As String = tbPassword.Text
                 'translate the password and convert it to keypresses
                 For i As Integer = 0 To passwordString.Length - 1
-                    passwordKeyStroke = CChar(passwordString(i))
-                    translatedkey = UtilityFunctions.TranslateKey(passwordKeyStroke)
-                    passwordBuffer = passwordBuffer & translatedkey
+                    passwordKeyStroke = passwordString(i)
+                    passwordBuffer = passwordBuffer & UtilityFunctions.TranslateKey(passwordKeyStroke)
                 Next
 
                 'verifies password then increments the verify counter, if you try to backup program three 
                 'times reformat using the fde utility this back up feature is disabled
                 'the backup funtion exits after one attempt if unsuccessful, fdeutility must successfully write... 
                 'the password in order for the backup funtion to work and exit properly.
-                Dim success As Boolean = UtilityFunctions.VerifyPassword(comboTag, passwordBuffer, CInt(userID.ToString), True)
+                Dim success As Boolean = UtilityFunctions.VerifyPassword(selectedSerial, passwordBuffer, userID, True)
                 If success = False Then
                     'increment the counter only in a failed attempt
                     pwAttemptCounter = pwAttemptCounter + 1
                     'do a test if the bios just does not exit properly
-                    success = UtilityFunctions.VerifyPassword(comboTag, CStr(passwordString), CInt(userID.ToString.ToString), False)
+                    success = UtilityFunctions.VerifyPassword(selectedSerial, passwordString, userID, False)
                     If success = False Then
                         btnSave.Visible = True
                         'increment the attempt counter since it failed
@@ -209,7 +206,7 @@ Public Class frmPasswordBackup
         ElseIf btnButton.Text = "Restore" Then
             btnButton.Visible = True
             btnSave.Visible = False
-            Dim RetVal As Object = True
+            Dim fieldsValid As Boolean = True
             Dim filePath As String
             lblPasswordMatch.Visible = False
 
@@ -217,7 +214,7 @@ Public Class frmPasswordBackup
             If tbYear.Text = vbNullString Then
                 lblWarning.Visible = True
                 lblYear.ForeColor = Color.Red
-                RetVal = False
+                fieldsValid = False
             Else
                 lblYear.ForeColor = Color.Black
             End If
@@ -225,7 +222,7 @@ Public Class frmPasswordBackup
             If tbFirstName.Text = vbNullString Then
                 lblWarning.Visible = True
                 lblFirstName.ForeColor = Color.Red
-                RetVal = False
+                fieldsValid = False
             Else
                 lblFirstName.ForeColor = Color.Black
             End If
@@ -233,13 +230,13 @@ Public Class frmPasswordBackup
             If tbZip.Text = vbNullString Then
                 lblWarning.Visible = True
                 lblZip.ForeColor = Color.Red
-                RetVal = False
+                fieldsValid = False
             Else
                 lblZip.ForeColor = Color.Black
             End If
 
             'if true find file and read it
-            If RetVal = True Then
+            If fieldsValid = True Then
                 'make sure error is not displayed anymore
                 lblWarning.Visible = False
                 lblYear.ForeColor = Color.Black
@@ -251,7 +248,7 @@ Public Class frmPasswordBackup
                 Dim bIV() As Byte
 
                 'combine year firstname and zip
-                Dim sAuthKey As String = tbYear.Text.ToString & tbFirstName.Text.ToString & tbZip.Text.ToString
+                Dim sAuthKey As String = tbYear.Text & tbFirstName.Text & tbZip.Text
 
                 'set key and iv
                 bKey = UtilityFunctions.CreateKey(sAuthKey)
@@ -275,13 +272,11 @@ Public Class frmPasswordBackup
 
                         ' Set up reader to grab decoded stream
                         Dim oStreamReader As New StreamReader(oCryptoStream)
-                        Dim temp As String = vbNullString
 
                         ' Read stream and put password in text box; a key from other details fails to decrypt
                         Try
                             If Not oStreamReader.EndOfStream Then
-                                temp = oStreamReader.ReadLine
-                                tbPassword.Text = temp
+                                tbPassword.Text = oStreamReader.ReadLine
                             End If
                         Catch ex As CryptographicException
                             tbPassword.Text = "Error: Unable to get password"
@@ -329,7 +324,7 @@ Public Class frmPasswordBackup
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         'creates the key and the iv vector, then lets the user determine where to save the file and names the files using the key
-        Dim sAuthKey As String = tbYear.Text.ToString & tbFirstName.Text.ToString & tbZip.Text.ToString
+        Dim sAuthKey As String = tbYear.Text & tbFirstName.Text & tbZip.Text
         Dim bKey() As Byte
         Dim bIV() As Byte
         bKey = UtilityFunctions.CreateKey(sAuthKey)

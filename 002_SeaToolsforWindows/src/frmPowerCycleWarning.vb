@@ -7,7 +7,7 @@ Public Class frmPowerCycleWarning
     ''' <summary>
     ''' Clearing the box again shows the warning again.
     ''' </summary>
-    Private Sub CheckBox1_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles powerCyleChecked.CheckedChanged
+    Private Sub powerCyleChecked_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles powerCyleChecked.CheckedChanged
         showPowerCycle = Not powerCyleChecked.Checked
     End Sub
 

@@ -19,12 +19,12 @@ Partial Public Class frmRescan
 
         InitializeComponent()
 
-        Dim points As Integer = 50
+        Dim fadeSteps As Integer = 50
 
         ' Opacity climbs 0/50 to 50/50; DoEvents repaints each step.
-        For i As Long = 0 To points
+        For i As Long = 0 To fadeSteps
             My.Application.DoEvents()
-            Me.Opacity = i / points
+            Me.Opacity = i / fadeSteps
         Next
     End Sub
 End Class

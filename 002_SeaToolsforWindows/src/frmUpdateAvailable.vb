@@ -13,7 +13,7 @@ Public Class frmUpdateAvailable
         Me.Close()
     End Sub
 
-    Private Sub RichTextBox1_TextChanged(sender As Object, e As EventArgs) Handles txtUpdateAvailable.TextChanged
+    Private Sub txtUpdateAvailable_TextChanged(sender As Object, e As EventArgs) Handles txtUpdateAvailable.TextChanged
 
     End Sub
 

@@ -1,8 +1,6 @@
 Option Compare Text
 Imports System.IO
-Imports System.IO.File
 Imports SeaToolsforWindows.PubDeclarations
-Imports System.Drawing.Font
 Partial Public Class frmWarrantyInfo
 
     ''' <summary>
@@ -28,7 +26,7 @@ Partial Public Class frmWarrantyInfo
     ' Serial number and part number are set and the test results are as well
 
     'Puts the form in the center of the primary screen
-    Private Sub LoadfrmWarrantyInfo(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmWarrantyInfo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Division gives a Double that is rounded to an Integer on assignment. Example: a
         ' 1040-high area and a 300-high form give 520 - 150 = 370.
         Top = (System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Height / 2) - (Height / 2)
@@ -92,11 +90,11 @@ Partial Public Class frmWarrantyInfo
 
 
             ' how many strings will fit in the textbox
-            Dim sNumChars As Integer = CType(sSize / 92 + 2, Integer)
+            Dim infoLineCount As Integer = CType(sSize / 92 + 2, Integer)
             ' This assumes about 92 characters per line, plus 2 spare lines here and 3 for the
             ' warranty box. CType rounds to the nearest integer rather than truncating. Example:
             ' 300 characters gives 300 / 92 + 2 = 5.26, so 5 lines.
-            Dim wNumChars As Integer = CType(wSize / 92 + 3, Integer)
+            Dim warrantyLineCount As Integer = CType(wSize / 92 + 3, Integer)
 
 
             ' size of a line
@@ -110,8 +108,8 @@ Partial Public Class frmWarrantyInfo
 
             ' The height in pixels is the line count times the font's line height, e.g. 5 lines ×
             ' 15 = 75.
-            tbInfo.Height = sNumChars * lineInfoSize
-            tbWarranty.Height = wNumChars * lineWVCSize
+            tbInfo.Height = infoLineCount * lineInfoSize
+            tbWarranty.Height = warrantyLineCount * lineWVCSize
 
             If DEVELOPER_WVC Then
                 ' LinkData holds only the base page. The click handler adds the query string.
@@ -232,7 +230,7 @@ Partial Public Class frmWarrantyInfo
                 tbWarranty.Text = My.Resources.RunTimeStrings.WARRANTY_FAIL_USB_BOTTOM
 
                 ' USB drives without a code show " 0" after the label text instead.
-                If IsNothing(warrantyValidationCode) = False Then
+                If warrantyValidationCode IsNot Nothing Then
                     AppendToWarrantylbl(" " & warrantyValidationCode)
                 Else
                     AppendToWarrantylbl(" 0")
@@ -265,8 +263,8 @@ Partial Public Class frmWarrantyInfo
             Dim sSize As Integer = tbInfo.Text.Length
             Dim wSize As Integer = tbWarranty.Text.Length
 
-            Dim sNumChars As Integer = CType(sSize / 92 + 2, Integer)
-            Dim wNumChars As Integer = CType(wSize / 92 + 3, Integer)
+            Dim infoLineCount As Integer = CType(sSize / 92 + 2, Integer)
+            Dim warrantyLineCount As Integer = CType(wSize / 92 + 3, Integer)
 
             '// size of a line
             Dim lineInfoSize As Integer
@@ -279,8 +277,8 @@ Partial Public Class frmWarrantyInfo
             tbWarranty.Font = newFont
 
 
-            tbInfo.Height = sNumChars * lineInfoSize
-            tbWarranty.Height = wNumChars * lineWarrantySize
+            tbInfo.Height = infoLineCount * lineInfoSize
+            tbWarranty.Height = warrantyLineCount * lineWarrantySize
 
             Dim sURL As String
             If DEVELOPER_WVC Then
@@ -351,18 +349,17 @@ Partial Public Class frmWarrantyInfo
         End If
 
         '// Give the serial log file to the textbox.
-        Dim sDir As String = My.Computer.FileSystem.CurrentDirectory
         ' This is a relative name, so the file is looked for in the process's current directory. A
         ' missing file makes OpenText throw.
         Dim logFile = serialNumber + ".log"
         Dim streamReader As StreamReader = File.OpenText(logFile)
-        Dim str As String
+        Dim logLine As String
 
 
         While streamReader.Peek <> -1
-            str = streamReader.ReadLine()
+            logLine = streamReader.ReadLine()
             ' Lines are rejoined with CR LF, which a multiline TextBox needs to show line breaks.
-            Me.tbViewLog.AppendText(str & ControlChars.Cr & ControlChars.Lf)
+            Me.tbViewLog.AppendText(logLine & ControlChars.CrLf)
         End While
         streamReader.Close()
     End Sub
@@ -384,14 +381,11 @@ Partial Public Class frmWarrantyInfo
         ' Marking the link visited switches it to VisitedLinkColor.
         Me.llLink.Links(Me.llLink.Links.IndexOf(e.Link)).Visited = True
 
-        ' Determine which link was clicked within the LinkLabel.
         Dim target As String = CType(e.Link.LinkData, String)
 
         ' This also skips an empty LinkData string, since it compares equal to Nothing.
         If target <> Nothing Then
 
-            ' Display the appropriate link based on the value of the  
-            ' LinkData property of the Link object. 
             System.Diagnostics.Process.Start(target)
 
         End If
@@ -405,7 +399,6 @@ Partial Public Class frmWarrantyInfo
 
         Me.llwarrantyLink.Links(Me.llwarrantyLink.Links.IndexOf(e.Link)).Visited = True
 
-        ' Determine which link was clicked within the LinkLabel.
         Dim target As String = CType(e.Link.LinkData, String)
 
         ' Because of Option Compare Text and the empty-is-Nothing rule, an empty or
@@ -460,8 +453,6 @@ Partial Public Class frmWarrantyInfo
 
         If target <> Nothing Then
 
-            ' Display the appropriate link based on the value of the  
-            ' LinkData property of the Link object. 
             System.Diagnostics.Process.Start(target)
 
         End If
@@ -476,13 +467,10 @@ Partial Public Class frmWarrantyInfo
         Me.llSeaToolsForDos.Links(Me.llSeaToolsForDos.Links.IndexOf(e.Link)).Visited = True
 
 
-        ' Determine which link was clicked within the LinkLabel.
         Dim target As String = CType(e.Link.LinkData, String)
 
         If target <> Nothing Then
 
-            ' Display the appropriate link based on the value of the  
-            ' LinkData property of the Link object. 
             System.Diagnostics.Process.Start(target)
 
         End If
@@ -514,8 +502,6 @@ Partial Public Class frmWarrantyInfo
 
         If target <> Nothing Then
 
-            ' Display the appropriate link based on the value of the  
-            ' LinkData property of the Link object. 
             System.Diagnostics.Process.Start(target)
 
         End If
@@ -529,13 +515,10 @@ Partial Public Class frmWarrantyInfo
 
         Me.llDataRecovery.Links(Me.llDataRecovery.Links.IndexOf(e.Link)).Visited = True
 
-        ' Determine which link was clicked within the LinkLabel.
         Dim target As String = CType(e.Link.LinkData, String)
 
         If target <> Nothing Then
 
-            ' Display the appropriate link based on the value of the  
-            ' LinkData property of the Link object. 
             System.Diagnostics.Process.Start(target)
 
         End If
@@ -549,13 +532,10 @@ Partial Public Class frmWarrantyInfo
 
         Me.llSurvey.Links(Me.llSurvey.Links.IndexOf(e.Link)).Visited = True
 
-        ' Determine which link was clicked within the LinkLabel.
         Dim target As String = CType(e.Link.LinkData, String)
 
         If target <> Nothing Then
 
-            ' Display the appropriate link based on the value of the  
-            ' LinkData property of the Link object. 
             System.Diagnostics.Process.Start(target)
 
         End If

@@ -40,8 +40,8 @@ Public Class AdvancedTestsTests
     Private Sub AnswerDialog(dialog As Form)
         If Not (dialog.Visible AndAlso dialog.Modal) Then Exit Sub
         If dialog.GetType().Name = "DialogForm" Then
-            Dim name As ComboBox = AllControls(dialog).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown AndAlso c.GetType() Is GetType(ComboBox))
-            name.Text = firmware
+            Dim fileNameBox As ComboBox = AllControls(dialog).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown AndAlso c.GetType() Is GetType(ComboBox))
+            fileNameBox.Text = firmware
             AcceptFileDialog(dialog)
         Else
             If TypeOf dialog Is frmCryptoErase Then CType(dialog, frmCryptoErase).TextBox1.Text = typedPsid
