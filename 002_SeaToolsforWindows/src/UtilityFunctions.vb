@@ -95,7 +95,7 @@ Module UtilityFunctions
         If message <> Nothing Then
             Try
                 My.Computer.FileSystem.WriteAllText(filename, message & vbCrLf, True)
-            Catch expt As Exception
+            Catch ex As Exception
                 MsgBox("Problem logging to file, log not saved", MsgBoxStyle.Information, My.Computer.FileSystem.CurrentDirectory)
             End Try
         End If
@@ -179,10 +179,10 @@ Module UtilityFunctions
                 fsOutput.Close()
             End If
 
-        Catch idex As Exception When Err.Number = 53
+        Catch ex As Exception When Err.Number = 53
             MsgBox("Please check to make sure the path and filename are correct and if the file exists.", MsgBoxStyle.Exclamation, "Invalid Path or Filename")
 
-        Catch exexp As Exception
+        Catch ex As Exception
             If fsInput IsNot Nothing Then
                 fsInput.Close()
             End If
@@ -235,14 +235,14 @@ Module UtilityFunctions
 
     Function CreateKey(ByVal strPassword As String) As Byte()
         Dim chrData As Char() = strPassword.ToCharArray()
-        Dim strLength As Integer = chrData.GetUpperBound(0)
-        Dim bytDatax() As Byte = New Byte(strLength) {}
+        Dim upperBound As Integer = chrData.GetUpperBound(0)
+        Dim bytData() As Byte = New Byte(upperBound) {}
 
         For i = 0 To chrData.GetUpperBound(0)
-            bytDatax(i) = CByte(Asc(chrData(i)))
+            bytData(i) = CByte(Asc(chrData(i)))
         Next
         Dim SHA512 As SHA512Managed = New SHA512Managed()
-        Dim bytHash As Byte() = SHA512.ComputeHash(bytDatax)
+        Dim bytHash As Byte() = SHA512.ComputeHash(bytData)
         Dim bytResult() As Byte = New Byte(7) {}
 
         For i As Integer = 0 To 7
@@ -255,14 +255,14 @@ Module UtilityFunctions
 
     Function CreateIV(ByVal strPassword As String) As Byte()
         Dim chrData As Char() = strPassword.ToCharArray()
-        Dim strLength As Integer = chrData.GetUpperBound(0)
-        Dim bytDatax() As Byte = New Byte(strLength) {}
+        Dim upperBound As Integer = chrData.GetUpperBound(0)
+        Dim bytData() As Byte = New Byte(upperBound) {}
 
         For i = 0 To chrData.GetUpperBound(0)
-            bytDatax(i) = CByte(Asc(chrData(i)))
+            bytData(i) = CByte(Asc(chrData(i)))
         Next
         Dim SHA512 As SHA512Managed = New SHA512Managed()
-        Dim bytHash As Byte() = SHA512.ComputeHash(bytDatax)
+        Dim bytHash As Byte() = SHA512.ComputeHash(bytData)
         Dim bytResult() As Byte = New Byte(7) {}
 
         For i As Integer = 8 To 15
@@ -700,11 +700,11 @@ Module UtilityFunctions
         Const WEBSITE_URL As String = "http://www.vendor.example/ww/v/index.jsp?locale=en-US&name=seatools-win&vgnextoid=552bd20cacdec010VgnVCM100000dd04090aRCRD"
         Dim retval As Boolean = False
         Dim sr As StreamReader = Nothing
-        Dim tx As String
+        Dim pageText As String
         Dim pos1 As Integer = 0
         Dim pos2 As Integer = 0
         Dim myString As String
-        Dim str() As String
+        Dim versionParts() As String
         Dim major As Integer = 0
         Dim minor As Integer = 0
         Dim buildNumber As Integer = 0
@@ -720,22 +720,22 @@ Module UtilityFunctions
             s = res.GetResponseStream()
             sr = New StreamReader(s)
 
-            tx = sr.ReadToEnd      ' read the contents of the web page
+            pageText = sr.ReadToEnd      ' read the contents of the web page
             myString = "<strong>File Version:</strong>"
-            pos1 = InStr(1, tx, myString, CompareMethod.Text)      ' locate the version label
-            Dim tpos1 As Integer = pos1 + myString.Length
-            pos2 = InStr(tpos1, tx, "<br />", CompareMethod.Text)    ' locate the line break after it
-            myString = Mid(tx, tpos1, pos2 - tpos1)
+            pos1 = InStr(1, pageText, myString, CompareMethod.Text)      ' locate the version label
+            Dim versionStart As Integer = pos1 + myString.Length
+            pos2 = InStr(versionStart, pageText, "<br />", CompareMethod.Text)    ' locate the line break after it
+            myString = Mid(pageText, versionStart, pos2 - versionStart)
             myString = LTrim(RTrim(myString))
 
             major = 0 : minor = 0 : buildNumber = 0 : revision = 0
 
             'Check the version on the web
-            str = Split(myString, ".", , CompareMethod.Text)
-            major = Val(str(0))
-            minor = Val(str(1))
-            buildNumber = Val(str(2))
-            revision = Val(str(3))
+            versionParts = Split(myString, ".", , CompareMethod.Text)
+            major = Val(versionParts(0))
+            minor = Val(versionParts(1))
+            buildNumber = Val(versionParts(2))
+            revision = Val(versionParts(3))
 
 
             'Check to see if the version we have is as good or better than what is on the web 
