@@ -59,7 +59,7 @@ Public Class BasicTestsTests
         Assert.Contains("Short Generic - Testing completed - Fail (error at LBA 600)", File.ReadAllText("5LY2H3QK.log"))
     End Sub
 
-    ' The other joined items: each self-test and the long generic test run to their own result.
+    ' The other Basic Tests items: each self-test and the long generic test run to their own result.
     <Fact>
     Public Sub SelfTestsAndLongGenericEndPassAndFail()
         For Each item As KeyValuePair(Of ToolStripItem, String) In {
