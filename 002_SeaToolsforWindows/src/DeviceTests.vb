@@ -399,9 +399,9 @@ Public Class DeviceTests
         End If
 
 
-        ' Only spti and apti devices go further. For any other interface the device keeps its state
-        ' and gets no script.
-        If mydevice.CALDEVIAInterface = "spti" Or mydevice.CALDEVIAInterface = "apti" Then
+        ' Only spti devices go further. For any other interface the device keeps its state and
+        ' gets no script.
+        If mydevice.CALDEVIAInterface = "spti" Then
             If mydevice.PipeNumber >= 0 Then
                 ssfileName = mydevice.Serial & ".ss"
                 ScriptString = vbNullString
