@@ -14,6 +14,7 @@ Public Class CaldeviaLinkManager
     Private i As Int32
 
     Sub StartLink(ByVal i As Int32)
+        If LinkHandle(i) IsNot Nothing Then LinkHandle(i).Dispose()
         LinkHandle(i) = Nothing
         LinkHandle(i) = New SpawnApp
 
@@ -32,7 +33,6 @@ Public Class CaldeviaLinkManager
             If LinkHandle(i) Is Nothing Then
                 Call StartLink(i)
             ElseIf LinkHandle(i).IsValid = False Then
-                LinkHandle(i).Dispose()
                 Call StartLink(i)
             End If
             If inUse(i) = False Then

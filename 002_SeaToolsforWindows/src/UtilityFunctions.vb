@@ -47,15 +47,19 @@ Module UtilityFunctions
         tlpDevices.SetRow(sbox, device.DisplayRow)
     End Sub
 
+    ' The name of a drive's log: a USB drive's log takes the unit's serial.
+    Function LogFileName(ByVal device As deviceStruct) As String
+        If device.CALDEVIAInterface = "upti" Then
+            Return device.USBdeviceInfo.UnitSerial & ".log"
+        End If
+        Return device.Serial & ".log"
+    End Function
+
     Sub LogToFile(ByVal filename As String, ByVal message As String, ByVal device As deviceStruct)
         Dim sWorkingDirectory As String
         If Logging = False Then Exit Sub
         sWorkingDirectory = My.Computer.FileSystem.CurrentDirectory
-        If device.CALDEVIAInterface = "upti" Then
-            filename = device.USBdeviceInfo.UnitSerial & ".log"
-        Else
-            filename = device.Serial & ".log"
-        End If
+        filename = LogFileName(device)
         Dim fileExists As Boolean
         fileExists = My.Computer.FileSystem.FileExists(filename)
         If fileExists = False Then

@@ -82,11 +82,7 @@ Partial Public Class frmCALDEVIAMain
     ''' Shows the FDE utilities menu only when a discovered drive supports FDE.
     ''' </summary>
     Private Sub FDEDriveDetected()
-        Dim found As Boolean = False
-        For index As Integer = 1 To deviceCount
-            If myDevices(index).fdeSupported Then found = True
-        Next
-        tsmfdeutilities.Visible = found
+        tsmfdeutilities.Visible = GetFDEBiosDrivesSN().Count > 0
     End Sub
 
 End Class

@@ -524,8 +524,7 @@ Partial Public Class frmCALDEVIAMain
             Exit Sub
         End If
         Dim device As deviceStruct = myDevices(CInt(ticked(0)))
-        Dim logName As String = If(device.CALDEVIAInterface = "upti", device.USBdeviceInfo.UnitSerial, device.Serial) & ".log"
-        Dim logPath As String = System.IO.Path.Combine(mainDirectory, logName)
+        Dim logPath As String = System.IO.Path.Combine(mainDirectory, LogFileName(device))
         Process.Start("notepad.exe", """" & logPath & """")
     End Sub
 

@@ -6,7 +6,7 @@ Public Class frmDisableSidWarning
     Inherits frmSanitizeWarning
 
     Public Sub New()
-        Text = "Disable SID"
+        Text = My.Resources.RunTimeStrings.DISABLE_SID
         RichTextBox1.Text = "Warning: disabling the SID removes the drive's self-encrypting (SED) capability. " & _
             "The drive can no longer be locked or unlocked with its security features." & vbCrLf & vbCrLf & _
             "Press F8 to disable the SID on the selected drives, or Cancel to leave them untouched."

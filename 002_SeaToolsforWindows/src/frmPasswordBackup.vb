@@ -184,11 +184,9 @@ Public Class frmPasswordBackup
                     If saveDialogPassword.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
                         ' Write the text to a file. 
                         Dim filePath As String = saveDialogPassword.FileName
-                        Dim directoryName As String = filePath.Substring(0, filePath.LastIndexOf(IO.Path.DirectorySeparatorChar))   'location where file will be stored
-                        filePath = filePath.Substring(filePath.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)    'file name
 
                         ' The file goes into the chosen folder by its full path: only Windows' dialog makes that folder current.
-                        UtilityFunctions.EncryptData(tbPassword.Text, directoryName & "\" & filePath, bKey, bIV)
+                        UtilityFunctions.EncryptData(tbPassword.Text, filePath, bKey, bIV)
 
                         tbPassword.Text = vbNullString
                         tbrtpassword.Text = vbNullString
@@ -337,9 +335,7 @@ Public Class frmPasswordBackup
         If saveDialogPassword.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
             ' Write the text to a file. 
             Dim filePath As String = saveDialogPassword.FileName
-            Dim directoryName As String = filePath.Substring(0, filePath.LastIndexOf(IO.Path.DirectorySeparatorChar))   'location where file will be stored
-            filePath = filePath.Substring(filePath.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)    'file name
-            UtilityFunctions.EncryptData(tbPassword.Text, directoryName & "\" & filePath, bKey, bIV)
+            UtilityFunctions.EncryptData(tbPassword.Text, filePath, bKey, bIV)
 
             tbPassword.Text = vbNullString
             tbrtpassword.Text = vbNullString
