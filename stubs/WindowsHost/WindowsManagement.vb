@@ -43,23 +43,27 @@ Namespace WindowsHost
         End Function
 
         Private Function Instances(ByVal wmiClass As String) As List(Of Object)
-            Dim cimv2 = wmiNamespace = "root\cimv2"
             If wmiClass = "antivirusproduct" AndAlso wmiNamespace.StartsWith("root\securitycenter") Then Return AntiVirusProducts()
-            If cimv2 AndAlso wmiClass = "win32_operatingsystem" Then Return New List(Of Object) From {New Win32_OperatingSystem}
-            If cimv2 AndAlso wmiClass = "win32_logicaldisk" Then Return LogicalDisks()
-            If cimv2 AndAlso wmiClass = "win32_diskdrive" Then Return DiskDrives()
-            If cimv2 AndAlso wmiClass = "win32_diskpartition" Then Return DiskPartitions()
-            If cimv2 AndAlso wmiClass = "win32_videocontroller" Then
-                Return PciDevices("03").Select(Function(d) CObj(New Win32_VideoController With {.AdapterRAM = ReadLong(Path.Combine(d, "mem_info_vram_total"))})).ToList()
-            End If
-            If cimv2 AndAlso wmiClass = "win32_idecontroller" Then
-                ' IDE and SATA (AHCI) controllers, which Windows lists as IDE ATA/ATAPI controllers.
-                Return PciDevices("0101", "0106").Select(Function(d) CObj(New Win32_IDEController With {.DeviceID = PnpId(d)})).ToList()
-            End If
-            If cimv2 AndAlso wmiClass = "win32_pnpsigneddriver" Then
-                ' The provider of a device's driver is the name of the driver bound to it (e.g. "nvidia"
-                ' for NVIDIA's own, "ahci" for the kernel's), empty when none is bound.
-                Return PciDevices("").Select(Function(d) CObj(New Win32_PnPSignedDriver With {.DeviceID = PnpId(d), .DriverProviderName = If(File.ReadAllLines(Path.Combine(d, "uevent")).Where(Function(l) l.StartsWith("DRIVER=")).Select(Function(l) l.Substring(7)).FirstOrDefault(), "")})).ToList()
+            If wmiNamespace = "root\cimv2" Then
+                Select Case wmiClass
+                    Case "win32_operatingsystem"
+                        Return New List(Of Object) From {New Win32_OperatingSystem}
+                    Case "win32_logicaldisk"
+                        Return LogicalDisks()
+                    Case "win32_diskdrive"
+                        Return DiskDrives()
+                    Case "win32_diskpartition"
+                        Return DiskPartitions()
+                    Case "win32_videocontroller"
+                        Return PciDevices("03").Select(Function(d) CObj(New Win32_VideoController With {.AdapterRAM = ReadLong(Path.Combine(d, "mem_info_vram_total"))})).ToList()
+                    Case "win32_idecontroller"
+                        ' IDE and SATA (AHCI) controllers, which Windows lists as IDE ATA/ATAPI controllers.
+                        Return PciDevices("0101", "0106").Select(Function(d) CObj(New Win32_IDEController With {.DeviceID = PnpId(d)})).ToList()
+                    Case "win32_pnpsigneddriver"
+                        ' The provider of a device's driver is the name of the driver bound to it (e.g. "nvidia"
+                        ' for NVIDIA's own, "ahci" for the kernel's), empty when none is bound.
+                        Return PciDevices("").Select(Function(d) CObj(New Win32_PnPSignedDriver With {.DeviceID = PnpId(d), .DriverProviderName = If(File.ReadAllLines(Path.Combine(d, "uevent")).Where(Function(l) l.StartsWith("DRIVER=")).Select(Function(l) l.Substring(7)).FirstOrDefault(), "")})).ToList()
+                End Select
             End If
             Throw New COMException("Invalid class " & wmiClass & " in " & wmiNamespace, &H80041010)
         End Function
@@ -140,7 +144,11 @@ Namespace WindowsHost
         ' PCI devices whose class code (hex, "0x010601") starts with one of the given prefixes.
         Private Shared Function PciDevices(ByVal ParamArray classPrefixes As String()) As List(Of String)
             If Not Directory.Exists("/sys/bus/pci/devices") Then Return New List(Of String)
-            Return Directory.GetDirectories("/sys/bus/pci/devices").Where(Function(d) classPrefixes.Any(Function(c) ReadText(Path.Combine(d, "class")).Substring(2).StartsWith(c))).OrderBy(Function(d) d, StringComparer.Ordinal).ToList()
+            Return Directory.GetDirectories("/sys/bus/pci/devices").Where(
+                Function(d)
+                    Dim classCode = ReadText(Path.Combine(d, "class")).Substring(2)
+                    Return classPrefixes.Any(Function(c) classCode.StartsWith(c))
+                End Function).OrderBy(Function(d) d, StringComparer.Ordinal).ToList()
         End Function
 
         ' Windows' device instance id of a PCI device: PCI\VEN_v&DEV_d&SUBSYS_sd sv&REV_r\<instance>,

@@ -38,7 +38,7 @@ static class Stxcon {
                 return "";
             }
         }
-        public bool Flag(string key) { return string.Equals(this[key], "True", StringComparison.OrdinalIgnoreCase); }
+        public bool Flag(string key) { return IsTrue(this[key]); }
     }
 
     // Test functions: progress steps, what the drive must have ("key" True, "!key" not True,
@@ -72,7 +72,6 @@ static class Stxcon {
 
     static readonly List<Drive> drives = new List<Drive>();
     static readonly BlockingCollection<string> input = new BlockingCollection<string>();
-    static volatile bool inputClosed;
     static int stepMs = 200;
     static string iface;                // chosen by "use apti|spti|upti;"
     static int selected = -1;           // chosen by "d=<n>;"
@@ -87,7 +86,6 @@ static class Stxcon {
         var reader = new Thread(() => {
             string line;
             while ((line = Console.In.ReadLine()) != null) input.Add(line);
-            inputClosed = true;
             input.CompleteAdding();
         });
         reader.IsBackground = true;
@@ -248,11 +246,13 @@ static class Stxcon {
         Print(verified ? "PASSWORD|100" : "PASSWORD|Fail");
     }
 
-    static bool Has(Drive d, string need) {
-        if (need.StartsWith("!")) return !d.Flag(need.Substring(1));
+    // Why the drive does not meet a requirement of a test, or null when it does.
+    static string Missing(Drive d, string need) {
+        if (need.StartsWith("!")) return d.Flag(need.Substring(1)) ? need.Substring(1) + " is set" : null;
         int eq = need.IndexOf('=');
-        if (eq > 0) return string.Equals(d[need.Substring(0, eq)], need.Substring(eq + 1), StringComparison.OrdinalIgnoreCase);
-        return d.Flag(need);
+        if (eq > 0) return string.Equals(d[need.Substring(0, eq)], need.Substring(eq + 1), StringComparison.OrdinalIgnoreCase)
+            ? null : need.Substring(0, eq) + " is not " + need.Substring(eq + 1);
+        return d.Flag(need) ? null : need + " is not set";
     }
 
     static bool IsTrue(string value) { return string.Equals(value, "true", StringComparison.OrdinalIgnoreCase); }
@@ -299,10 +299,9 @@ static class Stxcon {
         var phases = tests[name].Item3.Split(new[] { ',' }, StringSplitOptions.RemoveEmptyEntries).ToList();
         string why = null;
         foreach (string need in tests[name].Item2.Split(new[] { ' ' }, StringSplitOptions.RemoveEmptyEntries)) {
-            if (Has(d, need)) continue;
-            int eq = need.IndexOf('=');
-            Finish("Fail|not possible on this drive: " + (need.StartsWith("!") ? need.Substring(1) + " is set"
-                : eq > 0 ? need.Substring(0, eq) + " is not " + need.Substring(eq + 1) : need + " is not set"));
+            string missing = Missing(d, need);
+            if (missing == null) continue;
+            Finish("Fail|not possible on this drive: " + missing);
             return;
         }
 
@@ -346,7 +345,7 @@ static class Stxcon {
         int failAt = marked ? steps * 3 / 5 : -1;
         int phase = -1;
         for (int step = 0; step <= steps; step++) {
-            if (inputClosed) { Print("RESULT|Aborted"); Environment.Exit(0); }
+            if (input.IsAddingCompleted) { Print("RESULT|Aborted"); Environment.Exit(0); }
             if (phases.Count > 0 && step < steps && step * phases.Count / steps != phase) {
                 phase = step * phases.Count / steps;
                 Print("STATUS|" + phases[phase]);
