@@ -53,7 +53,7 @@ Public Class AdvancedTestsTests
     ' until the drives are idle again; gives each drive's status text.
     Private Function Run(item As ToolStripItem, ParamArray devices() As Integer) As String()
         For Each x As Integer In devices
-            CType(main.tlpDevices.GetControlFromPosition(0, myDevices(x).DisplayRow), CheckBox).Checked = True
+            DriveBox(main, x).Checked = True
         Next
         If Not main.tsBtnAdvancedTests.Visible Then main.GoAdvancedToolStripMenuItem.PerformClick()
         Assert.True(main.tsBtnAdvancedTests.Visible And main.tsBtnErase.Visible)
@@ -115,7 +115,7 @@ Public Class AdvancedTestsTests
         answer = DialogResult.Cancel
         Dim before As String = myDevices(2).deviceStatus.Text
         Assert.Equal({before}, Run(main.SCTWriteSameToolStripMenuItem, 2))
-        Assert.True(CType(main.tlpDevices.GetControlFromPosition(0, myDevices(2).DisplayRow), CheckBox).Checked)
+        Assert.True(DriveBox(main, 2).Checked)
         Assert.True(main.tsBtnAdvancedTests.Visible And main.tsBtnRescan.Enabled)
         Assert.False(myDevices(2).Selected)
     End Sub

@@ -31,7 +31,7 @@ Public Class BasicTestsTests
 
     Private Sub TickDrives(ByVal ticked As Boolean)
         For x As Integer = 1 To 2
-            CType(main.tlpDevices.GetControlFromPosition(0, myDevices(x).DisplayRow), CheckBox).Checked = ticked
+            DriveBox(main, x).Checked = ticked
         Next
     End Sub
 
@@ -51,7 +51,7 @@ Public Class BasicTestsTests
         Assert.InRange(myDevices(2).deviceProgress.Value, 1, 99)
         Assert.Equal(1, myDevices(2).errorCnt)
         Assert.Equal(-1, myDevices(2).LinkNumber)
-        Assert.True(main.tlpDevices.GetControlFromPosition(0, myDevices(2).DisplayRow).Enabled)
+        Assert.True(DriveBox(main, 2).Enabled)
         Assert.True(main.tsbPassInfo.Available And main.tsbErrorInfo.Available)
         Dim passLog As String = File.ReadAllText("PASS0001.log")
         Assert.Contains("Short Generic - Started", passLog)

@@ -174,11 +174,7 @@ Public Class HelpMenuTests
     <Fact>
     Public Sub StartUpWarningListsTheUnsafeDrivesSerial()
         Dim main As frmCALDEVIAMain = StartMain(FdeDrive, UnsafeDrive)
-        For i As Integer = 1 To 100
-            If Application.OpenForms.OfType(Of frmDriveWarning).Any() Then Exit For
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Next
+        PumpUntil(Function() Application.OpenForms.OfType(Of frmDriveWarning).Any(), 2)
         Dim warning As frmDriveWarning = Application.OpenForms.OfType(Of frmDriveWarning).Single()
         Assert.Equal("Z1D6M5KX ", warning.tbSerialNumbers.Text)
         warning.Close()
@@ -199,10 +195,7 @@ Public Class HelpMenuTests
         main.tlpDevices.Controls.OfType(Of CheckBox).Single().Checked = True
         Try
             main.FirmwareUpdateToolStripMenuItem.PerformClick()
-            For i As Integer = 1 To 50
-                If File.Exists(page & ".opened") Then Exit For
-                Threading.Thread.Sleep(100)
-            Next
+            WaitFor(Function() File.Exists(page & ".opened"))
             Assert.True(File.Exists(page & ".opened"))
         Finally
             Directory.Delete(Path.GetFullPath("https:"), True)

@@ -45,16 +45,27 @@ Module StartWithDrives
 
     ' The tool log's text once it holds what is looked for, or after 5 s.
     Function ToolsLogOnce(ByVal log As String, ByVal holds As Func(Of String, Boolean)) As String
-        For i As Integer = 1 To 50
-            If holds(File.ReadAllText(log)) Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
+        WaitFor(Function() holds(File.ReadAllText(log)))
         Return File.ReadAllText(log)
     End Function
 
-    ' Lets the main window's Timer (and any dialog's) fire until the condition holds, 20 s at most.
-    Sub PumpUntil(ByVal done As Func(Of Boolean))
-        Dim deadline As DateTime = Now.AddSeconds(20)
+    ' Waits, without pumping messages, until what another process does shows, 5 s at most.
+    Sub WaitFor(ByVal done As Func(Of Boolean))
+        For i As Integer = 1 To 50
+            If done() Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+    End Sub
+
+    ' The check box of drive x in the main window's list.
+    Function DriveBox(ByVal main As frmCALDEVIAMain, ByVal x As Integer) As CheckBox
+        Return CType(main.tlpDevices.GetControlFromPosition(0, myDevices(x).DisplayRow), CheckBox)
+    End Function
+
+    ' Lets the main window's Timer (and any dialog's) fire until the condition holds, 20 s at most
+    ' unless other seconds are given.
+    Sub PumpUntil(ByVal done As Func(Of Boolean), Optional ByVal seconds As Integer = 20)
+        Dim deadline As DateTime = Now.AddSeconds(seconds)
         Do
             Application.DoEvents()
             Threading.Thread.Sleep(5)
